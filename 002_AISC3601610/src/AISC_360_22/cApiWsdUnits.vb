@@ -1,0 +1,8 @@
+Namespace AISC_360_22
+''' <summary>
+''' Has no members yet, so instances carry no unit settings.
+''' </summary>
+Public Class cApiWsdUnits
+
+End Class
+End Namespace

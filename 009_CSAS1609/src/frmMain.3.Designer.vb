@@ -1,0 +1,51 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents txtInput_6 As System.Windows.Forms.TextBox
+    Public WithEvents txtCol_Ky As System.Windows.Forms.TextBox
+    Public WithEvents txtCol_Kx As System.Windows.Forms.TextBox
+    Public WithEvents cmdReset As System.Windows.Forms.Button
+    Public WithEvents txtInput_5 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_4 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_3 As System.Windows.Forms.TextBox
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents imgShape_2 As System.Windows.Forms.PictureBox
+    Public WithEvents imgShape_3 As System.Windows.Forms.PictureBox
+    Public WithEvents imgShape_1 As System.Windows.Forms.PictureBox
+    Public WithEvents imgShape_0 As System.Windows.Forms.PictureBox
+    Public WithEvents lblGeneral_10 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_9 As System.Windows.Forms.Label
+    Public WithEvents _lblGeneral_8 As System.Windows.Forms.Label
+    Public WithEvents lblGeneral_7 As System.Windows.Forms.Label
+    Public WithEvents Frame7 As System.Windows.Forms.Panel
+    Public WithEvents txtInput_10 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_9 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_8 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_7 As System.Windows.Forms.TextBox
+    Public WithEvents lblGeneral_16 As System.Windows.Forms.Label
+    Public WithEvents lblGeneral_13 As System.Windows.Forms.Label
+    Public WithEvents lblGeneral_15 As System.Windows.Forms.Label
+    Public WithEvents lblGeneral_14 As System.Windows.Forms.Label
+    Public WithEvents lblGeneral_12 As System.Windows.Forms.Label
+    Public WithEvents Frame6 As System.Windows.Forms.Panel
+    Public WithEvents optUnits_1 As System.Windows.Forms.RadioButton
+    Public WithEvents optUnits_0 As System.Windows.Forms.RadioButton
+    Public WithEvents lblLine As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents fraUnits As System.Windows.Forms.Panel
+    Public WithEvents txt_Fy As System.Windows.Forms.TextBox
+    Public WithEvents lstSteelGrade As System.Windows.Forms.ListBox
+    Public WithEvents lstSteel As System.Windows.Forms.ListBox
+    Public WithEvents lbl_Fy_set As System.Windows.Forms.Label
+    Public WithEvents lblGeneral_1 As System.Windows.Forms.Label
+    Public WithEvents lblGeneral_0 As System.Windows.Forms.Label
+    Public WithEvents Frame2 As System.Windows.Forms.Panel
+    Public WithEvents cmdGetOmega As System.Windows.Forms.Button
+    Public WithEvents txtInput_0 As System.Windows.Forms.TextBox
+    Public WithEvents txtInput_1 As System.Windows.Forms.TextBox
+    Public WithEvents cmd_calc_loads As System.Windows.Forms.Button
+    Public WithEvents optBraced As System.Windows.Forms.RadioButton
+    Public WithEvents optUnBraced As System.Windows.Forms.RadioButton
+End Class
