@@ -66,6 +66,7 @@ Public Class frmLicensedClient
             Dim iServerPort As Integer = Integer.Parse(txtServerPort.Text)
             Dim iServerReconnectionMilliseconds As Integer = Integer.Parse(txtServerReconnection.Text)
 
+            mClient = New SOCClient(strServerIP, iServerPort, iServerReconnectionMilliseconds)
             bRegistered = mClient.Register()
             bInitialized = mClient.bConnected
             If (Not bRegistered) Then
