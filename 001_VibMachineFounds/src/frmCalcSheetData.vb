@@ -77,7 +77,7 @@ Public Class frmCalcSheetData
         ' TextChanged again, but the length is then 48, so it doesn't loop.
         If Len(mProject) > 48 Then
             Beep()
-            mProject = Left(mProject, 48)
+            mProject = Strings.Left(mProject, 48)
             cboProject.Text = mProject
         End If
     End Sub
@@ -99,7 +99,7 @@ Public Class frmCalcSheetData
         ' Subjects are limited to 38 characters, handled the same way as the project.
         If Len(mSubject) > 38 Then
             Beep()
-            mSubject = Left(mSubject, 38)
+            mSubject = Strings.Left(mSubject, 38)
             cboSubject.Text = mSubject
         End If
     End Sub
@@ -308,7 +308,7 @@ Public Class frmCalcSheetData
         ' The title is limited to 70 characters, matching the footnote width.
         If Len(mTitle) > 70 Then
             Beep()
-            mTitle = Left(mTitle, 70)
+            mTitle = Strings.Left(mTitle, 70)
             txtin_4.Text = mTitle
         End If
     End Sub

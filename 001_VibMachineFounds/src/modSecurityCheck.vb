@@ -80,7 +80,8 @@ Module modSecurityCheck
                 ' once.
                 ReturnValidTrueOrFalse = False
                 MsgBox(ex.ToString, MsgBoxStyle.Critical)
-                End
+                ' What End does, written out so that the class library shared with 010 compiles it.
+                CompilerServices.ProjectData.EndApp()
             End Try
         End If
 
