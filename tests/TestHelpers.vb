@@ -25,4 +25,21 @@ Public Module TestHelpers
     Public Sub Click(ByVal target As Object, ByVal handler As String)
         CallPrivate(target, handler, target, EventArgs.Empty)
     End Sub
+    ''' <summary>
+    ''' Answers the calc-sheet data dialog once, as a user pressing Print would, so that a test's
+    ''' PrintPage call draws the header instead of asking. general1 is the part's General1 module.
+    ''' </summary>
+    Public Sub AnswerCalcSheetData(ByVal general1 As Type)
+        Dim t As Type = general1.Assembly.GetTypes().First(Function(x) x.Name = "frmCalcSheetData")
+        Dim d As Object = Activator.CreateInstance(t)
+        d.Show()
+        CallPrivate(d, "cmd_print_Click", d, EventArgs.Empty)
+        general1.GetField("mCalcSheetData", BindingFlags.Static Or BindingFlags.NonPublic).SetValue(Nothing, d)
+    End Sub
+
+    ''' <summary>Page arguments drawn on a bitmap, for calling a PrintPage handler without a printer.</summary>
+    Public Function BitmapPage(ByVal bmp As System.Drawing.Bitmap) As System.Drawing.Printing.PrintPageEventArgs
+        Dim g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(bmp)
+        Return New System.Drawing.Printing.PrintPageEventArgs(g, New System.Drawing.Rectangle(40, 15, 780, 1100), New System.Drawing.Rectangle(0, 0, 827, 1169), New System.Drawing.Printing.PageSettings())
+    End Function
 End Module
