@@ -162,7 +162,7 @@ Module modBulbFlatPropertiesData
             .BulbHeight = mData(i, 4)
             .BulbWidth = mData(i, 5)
             .BulbRadius = mData(i, 6)
-            .AreaStiffener = mData(i, 7)
+            .AreaBF = mData(i, 7)
             .OffsetX = mData(i, 8)  'ordinate of combined stiffener; shifting of the parametric data from original Fortran's to Vb...prone to errors..correct in original fortran
             .OffsetY = mData(i, 9) 'abscissa of combined stiffener
             .IxxBF = mData(i, 10)
