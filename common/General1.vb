@@ -165,4 +165,57 @@ Public Module General1
         Return dir
     End Function
 
+    ''' <summary>The text of a grid cell, or "" when the cell is empty.</summary>
+    Public Function DGV_GetCellContents(ByVal dgv As DataGridView, ByVal row As Integer, ByVal col As Integer) As String
+        Dim v As Object = dgv.Rows(row).Cells(col).Value
+        If v Is Nothing OrElse IsDBNull(v) Then Return ""
+        Return CStr(v)
+    End Function
+
+    ''' <summary>Straight-line interpolation: y at x on the line through (x1, y1) and (x2, y2).</summary>
+    Public Function LinearInterp(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal x As Double) As Double
+        Return y1 + (y2 - y1) * (x - x1) / (x2 - x1)
+    End Function
+
+    ''' <summary>Starts the system's calculator, or says that none was found.</summary>
+    Public Sub GetCalculator()
+        For Each calc As String In New String() {"calc.exe", "gnome-calculator", "kcalc", "galculator", "xcalc"}
+            Try
+                Process.Start(calc)
+                Exit Sub
+            Catch
+            End Try
+        Next
+        MsgBox("No calculator program was found on this computer.", MsgBoxStyle.Exclamation, "Calculator")
+    End Sub
+
+    ''' <summary>
+    ''' Types the calc-sheet header into a Word document (through its Selection) and returns the
+    ''' three footnote lines. cancelled comes back True when the user cancels the sheet data: the
+    ''' caller then closes the document.
+    ''' </summary>
+    Public Sub PrintCalcSheetHeaderMSWord(ByVal word As Object, ByVal registeredUser As String, ByRef cancelled As Boolean, ByRef footer1 As String, ByRef footer2 As String, ByRef footer3 As String, ByVal template As String)
+        Dim d As frmCalcSheetData = CalcSheetData(True)
+        cancelled = d.PrintCancelled
+        If cancelled Then Exit Sub
+        footer1 = d.FootNote1
+        footer2 = d.FootNote2
+        footer3 = d.FootNote3
+        With word.Selection
+            .Font.Bold = True
+            .TypeText(Nz(d.Company, registeredUser))
+            .TypeParagraph()
+            .Font.Bold = False
+            .TypeText("Project: " & d.Project & vbTab & "Job No: " & d.JobNumber)
+            .TypeParagraph()
+            .TypeText("Subject: " & d.Subject & vbTab & "Calc by: " & d.Calcby)
+            .TypeParagraph()
+            .TypeText("Title: " & d.title & vbTab & "Date: " & Today.ToString("dd MMM yyyy"))
+            .TypeParagraph()
+            .TypeText("Licensed to: " & registeredUser)
+            .TypeParagraph()
+            .TypeParagraph()
+        End With
+    End Sub
+
 End Module

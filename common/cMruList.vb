@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 
 ''' <summary>
 ''' The recent-files list of a program: at most MaxEntries files, newest first, kept with
-''' SaveSetting under appKey/section and shown as items under the given File menu item.
+''' SaveSetting under appKey/section and shown as the last items of the given File menu.
 ''' Clicking an item raises OpenFile.
 ''' </summary>
 Public Class cMruList
@@ -44,20 +44,13 @@ Public Class cMruList
             mMenu.DropDownItems.Remove(item)
         Next
         mItems.Clear()
-        If mFiles.Count = 0 Then Exit Sub
-        Dim sep As New ToolStripSeparator
-        mItems.Add(sep)
         For i As Integer = 0 To mFiles.Count - 1
             Dim item As New ToolStripMenuItem("&" & (i + 1) & " " & mFiles(i))
             item.Tag = mFiles(i)
             AddHandler item.Click, AddressOf Item_Click
             mItems.Add(item)
-        Next
-        ' Above the last item (usually Exit) when the menu has one, else at the end.
-        Dim at As Integer = Math.Max(0, mMenu.DropDownItems.Count - 1)
-        For Each item As ToolStripItem In mItems
-            mMenu.DropDownItems.Insert(at, item)
-            at += 1
+            ' At the end of the menu, under its "recent files" heading.
+            mMenu.DropDownItems.Add(item)
         Next
     End Sub
 

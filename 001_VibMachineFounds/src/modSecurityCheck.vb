@@ -3,7 +3,7 @@ Option Explicit On
 Imports SecureOnCloudClient
 Imports UserData_NET
 
-Module modSecurityCheck
+Public Module modSecurityCheck
     Private mCallingForm As Object
     Private mClient As SOCClient = Nothing
     Private mRegistrationMessage As String

@@ -1329,9 +1329,9 @@ namespace DNV_C205_VIV
             txt = "*File: C:\\Users\\user1\\SkyDrive\\VB.NET source\\DNV_VIV_2" + "\r\n";
             txt += "* This is a comment line. Blank lines are also permitted" + "\r" + "\n";
             txt += "* DNV Vortex shedding check" + "\r" + "\n";
-            txt += "* U to check  Strouhal   Air density    Kinematic V    steel density" + "\r" + "\n";
+            txt += "* U to check  Strouhal   Air density    Kinematic V    steel density   damping ratio" + "\r" + "\n";
             txt += "* (m/s)                             (kg/m3)            (m2/s)        (kg/m3)     " + "\r" + "\n";
-            txt += " 40                   0.2           1.25          1.45E-05      7850" + "\r" + "\n";
+            txt += " 40                   0.2           1.25          1.45E-05      7850          0.0015" + "\r" + "\n";
             txt += "*" + "\r" + "\n";
             txt += "* Members: (2 lines per member)" + "\r" + "\n";
             txt += "* Description " + "\r" + "\n";
