@@ -116,16 +116,16 @@ Friend Class frmApiPunchWSD_3_2000
 
 		mCallingForm = frmApiPunchWSD_2000
 		' Degrees from the opening screen become radians, e.g. 90 becomes 1.5708.
-		mTheta = mPi / 180 * Val(mCallingForm.txtInput_13)
-		mQfax = Val(mCallingForm.Lbl_q_3)
+		mTheta = mPi / 180 * Val(mCallingForm.txtInput_13.Text)
+		mQfax = Val(mCallingForm.Lbl_q_3.Text)
 		mQuax = Val(mCallingForm.lblmQuax.Text) ' get from opening screen using Public var
-		mAllow_SF = Val(mCallingForm.txtInput_15)
+		mAllow_SF = Val(mCallingForm.txtInput_15.Text)
 
 
 		' these have loaded opening form variables
-		mChordD = Val(mCallingForm.txtInput_0)
-		mChordFy = Val(mCallingForm.txtInput_2)
-		mChordFut = Val(mCallingForm.txtInput_3)
+		mChordD = Val(mCallingForm.txtInput_0.Text)
+		mChordFy = Val(mCallingForm.txtInput_2.Text)
+		mChordFut = Val(mCallingForm.txtInput_3.Text)
 
 		' Example: Fy = 355 and Fu = 490 give 2/3 Fu = 326.67, so mChordFmin = 326.67. Equal
 		' values land in the Else branch with the same result.
