@@ -9,8 +9,8 @@ Friend Class frmC1C2
 		Dim Y As Single = eventArgs.Y
 		
 		' Any mouse button opens the link. The label's text is the target opened, so it must stay
-		' a full URL; 1 shows the window normally.
-		ShellExecute(0, vbNullString, lblURL.Text, vbNullString, vbNullString, 1)
+		' a full URL.
+		Process.Start(lblURL.Text)
 
 	End Sub
 

@@ -143,6 +143,7 @@ Public Class frmBulbFlat
         mS.PlateThickness = mPlateT
         mS.BulbFlatCentres = mBFcc
         mS.PlateBeMethod = mBe_t_method
+        mS.PlateBe_t_custom = mBe_t_custom
         mS.CalculateAll()
 
         CodeCheck()
@@ -199,7 +200,7 @@ Public Class frmBulbFlat
         ' The shear depth is the depth less the bulb width and the rat hole loss. mRatHole is used
         ' nowhere else, so the section properties ignore it. If the depth falls to zero or below,
         ' the shear stress and shear ratio become infinite or negative.
-        webarew = mS.PlateThickness * (mS.Depth - mS.BulbWidth - mRatHole)
+        webarew = mS.Thickness * (mS.Depth - mS.BulbWidth - mRatHole)
         ' The smallest modulus gives the largest bending stress magnitude. mIRmax is therefore the
         ' governing bending ratio.
         mWel_MIN = Math.Min(Math.Min(mS.ElasticModulus_Bottom, mS.ElasticModulus_usPlate), mS.ElasticModulus_Top)

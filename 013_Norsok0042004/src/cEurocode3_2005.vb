@@ -603,6 +603,337 @@ Public Class cEurocode3_2005
         End Get
     End Property
     '
+    ' ---- EN 1993-1-1 members used by the 2013 run (NORSOK N-004 Rev3 edition) ----
+    Private mLcolTorsion As Double
+    Private mVyEd As Double
+    Private mUse6312_4 As Boolean = False
+    Private mUse6322_4 As Boolean = False
+    Private mLTB_6322_4 As Boolean
+    Private mColBucklingRequired As Boolean = True
+    Private mLTBRequired As Boolean = True
+    Private mVcyRd As Double
+    Private mIR6_9 As Double
+    Private mIR6_12_Y As Double
+    Private mIR6_12_Z As Double
+    Private mIR6_17_Y As Double
+    Private mIR6_17_Z As Double
+    Private mIR6_46_Y As Double
+    Private mIR6_46_Z As Double
+    Private mLoadCombination As Integer
+    Private mLoadCombinationDescription As String = ""
+    ''' <summary>
+    ''' Buckling length for torsional and torsional-flexural buckling (6.3.1.4), in mm. 0 leaves
+    ''' the check out.
+    ''' </summary>
+    Public WriteOnly Property LcolTorsion As Double
+        Set(value As Double)
+            mLcolTorsion = value
+        End Set
+    End Property
+    ''' <summary>
+    ''' Shear parallel to the flanges (y direction), in N.
+    ''' </summary>
+    Public WriteOnly Property VyEd As Double
+        Set(value As Double)
+            mVyEd = value
+        End Set
+    End Property
+    ''' <summary>
+    ''' True applies 6.3.1.2(4): buckling is ignored where λ̄ ≤ 0.2 or N.Ed/Ncr ≤ 0.04.
+    ''' </summary>
+    Public WriteOnly Property Use_6_3_1_2__4_COL As Boolean
+        Set(value As Boolean)
+            mUse6312_4 = value
+        End Set
+    End Property
+    ''' <summary>
+    ''' True applies 6.3.2.2(4): LTB is ignored where λ̄LT ≤ λ̄LT,0 or M.Ed/Mcr ≤ λ̄LT,0².
+    ''' </summary>
+    Public WriteOnly Property Use_6_3_2_2__4_LTB As Boolean
+        Set(value As Boolean)
+            mUse6322_4 = value
+        End Set
+    End Property
+    Public ReadOnly Property c6_3_1_2_ColumnBucklingCheckIsRequired As Boolean
+        Get
+            Return mColBucklingRequired
+        End Get
+    End Property
+    Public ReadOnly Property c6_3_2_2_LTBcheckIsRequired As Boolean
+        Get
+            Return mLTBRequired
+        End Get
+    End Property
+    Public ReadOnly Property VczRd As Double
+        Get
+            Return mVcRd * mNTokN
+        End Get
+    End Property
+    Public ReadOnly Property VcyRd As Double
+        Get
+            Return mVcyRd * mNTokN
+        End Get
+    End Property
+    Public ReadOnly Property ir6_9 As Double
+        Get
+            Return mIR6_9
+        End Get
+    End Property
+    Public ReadOnly Property ir6_12_Y As Double
+        Get
+            Return mIR6_12_Y
+        End Get
+    End Property
+    Public ReadOnly Property ir6_12_Z As Double
+        Get
+            Return mIR6_12_Z
+        End Get
+    End Property
+    Public ReadOnly Property ir6_17_Y As Double
+        Get
+            Return mIR6_17_Y
+        End Get
+    End Property
+    Public ReadOnly Property ir6_17_Z As Double
+        Get
+            Return mIR6_17_Z
+        End Get
+    End Property
+    Public ReadOnly Property ir6_46_Y As Double
+        Get
+            Return mIR6_46_Y
+        End Get
+    End Property
+    Public ReadOnly Property ir6_46_Z As Double
+        Get
+            Return mIR6_46_Z
+        End Get
+    End Property
+    ''' <summary>
+    ''' The load case found by CodeCheck, which selects the checks the run shows:
+    ''' 0 shear only, 3 tension, 20 tension + bending, 1 tension + bending with LTB,
+    ''' 12 My, 10 My with LTB, 11 Mz, 21 My + Mz, 8 My + Mz with LTB,
+    ''' 6 compression (buckling), 7 compression (buckling ignored, 6.3.1.2(4)),
+    ''' 4 compression + bending with LTB, 5 compression + bending (6.61/6.62),
+    ''' 9 compression + uniaxial bending and 2 compression + biaxial bending, cross-section (6.41)
+    ''' where 6.3.1.2(4) and 6.3.2.2(4) let the member checks be ignored.
+    ''' </summary>
+    Public ReadOnly Property LoadCombination As Integer
+        Get
+            Return mLoadCombination
+        End Get
+    End Property
+    Public ReadOnly Property LoadCombinationDescription As String
+        Get
+            Return mLoadCombinationDescription
+        End Get
+    End Property
+    '
+    Private Sub C_6_2_6_ShearY()
+        ' 6.2.6 for the shear parallel to the flanges, Vy.Ed. Av by 6.2.6 (3).
+        Dim Avy As Double
+        Select Case mS.Shape
+            Case "I", "["
+                ' (d) load parallel to flanges: A − Σ(hw·tw)
+                Avy = mS.Area - (mS.Depth - 2.0# * mS.Tflange) * mS.tweb
+            Case "[]"
+                If mIsRolled Then
+                    ' (f) rolled hollow section, load parallel to width: A·b/(b + h)
+                    Avy = (mS.Area * mS.Bflange) / (mS.Bflange + mS.Depth)
+                Else
+                    Avy = mS.Area - 2.0# * (mS.Depth - 2.0# * mS.Tflange) * mS.tweb
+                End If
+            Case Else
+                Avy = 2.0# * mS.Area / mPi
+        End Select
+        mVcyRd = Avy * (mFy / Math.Sqrt(3.0#)) / mGammaM0
+        mIR6_17_Y = Math.Abs(mVyEd) / mVcyRd
+        mIR6_17_Z = Math.Abs(mVed) / mVcRd
+        If (mIR6_17_Y > 99.99) Then mIR6_17_Y = 99.99
+        If (mIR6_17_Z > 99.99) Then mIR6_17_Z = 99.99
+        AddCalcDetails("6.2.6 - Shear, y direction (parallel to flanges)")
+        AddCalcDetails(" Vy.Ed = " & Format(mVyEd * mNTokN, "0.00") & "   shear area Av.y = " & Format(Avy, "0.0"))
+        AddCalcDetails(" Vc.y.Rd = Vpl.y.Rd (kN) = " & Format(mVcyRd * mNTokN, "0.0"))
+        AddCalcDetails(" Vy.Ed/Vc.y.Rd = " & Format(mIR6_17_Y, "0.00") & "    Vz.Ed/Vc.z.Rd = " & Format(mIR6_17_Z, "0.00"))
+        AddCalcDetails("")
+    End Sub
+    '
+    Private Sub C_6_3_1_4_TorsionalBuckling(ByRef NcrT As Double)
+        ' 6.3.1.4 torsional (I) and torsional-flexural (channel) buckling, for open sections only.
+        ' Ncr,T = (G·It + π²·E·Iw/LT²)/i0², i0² = iy² + iz² + y0². For a channel the shear centre
+        ' lies on the axis of symmetry (y-y), y0 from it to the centroid, and the mode couples
+        ' with flexure about y-y: Ncr,TF = [Ncr,y + Ncr,T − √((Ncr,y + Ncr,T)² − 4β·Ncr,y·Ncr,T)]/(2β),
+        ' β = 1 − (y0/i0)². χ by the z-z curve (6.3.1.4 (2)); Nb.z.Rd takes the lower value.
+        Dim y0 As Double = 0.0#
+        Dim i0sq As Double
+        Dim NcrY As Double
+        Dim beta As Double
+        Dim lambdaT As Double
+        Dim chiT As Double
+        Dim NbTRd As Double
+        NcrT = 0.0#
+        If (mLcolTorsion <= 0.0# Or (mS.Shape <> "I" And mS.Shape <> "[")) Then Exit Sub
+        AddCalcDetails("6.3.1.4 Torsional and torsional-flexural buckling")
+        If (mS.Shape = "[") Then
+            Dim bp As Double = mS.Bflange - mS.tweb / 2.0#
+            Dim hp As Double = mS.Depth - mS.Tflange
+            ' centroid and shear centre from the web centre line, on either side of it
+            y0 = bp ^ 2.0# * mS.Tflange / (2.0# * bp * mS.Tflange + hp * mS.tweb) _
+                 + 3.0# * bp ^ 2.0# * mS.Tflange / (6.0# * bp * mS.Tflange + hp * mS.tweb)
+        End If
+        i0sq = mS.rxx ^ 2.0# + mS.ryy ^ 2.0# + y0 ^ 2.0#
+        NcrT = (mGshear * mS.Jtorsion + Math.PI ^ 2.0# * mE_Young * mS.Iwarping / mLcolTorsion ^ 2.0#) / i0sq
+        AddCalcDetails(" Lcr.T = " & Format(mLcolTorsion, "0.00") & "   i0 = " & Format(Math.Sqrt(i0sq), "0.00") & "   y0 = " & Format(y0, "0.00"))
+        AddCalcDetails(" Ncr.T (kN) = " & Format(NcrT * mNTokN, "0.00"))
+        If (mS.Shape = "[" And mLcolY > 0.0#) Then
+            NcrY = Math.PI ^ 2.0# * mE_Young * mS.Imajor / mLcolY ^ 2.0#
+            beta = 1.0# - y0 ^ 2.0# / i0sq
+            NcrT = ((NcrY + NcrT) - Math.Sqrt((NcrY + NcrT) ^ 2.0# - 4.0# * beta * NcrY * NcrT)) / (2.0# * beta)
+            AddCalcDetails(" Ncr.y (kN) = " & Format(NcrY * mNTokN, "0.00") & "   " & mchrBeta & " = " & Format(beta, "0.000"))
+            AddCalcDetails(" Ncr.TF (kN) = " & Format(NcrT * mNTokN, "0.00"))
+        End If
+        lambdaT = Math.Sqrt(mS.EffArea * mFy / NcrT)
+        chiT = chiAxial(lambdaT, "Z")
+        NbTRd = (chiT * mS.EffArea * mFy) / mGammaM1
+        AddCalcDetails(" " & mchrLambda & " bar(T) = " & Format(lambdaT, "0.00") & "    X (T) = " & Format(chiT, "0.00"))
+        AddCalcDetails(" Nb.T.Rd = " & Format(NbTRd * mNTokN, "0.00"))
+        If (NbTRd < mNbzRd) Then
+            mNbzRd = NbTRd
+            mChiZ = chiT
+            AddCalcDetails(" torsional mode governs, Nbz.Rd = " & Format(mNbzRd * mNTokN, "0.00"))
+        End If
+        AddCalcDetails("")
+    End Sub
+    '
+    Private Sub C_6_3_1_2_4_Exemption(ByVal NcrT As Double)
+        ' 6.3.1.2 (4): where λ̄ ≤ 0.2 or N.Ed/Ncr ≤ 0.04 buckling may be ignored, and only the
+        ' cross-section checks apply (χ = 1). Ncr = Aeff·fy/λ̄² for each axis.
+        Dim exY As Boolean
+        Dim exZ As Boolean
+        Dim exT As Boolean = True
+        exY = (mLambdaBarY <= 0.2) OrElse (mNed * mLambdaBarY ^ 2.0# / (mS.EffArea * mFy) <= 0.04)
+        exZ = (mLambdaBarZ <= 0.2) OrElse (mNed * mLambdaBarZ ^ 2.0# / (mS.EffArea * mFy) <= 0.04)
+        If (NcrT > 0.0#) Then
+            exT = (mS.EffArea * mFy / NcrT <= 0.04) OrElse (mNed / NcrT <= 0.04)
+        End If
+        mColBucklingRequired = Not (mUse6312_4 And exY And exZ And exT)
+        If (mUse6312_4) Then
+            AddCalcDetails("6.3.1.2 (4)  " & mchrLambda & "bar <= 0.2 or N.Ed/Ncr <= 0.04, buckling may be ignored")
+            If (exY) Then
+                mChiY = 1.0#
+                mNbyRd = mS.EffArea * mFy / mGammaM1
+                AddCalcDetails(" y-y: buckling ignored, Nby.Rd = " & Format(mNbyRd * mNTokN, "0.00"))
+            End If
+            If (exZ And exT) Then
+                mChiZ = 1.0#
+                mNbzRd = mS.EffArea * mFy / mGammaM1
+                AddCalcDetails(" z-z: buckling ignored, Nbz.Rd = " & Format(mNbzRd * mNTokN, "0.00"))
+            End If
+            AddCalcDetails("")
+        End If
+    End Sub
+    '
+    Private Sub C_6_3_2_2_4_Exemption()
+        ' 6.3.2.2 (4): LTB may be ignored where λ̄LT ≤ λ̄LT,0 or M.Ed/Mcr ≤ λ̄LT,0²; then χLT = 1.
+        Dim Wy As Double
+        If (mS.Shape <> "I" And mS.Shape <> "[") Or (mLb = 0.0#) Then
+            mLTBRequired = False
+        ElseIf (mUse6322_4 And mLTB_6322_4) Then
+            mLTBRequired = False
+            Select Case mSectionClassification
+                Case Is <= 2
+                    Wy = mS.Wply
+                Case 3
+                    Wy = mS.Wely
+                Case Else
+                    Wy = mS.Weffy
+            End Select
+            mChiLT = 1.0#
+            mMbRd = Wy * mFy / mGammaM1
+            mIR6_54 = mMyed / mMbRd
+            If (mIR6_54 > 99.0#) Then mIR6_54 = 99.0#
+            AddCalcDetails("6.3.2.2 (4) applied, LTB ignored: X_LT = 1,  Mb.Rd = " & Format(mMbRd * mNmmTokNm, "0.00") & vbNewLine)
+        Else
+            mLTBRequired = True
+        End If
+    End Sub
+    '
+    Private Sub SetMemberRatios()
+        ' Single-action ratios (6.9), (6.12), (6.46), then the load case that picks the checks.
+        Dim hasMy As Boolean = (mMyed <> 0.0#)
+        Dim hasMz As Boolean = (mMzed <> 0.0#)
+        mIR6_9 = Math.Abs(mNed) / mNcRd
+        mIR6_12_Y = Math.Abs(mMyed) / mMcyRd
+        mIR6_12_Z = Math.Abs(mMzed) / mMczRd
+        If (mNed > 0.0#) Then
+            mIR6_46_Y = mNed / mNbyRd
+            mIR6_46_Z = mNed / mNbzRd
+        Else
+            mIR6_46_Y = 0.0#
+            mIR6_46_Z = 0.0#
+        End If
+        If (mIR6_9 > 99.99) Then mIR6_9 = 99.99
+        If (mIR6_12_Y > 99.99) Then mIR6_12_Y = 99.99
+        If (mIR6_12_Z > 99.99) Then mIR6_12_Z = 99.99
+        If (mIR6_46_Y > 99.99) Then mIR6_46_Y = 99.99
+        If (mIR6_46_Z > 99.99) Then mIR6_46_Z = 99.99
+        '
+        Dim ltb As Boolean = hasMy And mLTBRequired
+        If (mNed < 0.0#) Then
+            If Not (hasMy Or hasMz) Then
+                SetLoadCombination(3, "Tension (6.2.3)")
+            ElseIf ltb Then
+                SetLoadCombination(1, "Tension + bending, LTB")
+            Else
+                SetLoadCombination(20, "Tension + bending")
+            End If
+        ElseIf (mNed = 0.0#) Then
+            If (hasMy And hasMz) Then
+                If ltb Then
+                    SetLoadCombination(8, "Biaxial bending, LTB")
+                Else
+                    SetLoadCombination(21, "Biaxial bending")
+                End If
+            ElseIf hasMy Then
+                If ltb Then
+                    SetLoadCombination(10, "Bending y-y, LTB (6.3.2)")
+                Else
+                    SetLoadCombination(12, "Bending y-y (6.2.5)")
+                End If
+            ElseIf hasMz Then
+                SetLoadCombination(11, "Bending z-z (6.2.5)")
+            Else
+                SetLoadCombination(0, "Shear only")
+            End If
+        Else
+            If Not (hasMy Or hasMz) Then
+                If mColBucklingRequired Then
+                    SetLoadCombination(6, "Compression (6.3.1)")
+                Else
+                    SetLoadCombination(7, "Compression, buckling ignored (6.3.1.2(4))")
+                End If
+            ElseIf (Not mColBucklingRequired) And (Not ltb) And (mSectionClassification <= 2) Then
+                If (hasMy And hasMz) Then
+                    SetLoadCombination(2, "Compression + biaxial bending (6.2.9.1)")
+                Else
+                    SetLoadCombination(9, "Compression + bending (6.2.9.1)")
+                End If
+            ElseIf ltb Then
+                SetLoadCombination(4, "Compression + bending, LTB (6.3.3)")
+            Else
+                SetLoadCombination(5, "Compression + bending (6.3.3)")
+            End If
+        End If
+        AddCalcDetails("Loading: " & mLoadCombinationDescription)
+        AddCalcDetails(" (6.9) N.Ed/Nc.Rd = " & Format(mIR6_9, "0.00") & "   (6.46) N.Ed/Nby.Rd = " & Format(mIR6_46_Y, "0.00") & "   N.Ed/Nbz.Rd = " & Format(mIR6_46_Z, "0.00"))
+        AddCalcDetails(" (6.12) My.Ed/Mc.y.Rd = " & Format(mIR6_12_Y, "0.00") & "   Mz.Ed/Mc.z.Rd = " & Format(mIR6_12_Z, "0.00") & vbNewLine)
+    End Sub
+    '
+    Private Sub SetLoadCombination(ByVal code As Integer, ByVal desc As String)
+        mLoadCombination = code
+        mLoadCombinationDescription = desc
+    End Sub
+    '
     '******************************************************************************
     Public Sub CodeCheck()
         '
@@ -677,12 +1008,19 @@ Public Class cEurocode3_2005
                 ' mVplRd. 6.2 runs before LTB because the zero-length LTB branch uses mMplyRd.
                 C_5_5_Classification()
         End Select
+        mS.SectionClass = mSectionClassification
+        ' Weff,y for EN 1993-1-5 (4.14), read as EffSxx by the web/transverse-force form
+        mS.EffSxx = mS.Weffy
         '
         C_6_2_6_Shear()
+        C_6_2_6_ShearY()
         '
         C_6_2_ResistanceOfCrossSections()
         '
         C_6_3_1_CompressionBuckling()
+        Dim NcrT As Double
+        C_6_3_1_4_TorsionalBuckling(NcrT)
+        C_6_3_1_2_4_Exemption(NcrT)
         If (mS.Shape = "I" Or mS.Shape = "[") Then
             C_6_3_2_LTB()
         Else
@@ -692,6 +1030,8 @@ Public Class cEurocode3_2005
             mLTBcheckNotRequired = True
             mMbRd = (mS.Weffy * mFy) / mGammaM0
         End If
+        C_6_3_2_2_4_Exemption()
+        SetMemberRatios()
         '
         'A004-4
         If (mNed < 0.0#) Then
@@ -1062,7 +1402,9 @@ exitSub:
             End If
             AddCalcDetails(" " & mchrLambda & "LT_0 =" & Format(LambdaLT_0, "0.00") & "     " & mchrBeta & " = " & Beta)
             '6.3.2.2 (4) 
+            mLTB_6322_4 = False
             If (LambdaBar_LT <= LambdaLT_0 Or mMyed / Mcr <= LambdaLT_0 ^ 2.0#) Then
+                mLTB_6322_4 = True
                 mLTBcheckNotRequired = True
                 mMbRd = mMplyRd
                 AddCalcDetails("6.3.2.2 (4)")

@@ -217,8 +217,11 @@ Friend Class cNorsokCHS
     End Property
 
 
-    Public WriteOnly Property HydrostaticCapForce As Double
+    Public Property HydrostaticCapForce As Double
         'Hydrostatic cap force (deducts from Nsd)
+        Get
+            Return mHydroCapForce
+        End Get
         Set(ByVal value As Double)
             mHydroCapForce = value
         End Set

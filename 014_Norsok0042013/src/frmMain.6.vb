@@ -289,8 +289,7 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub txtLcrT_TextChanged(sender As Object, e As System.EventArgs) Handles txtLcrT.TextChanged
-        ' This box reports through index 6, the same index txtInput_6 uses.
-        InputData(6)
+        InputData(18)
     End Sub
 
     Private Sub txtShearVy_GotFocus() Handles txtShearVy.GotFocus

@@ -468,9 +468,9 @@ Partial Friend Class frmNorsokPunch
         PrintLine(inhand, mJointType)
 
         PrintLine(inhand, mChordD)
-        PrintLine(inhand, mChordT)
+        PrintLine(inhand, mChordTnom)
         PrintLine(inhand, mChordFy)
-        PrintLine(inhand, mChordFut)
+        PrintLine(inhand, mChordTcan)
         PrintLine(inhand, mChordAx)
         PrintLine(inhand, mChordMip)
         PrintLine(inhand, mChordMop)
@@ -590,7 +590,7 @@ Partial Friend Class frmNorsokPunch
     Private Sub optJoint_3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optJoint_3.CheckedChanged
     End Sub
 
-    Private Sub mnuFileOpen_Click()
+    Private Sub mnuFileOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileOpen.Click
         With dlgOpen
             .Title = "Open existing load data file"
             .Filter = "All files (*.*)|*.*"
@@ -601,7 +601,7 @@ Partial Friend Class frmNorsokPunch
         End With
 
     End Sub
-    Private Sub mnuFileSave_Click()
+    Private Sub mnuFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileSave.Click
         With Me.dlgSave
             .Title = "Save load data"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then SaveDataFile(.FileName)
@@ -675,6 +675,191 @@ Partial Friend Class frmNorsokPunch
 
     Private Sub txtInput_0_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_0.TextChanged
         InputData(0)
+    End Sub
+
+    Private Sub txtInput_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_1.TextChanged
+        InputData(1)
+    End Sub
+
+    Private Sub txtInput_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_2.TextChanged
+        InputData(2)
+    End Sub
+
+    Private Sub txtInput_3_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_3.TextChanged
+        InputData(3)
+    End Sub
+
+    Private Sub txtInput_4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_4.TextChanged
+        InputData(4)
+    End Sub
+
+    Private Sub txtInput_5_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_5.TextChanged
+        InputData(5)
+    End Sub
+
+    Private Sub txtInput_6_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_6.TextChanged
+        InputData(6)
+    End Sub
+
+    Private Sub txtInput_7_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_7.TextChanged
+        InputData(7)
+    End Sub
+
+    Private Sub txtInput_8_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_8.TextChanged
+        InputData(8)
+    End Sub
+
+    Private Sub txtInput_9_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_9.TextChanged
+        InputData(9)
+    End Sub
+
+    Private Sub txtInput_10_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_10.TextChanged
+        InputData(10)
+    End Sub
+
+    Private Sub txtInput_11_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_11.TextChanged
+        InputData(11)
+    End Sub
+
+    Private Sub txtInput_12_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_12.TextChanged
+        InputData(12)
+    End Sub
+
+    Private Sub txtInput_13_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_13.TextChanged
+        InputData(13)
+    End Sub
+
+    Private Sub txtInput_14_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_14.TextChanged
+        InputData(14)
+    End Sub
+
+    Private Sub txtInput_15_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInput_15.TextChanged
+        InputData(15)
+    End Sub
+
+    Private Sub txtInput_0_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_0.Enter
+        Got_focus_txt(txtInput_0)
+    End Sub
+    Private Sub txtInput_0_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_0.Leave
+        Lost_focus_txt(txtInput_0)
+    End Sub
+
+    Private Sub txtInput_1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_1.Enter
+        Got_focus_txt(txtInput_1)
+    End Sub
+    Private Sub txtInput_1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_1.Leave
+        Lost_focus_txt(txtInput_1)
+    End Sub
+
+    Private Sub txtInput_2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_2.Enter
+        Got_focus_txt(txtInput_2)
+    End Sub
+    Private Sub txtInput_2_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_2.Leave
+        Lost_focus_txt(txtInput_2)
+    End Sub
+
+    Private Sub txtInput_3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_3.Enter
+        Got_focus_txt(txtInput_3)
+    End Sub
+    Private Sub txtInput_3_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_3.Leave
+        Lost_focus_txt(txtInput_3)
+    End Sub
+
+    Private Sub txtInput_4_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_4.Enter
+        Got_focus_txt(txtInput_4)
+    End Sub
+    Private Sub txtInput_4_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_4.Leave
+        Lost_focus_txt(txtInput_4)
+    End Sub
+
+    Private Sub txtInput_5_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_5.Enter
+        Got_focus_txt(txtInput_5)
+    End Sub
+    Private Sub txtInput_5_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_5.Leave
+        Lost_focus_txt(txtInput_5)
+    End Sub
+
+    Private Sub txtInput_6_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_6.Enter
+        Got_focus_txt(txtInput_6)
+    End Sub
+    Private Sub txtInput_6_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_6.Leave
+        Lost_focus_txt(txtInput_6)
+    End Sub
+
+    Private Sub txtInput_7_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_7.Enter
+        Got_focus_txt(txtInput_7)
+    End Sub
+    Private Sub txtInput_7_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_7.Leave
+        Lost_focus_txt(txtInput_7)
+    End Sub
+
+    Private Sub txtInput_8_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_8.Enter
+        Got_focus_txt(txtInput_8)
+    End Sub
+    Private Sub txtInput_8_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_8.Leave
+        Lost_focus_txt(txtInput_8)
+    End Sub
+
+    Private Sub txtInput_9_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_9.Enter
+        Got_focus_txt(txtInput_9)
+    End Sub
+    Private Sub txtInput_9_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_9.Leave
+        Lost_focus_txt(txtInput_9)
+    End Sub
+
+    Private Sub txtInput_10_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_10.Enter
+        Got_focus_txt(txtInput_10)
+    End Sub
+    Private Sub txtInput_10_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_10.Leave
+        Lost_focus_txt(txtInput_10)
+    End Sub
+
+    Private Sub txtInput_11_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_11.Enter
+        Got_focus_txt(txtInput_11)
+    End Sub
+    Private Sub txtInput_11_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_11.Leave
+        Lost_focus_txt(txtInput_11)
+    End Sub
+
+    Private Sub txtInput_12_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_12.Enter
+        Got_focus_txt(txtInput_12)
+    End Sub
+    Private Sub txtInput_12_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_12.Leave
+        Lost_focus_txt(txtInput_12)
+    End Sub
+
+    Private Sub txtInput_13_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_13.Enter
+        Got_focus_txt(txtInput_13)
+    End Sub
+    Private Sub txtInput_13_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_13.Leave
+        Lost_focus_txt(txtInput_13)
+    End Sub
+
+    Private Sub txtInput_14_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_14.Enter
+        Got_focus_txt(txtInput_14)
+    End Sub
+    Private Sub txtInput_14_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_14.Leave
+        Lost_focus_txt(txtInput_14)
+    End Sub
+
+    Private Sub txtInput_15_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_15.Enter
+        Got_focus_txt(txtInput_15)
+    End Sub
+    Private Sub txtInput_15_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_15.Leave
+        Lost_focus_txt(txtInput_15)
+    End Sub
+
+
+    Private Sub cmdHelp_Mip_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp_Mip.Click
+        Dim msg As String
+        ' The chord in-plane moment is the one load kept with its sign (see InputData).
+        msg = "Chord in-plane moment Mip keeps its sign (6.4.3.4, chord action factor Qf)." & vbNewLine & vbNewLine
+        msg = msg & "+ve : the moment puts the chord in compression at the joint footprint" & vbNewLine
+        msg = msg & "        (the chord face where the braces meet it)." & vbNewLine
+        msg = msg & "-ve : the moment puts the chord in tension at the joint footprint." & vbNewLine & vbNewLine
+        msg = msg & "The chord and brace out-of-plane moments and the brace in-plane moment" & vbNewLine
+        msg = msg & "are taken as magnitudes. Axial loads: compression is positive."
+        MsgBox(msg, MsgBoxStyle.Information, "Help")
     End Sub
 
 End Class

@@ -1,0 +1,179 @@
+Imports System.Reflection
+Imports Norsok004_2013
+
+''' <summary>
+''' The EN 1993-1-1 path of frmMain (non-CHS sections), behind the licence check: the main form's
+''' inputs are set as its Load and text boxes would set them, then the section is assigned, which
+''' runs cEurocode3_2005_Run and the cEurocode3_2005 engine and fills the form.
+''' </summary>
+Public Class EC3Tests
+
+    Private Shared Sub SetField(ByVal target As Object, ByVal name As String, ByVal value As Object)
+        target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(target, value)
+    End Sub
+
+    ''' <summary>IPE 360 (catalogue values, mm).</summary>
+    Private Shared Function IPE360() As cSectionProperties
+        Dim s As New cSectionProperties
+        s.ID = "IPE360" : s.UserDescription = "IPE 360"
+        s.Depth = 360 : s.Bflange = 170 : s.Tflange = 12.7 : s.tweb = 8 : s.radius = 18
+        s.Area = 7273 : s.Ixx = 162700000.0 : s.Iyy = 10430000.0
+        s.Wely = 903600 : s.Wply = 1019000 : s.Welz = 122800 : s.Wplz = 191100
+        s.WelzLeft = 122800 : s.WelzRight = 122800
+        s.rxx = 149.5 : s.ryy = 37.9 : s.Jtorsion = 373200 : s.Iwarping = 313600000000.0
+        Return s
+    End Function
+
+    ''' <summary>frmMain with the Load defaults (γM 1.0, S355 typed, rolled) and the given loads (kN, kNm, mm).</summary>
+    Private Shared Function MainForm(ByVal s As cSectionProperties, ByVal L As Double, ByVal N As Double, ByVal My As Double, ByVal Mz As Double, ByVal V As Double) As frmMain
+        Dim f As frmMain = Norsok004_2013.My.MyProject.Forms.frmMain
+        Dim values As Object(,) = {{"mkLTB", 1.0}, {"mC1LTB", 1.0}, {"mC2LTB", 0.0}, {"mkcLTB", 1.0}, {"mCmLT", 1.0}, {"mCmy", 1.0}, {"mCmz", 1.0},
+                                   {"mGammaM0", 1.0}, {"mGammaM1", 1.0}, {"mNeta", 1.2},
+                                   {"mAlphaLT_a", 0.21}, {"mAlphaLT_b", 0.34}, {"mAlphaLT_c", 0.49}, {"mAlphaLT_d", 0.76},
+                                   {"mLb", L}, {"mLcolMajor", L}, {"mLcolMinor", L}, {"mLcolTorFlex", 0.0},
+                                   {"mNsd", N}, {"mMysd", My}, {"mMzsd", Mz}, {"mVsd", V}, {"mVyEd", 0.0}, {"mFy", 355.0}}
+        For i As Integer = 0 To values.GetUpperBound(0)
+            SetField(f, CStr(values(i, 0)), CDbl(values(i, 1)))
+        Next
+        SetField(f, "mIsUserFy", True)
+        SetField(f, "mIs_Use_6312_4", False)
+        SetField(f, "mIs_Use_6322_4", False)
+        SetField(f, "mRolled", True)
+        SetField(f, "mWelded", False)
+        SetField(f, "mGrade", "S355")
+        SetField(f, "mSteelThicknesscode", "EN")
+        f.SectionObject = s
+        Return f
+    End Function
+
+    Private Shared Function Num(ByVal lbl As Label) As Double
+        Return Val(Mid(lbl.Text, InStr(lbl.Text, "=") + 1))
+    End Function
+
+    ''' <summary>χ from (6.49).</summary>
+    Private Shared Function Chi(ByVal lam As Double, ByVal alpha As Double, Optional ByVal lam0 As Double = 0.2, Optional ByVal beta As Double = 1.0) As Double
+        Dim phi As Double = 0.5 * (1 + alpha * (lam - lam0) + beta * lam ^ 2)
+        Return Math.Min(1.0, 1 / (phi + Math.Sqrt(phi ^ 2 - beta * lam ^ 2)))
+    End Function
+
+    <Fact>
+    Public Sub IBeamBendingAndCompressionMatchesHandValues()
+        ' IPE 360, S355, L = 5 m, N.Ed = 200 kN, My.Ed = 80 kNm, C1 = 1, Cm = 1, γM = 1.0
+        Dim f As frmMain = MainForm(IPE360(), 5000, 200, 80, 0, 0)
+        Dim fy As Double = 355, A As Double = 7273, E As Double = 210000, G As Double = 80769, L As Double = 5000
+        Dim lam1 As Double = 93.9 * Math.Sqrt(235 / fy)
+        Dim lamY As Double = L / 149.5 / lam1, lamZ As Double = L / 37.9 / lam1
+        Dim chiY As Double = Chi(lamY, 0.21), chiZ As Double = Chi(lamZ, 0.34)   ' Table 6.2: rolled I, h/b > 1.2, tf ≤ 40: a / b
+        Dim Mcr As Double = Math.PI ^ 2 * E * 10430000.0 / L ^ 2 * Math.Sqrt(313600000000.0 / 10430000.0 + L ^ 2 * G * 373200 / (Math.PI ^ 2 * E * 10430000.0))
+        Dim lamLT As Double = Math.Sqrt(1019000 * fy / Mcr)
+        Dim chiLT As Double = Math.Min(Chi(lamLT, 0.49, 0.4, 0.75), 1 / lamLT ^ 2)   ' 6.3.2.3, h/b > 2: curve c
+        Dim NbY As Double = chiY * A * fy / 1000, NbZ As Double = chiZ * A * fy / 1000
+        Dim MbRd As Double = chiLT * 1019000 * fy / 1000000.0
+        Dim kyy As Double = Math.Min(1 + (lamY - 0.2) * 200 / NbY, 1 + 0.8 * 200 / NbY)     ' Annex B, class 1
+        Dim kzy As Double = Math.Max(1 - 0.1 * lamZ / 0.75 * 200 / NbZ, 1 - 0.1 / 0.75 * 200 / NbZ)
+        Dim r661 As Double = 200 / NbY + kyy * 80 / MbRd
+        Dim r662 As Double = 200 / NbZ + kzy * 80 / MbRd
+
+        Assert.Equal(NbY, Num(f.lblSecRd_2), 0.01)
+        Assert.Equal(NbZ, Num(f.lblSecRd_3), 0.01)
+        Assert.Equal(MbRd, Num(f.lblSecRd_6), 0.01)
+        Assert.Equal(chiLT, CDbl(Member(Member(f, "mCrun"), "mCC").Chi_LT), 3)
+        Assert.Equal("6.3.3 Bending and axial (6.61)", f.lbl_res_16.Text)
+        Assert.Equal(r661, Val(f.lbl_res_20.Text), 2)
+        Assert.Equal(r662, Val(f.lbl_res_25.Text), 2)
+        Assert.Equal(If(r662 <= 1, System.Drawing.Color.Lime, System.Drawing.Color.Red), f.lblPass_Fail_4.BackColor)
+    End Sub
+    <Fact>
+    Public Sub TorsionalBucklingLengthGovernsCompression()
+        ' IPE 360 in compression, z-z held at 1 m, Lcr.T = 5 m: (6.3.1.4) Ncr,T = (G·It + π²E·Iw/LT²)/(iy² + iz²)
+        Dim f As frmMain = MainForm(IPE360(), 1000, 500, 0, 0, 0)
+        SetField(f, "mLcolTorFlex", 5000.0)
+        f.RunCodeCheck()
+        Dim NcrT As Double = (80769.0 * 373200 + Math.PI ^ 2 * 210000 * 313600000000.0 / 5000 ^ 2) / (149.5 ^ 2 + 37.9 ^ 2)
+        Dim NbT As Double = Chi(Math.Sqrt(7273 * 355 / NcrT), 0.34) * 7273 * 355 / 1000
+        Assert.Equal(NbT, Num(f.lblSecRd_3), 0.01)
+        Assert.Equal(500 / NbT, Val(Mid(f.lbl_res_25.Text, 4)), 2)
+    End Sub
+
+    <Fact>
+    Public Sub CalculationDetailsShowTheEC3Text()
+        Dim f As frmMain = MainForm(IPE360(), 5000, 200, 80, 0, 0)
+        Click(f, "cmdViewCalcData_Click")
+        Dim ed As frmMainTextEditor = Application.OpenForms.OfType(Of frmMainTextEditor)().Last()
+        Assert.StartsWith("BS EN 1993-1-1:2005", ed.rtbDoc.Text)
+        Assert.Contains("6.3.2 Uniform members in bending", ed.rtbDoc.Text)
+        Assert.Contains("Loading: Compression + bending, LTB (6.3.3)", ed.rtbDoc.Text)
+        ed.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NadGammaM1ChangesMbRdInProportion()
+        Dim f As frmMain = MainForm(IPE360(), 5000, 200, 80, 0, 0)
+        Dim mb1 As Double = Num(f.lblSecRd_6)
+        Dim stored As String = GetSetting("EC3_2005", "NAD", "GammaM1", "")
+        Try
+            Using nad As New frmNADSettings
+                CallPrivate(nad, "frmNADSettings_Load", nad, EventArgs.Empty)
+                Assert.Equal("1", nad.txtGammaM1.Text)
+                nad.txtGammaM1.Text = "1.1"
+                Click(nad, "cmdOK_Click")
+            End Using
+            Assert.Equal("1.1", GetSetting("EC3_2005", "NAD", "GammaM1", ""))
+            Assert.Equal(mb1 / 1.1, Num(f.lblSecRd_6), 0.01)
+        Finally
+            If stored = "" Then DeleteSetting("EC3_2005") Else SaveSetting("EC3_2005", "NAD", "GammaM1", stored)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ChannelLtbAndSlenderRhsWarning()
+        ' PFC 200x90x30 in major-axis bending over 3 m: LTB (6.54) decides
+        Dim c As New cSectionProperties
+        c.ID = "PFC200" : c.Depth = 200 : c.Bflange = 90 : c.Tflange = 14 : c.tweb = 7 : c.radius = 12
+        c.Area = 3780 : c.Ixx = 25230000.0 : c.Iyy = 3143000.0 : c.Wely = 252300 : c.Wply = 291900
+        c.Welz = 45700 : c.Wplz = 83800 : c.WelzLeft = 45700 : c.WelzRight = 45700
+        c.rxx = 81.7 : c.ryy = 28.9 : c.Jtorsion = 193500 : c.Iwarping = 29000000000.0
+        Dim f As frmMain = MainForm(c, 3000, 0, 30, 0, 0)
+        Assert.Equal("(6.54)", f.lbl_res_11.Text)
+        Assert.Equal(30 / Num(f.lblSecRd_6), Val(Mid(f.lbl_res_15.Text, 4)), 2)
+        Assert.Equal(If(30 / Num(f.lblSecRd_6) <= 1, System.Drawing.Color.Lime, System.Drawing.Color.Red), f.lblPass_Fail_2.BackColor)
+        ' SHS 100x100x5 strut, 8 m: Lz/iz > 180 is the code's slenderness warning
+        Dim r As New cSectionProperties
+        r.ID = "SHS100" : r.Depth = 100 : r.Bflange = 100 : r.Tflange = 5 : r.tweb = 5
+        r.Area = 1870 : r.Ixx = 2710000.0 : r.Iyy = 2710000.0 : r.Wely = 54200 : r.Wply = 64900
+        r.Welz = 54200 : r.Wplz = 64900 : r.WelzLeft = 54200 : r.WelzRight = 54200
+        r.rxx = 38.1 : r.ryy = 38.1 : r.Jtorsion = 4410000.0
+        f = MainForm(r, 8000, 50, 0, 0, 0)
+        Assert.Contains("Lz/iz = 210 > 180", f.lstWarnings.Items.Cast(Of String)())
+        Assert.Equal("6.3.1.1 Compression (6.46)", f.lbl_res_16.Text)
+    End Sub
+
+    <Fact>
+    Public Sub WebFormOpensFromMenuAndComputes()
+        ' IPE 360 web, V.Ed = 100 kN, unstiffened: λw < 0.83/η, so Vb.Rd = η·fy·hw·tw/√3 (EN 1993-1-5 5.2, 5.5)
+        Dim f As frmMain = MainForm(IPE360(), 5000, 0, 80, 0, 100)
+        f.mnuWebTransverse_Click(f, EventArgs.Empty)
+        Dim w As frmShear1993_1_5 = Norsok004_2013.My.MyProject.Forms.frmShear1993_1_5
+        Assert.True(w.Visible)
+        Click(w, "cmd_5b_Click")
+        Assert.Equal(100000 / (1.2 * 355 * (360 - 2 * 12.7) * 8 / Math.Sqrt(3)), Val(w.lblRes2.Text), 2)
+        ' 6a, then 7.2 (7.2): η2 + 0.8·η1 with η1 = M.Ed/(fy·Weff) (EN 1993-1-5 4.14)
+        w.SSTab1.SelectedIndex = 1
+        Click(w, "cmd_6a_Click")
+        Assert.InRange(Val(w.lblRes6.Text) - Val(w.lblRes2.Text) - 0.8 * 80000000.0 / (355 * 903600), -0.011, 0.011)
+        w.Close()
+    End Sub
+    <Fact>
+    Public Sub StockyMemberExemptionsLeaveCrossSectionCheck()
+        ' IPE 360, 1.5 m, N = 100 kN: N.Ed/Ncr,z ≤ 0.04 (6.3.1.2(4)) and M.Ed/Mcr ≤ 0.4² (6.3.2.2(4)) → (6.41) only
+        Dim f As frmMain = MainForm(IPE360(), 1500, 100, 20, 5, 0)
+        f.opt6312_4_on.Checked = True
+        f.opt6322_4_on.Checked = True
+        Assert.Equal(7273 * 355 / 1000.0, Num(f.lblSecRd_3), 0.01)
+        Assert.Equal(1019000 * 355 / 1000000.0, Num(f.lblSecRd_6), 0.01)
+        Assert.Equal("(6.41)", f.lbl_res_11.Text)
+        f.opt6312_4_on.Checked = False
+        f.opt6322_4_on.Checked = False
+        Assert.Equal("6.3.3 Bending and axial (6.61)", f.lbl_res_16.Text)
+    End Sub
+End Class
