@@ -737,116 +737,12 @@ Partial Friend Class frmNorsokPunch
         InputData(15)
     End Sub
 
-    Private Sub txtInput_0_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_0.Enter
-        Got_focus_txt(txtInput_0)
-    End Sub
-    Private Sub txtInput_0_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_0.Leave
-        Lost_focus_txt(txtInput_0)
+    Private Sub txtInput_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_0.Enter, txtInput_1.Enter, txtInput_2.Enter, txtInput_3.Enter, txtInput_4.Enter, txtInput_5.Enter, txtInput_6.Enter, txtInput_7.Enter, txtInput_8.Enter, txtInput_9.Enter, txtInput_10.Enter, txtInput_11.Enter, txtInput_12.Enter, txtInput_13.Enter, txtInput_14.Enter, txtInput_15.Enter
+        Got_focus_txt(sender)
     End Sub
 
-    Private Sub txtInput_1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_1.Enter
-        Got_focus_txt(txtInput_1)
-    End Sub
-    Private Sub txtInput_1_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_1.Leave
-        Lost_focus_txt(txtInput_1)
-    End Sub
-
-    Private Sub txtInput_2_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_2.Enter
-        Got_focus_txt(txtInput_2)
-    End Sub
-    Private Sub txtInput_2_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_2.Leave
-        Lost_focus_txt(txtInput_2)
-    End Sub
-
-    Private Sub txtInput_3_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_3.Enter
-        Got_focus_txt(txtInput_3)
-    End Sub
-    Private Sub txtInput_3_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_3.Leave
-        Lost_focus_txt(txtInput_3)
-    End Sub
-
-    Private Sub txtInput_4_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_4.Enter
-        Got_focus_txt(txtInput_4)
-    End Sub
-    Private Sub txtInput_4_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_4.Leave
-        Lost_focus_txt(txtInput_4)
-    End Sub
-
-    Private Sub txtInput_5_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_5.Enter
-        Got_focus_txt(txtInput_5)
-    End Sub
-    Private Sub txtInput_5_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_5.Leave
-        Lost_focus_txt(txtInput_5)
-    End Sub
-
-    Private Sub txtInput_6_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_6.Enter
-        Got_focus_txt(txtInput_6)
-    End Sub
-    Private Sub txtInput_6_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_6.Leave
-        Lost_focus_txt(txtInput_6)
-    End Sub
-
-    Private Sub txtInput_7_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_7.Enter
-        Got_focus_txt(txtInput_7)
-    End Sub
-    Private Sub txtInput_7_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_7.Leave
-        Lost_focus_txt(txtInput_7)
-    End Sub
-
-    Private Sub txtInput_8_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_8.Enter
-        Got_focus_txt(txtInput_8)
-    End Sub
-    Private Sub txtInput_8_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_8.Leave
-        Lost_focus_txt(txtInput_8)
-    End Sub
-
-    Private Sub txtInput_9_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_9.Enter
-        Got_focus_txt(txtInput_9)
-    End Sub
-    Private Sub txtInput_9_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_9.Leave
-        Lost_focus_txt(txtInput_9)
-    End Sub
-
-    Private Sub txtInput_10_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_10.Enter
-        Got_focus_txt(txtInput_10)
-    End Sub
-    Private Sub txtInput_10_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_10.Leave
-        Lost_focus_txt(txtInput_10)
-    End Sub
-
-    Private Sub txtInput_11_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_11.Enter
-        Got_focus_txt(txtInput_11)
-    End Sub
-    Private Sub txtInput_11_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_11.Leave
-        Lost_focus_txt(txtInput_11)
-    End Sub
-
-    Private Sub txtInput_12_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_12.Enter
-        Got_focus_txt(txtInput_12)
-    End Sub
-    Private Sub txtInput_12_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_12.Leave
-        Lost_focus_txt(txtInput_12)
-    End Sub
-
-    Private Sub txtInput_13_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_13.Enter
-        Got_focus_txt(txtInput_13)
-    End Sub
-    Private Sub txtInput_13_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_13.Leave
-        Lost_focus_txt(txtInput_13)
-    End Sub
-
-    Private Sub txtInput_14_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_14.Enter
-        Got_focus_txt(txtInput_14)
-    End Sub
-    Private Sub txtInput_14_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_14.Leave
-        Lost_focus_txt(txtInput_14)
-    End Sub
-
-    Private Sub txtInput_15_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_15.Enter
-        Got_focus_txt(txtInput_15)
-    End Sub
-    Private Sub txtInput_15_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_15.Leave
-        Lost_focus_txt(txtInput_15)
+    Private Sub txtInput_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_0.Leave, txtInput_1.Leave, txtInput_2.Leave, txtInput_3.Leave, txtInput_4.Leave, txtInput_5.Leave, txtInput_6.Leave, txtInput_7.Leave, txtInput_8.Leave, txtInput_9.Leave, txtInput_10.Leave, txtInput_11.Leave, txtInput_12.Leave, txtInput_13.Leave, txtInput_14.Leave, txtInput_15.Leave
+        Lost_focus_txt(sender)
     End Sub
 
 
