@@ -18,10 +18,6 @@ Partial Friend Class frmMain
 
     'service level values (used in serviceability checks)
 
-    ''' <summary>
-    ''' Loads are stored in N. Multiply by this to show kN.
-    ''' </summary>
-    Const N_kN As Double = 0.001
 
     Dim WithEvents m_MruList As cMruList
 
@@ -156,7 +152,7 @@ Partial Friend Class frmMain
 
         ' A missing or unreadable UK section file ends the application, because the list below
         ' needs sections to select.
-        Read_Input_File("SECT_UK.DAT", dlgOpen, bError)
+        Read_Input_File("Sect_UK.dat", dlgOpen, bError)
         If bError Then
             End
         End If

@@ -3,11 +3,6 @@ Imports System.Math
 Partial Friend Class frmMain
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Forces are in N and lengths in mm. These factors convert to kN and kNm for the report.
-    ''' </summary>
-    Const N_kN As Double = 0.001
-    Const Nmm_kNm As Double = 0.000001
 
 
 #Region "Stress state check"
@@ -102,6 +97,8 @@ Partial Friend Class frmMain
 
 
         mIR_7_5_1 = Math.Max(Math.Max(rat1_ser, rat2_ser), rat3_ser)
+        mf_xEd1_ser = Math.Max(Math.Max(s1, s2), s3)
+        mEquivStress1 = Math.Max(Math.Max(equiv1_ser, equiv2_ser), equiv3_ser)
 
         'check moment at R2, for cantilevers.
         mf_xEd2_ser = (beamxstress_end2 + f_ox_Ed_2_ser) / mS.Zmajor + (2 * beamystress_end2 / mS.Zminor)

@@ -3,7 +3,6 @@ Option Explicit On
 
 Partial Friend Class frmMain
 	Inherits System.Windows.Forms.Form
-	Private Const N_kN As Double = 0.001
 
 	''' <summary>
 	''' Needs mS, the spans, Xw, Xe, the weights and mFzTotal set first. Fills the reaction and

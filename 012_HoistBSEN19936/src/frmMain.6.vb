@@ -4,11 +4,6 @@ Partial Friend Class frmMain
     'details input at the start, ie before Section is chosen
     'details for the flange local stress check 7.5
     'flange resistance details
-    ''' <summary>
-    ''' N_kN converts N to kN. Nmm_kNm converts N·mm to kN·m, so 45,000,000 N·mm prints 45.00.
-    ''' </summary>
-    Private Const N_kN As Double = 0.001
-    Private Const Nmm_kNm As Double = 0.000001
     Private Sub Print_Output(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim LineSpacing As Integer
         Dim TextFontTitle, TextFontBold, TextFontUnderline, TextSymbolFont As Font

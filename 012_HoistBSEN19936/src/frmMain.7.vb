@@ -65,6 +65,7 @@ Partial Friend Class frmMain
         PrintLine(hFile, mWheelDistance)
         PrintLine(hFile, mIsFlangeParallel)
         PrintLine(hFile, mIsRolled)
+        PrintLine(hFile, mS.radius)
 
         FileClose(hFile)
 
@@ -144,6 +145,7 @@ Partial Friend Class frmMain
         mWheelDistance = LineInput(barBS).Trim()
         mIsFlangeParallel = LineInput(barBS).Trim()
         mIsRolled = LineInput(barBS).Trim()
+        If Not EOF(barBS) Then sec.radius = LineInput(barBS).Trim()
 
         FileClose(barBS)
 
