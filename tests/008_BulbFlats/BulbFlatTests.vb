@@ -31,13 +31,13 @@ Public Class BulbFlatTests
             Check(f, "HP 200x10", "12", "600", "355", "355", "", "50", "100", "")
             ' lambda_p = 600/12/(28.4*0.8136*2) = 1.0819, rho = 0.7364, plate 441.8 x 12
             Assert.Equal(441.8, f.SectionObject.PlateWidthEffective, 1)
-            Assert.Equal(8202.8, f.SectionObject.AreaComb, 1)       ' 2000 + 320 + 100.5 + 480.7 + 5301.6
-            Assert.Equal(42.952, f.SectionObject.IxxComb / 1000000.0, 3)
-            ' Wel,min at the bulb = I/159.74 = 268896; 50e6/(355*268896)
-            Assert.Equal(0.5238, Member(f, "mIRmax"), 4)
-            Assert.Equal(0.3492, Member(f, "mIRv"), 4)              ' 100e3/(10*(200-60.3)*355/sqrt 3)
+            Assert.Equal(7664.5, f.SectionObject.AreaComb, 1)       ' 2000 + 160 + 100.5 + 102.9 + 5301.6
+            Assert.Equal(32.487, f.SectionObject.IxxComb / 1000000.0, 3)
+            ' Wel,min at the bulb = I/169.15 = 192062; 50e6/(355*192062)
+            Assert.Equal(0.7333, Member(f, "mIRmax"), 4)
+            Assert.Equal(0.293, Member(f, "mIRv"), 4)               ' 100e3/(10*(200-33.5)*355/sqrt 3)
             Assert.Equal(0.0, Member(f, "mIR_LTB"))                  ' bulb in tension
-            Assert.Equal("0.52", f.lblProp4.Text)
+            Assert.Equal("0.73", f.lblProp4.Text)
             Assert.Equal(Color.Lime, f.lblPassFail1.BackColor)
         End Using
     End Sub
@@ -46,12 +46,12 @@ Public Class BulbFlatTests
     Public Sub HP300x12WithNegativeMomentFailsBendingAndLTB()
         Using f As frmBulbFlat = NewForm()
             Check(f, "HP 300x12", "10", "700", "275", "355", "3000", "-300", "250", "20")
-            Assert.Equal(10110.9, f.SectionObject.AreaComb, 1)       ' plate 438.4 x 10 at fy 275
-            Assert.Equal(145.603, f.SectionObject.IxxComb / 1000000.0, 3)
-            Assert.Equal(1.1152, Member(f, "mIRmax"), 4)             ' 300e6/(355*757806)
-            Assert.Equal(0.5407, Member(f, "mIRv"), 4)               ' 250e3/(12*(300-92-20)*204.96)
-            ' DNV-RP-C201 7.5: tf = 49.46, Af = 2720, Aw = 3007, lambda_T = 0.617, fT = 351.6 MPa
-            Assert.Equal(1.1258, Member(f, "mIR_LTB"), 4)
+            Assert.Equal(9131.1, f.SectionObject.AreaComb, 1)        ' plate 438.4 x 10 at fy 275
+            Assert.Equal(120.555, f.SectionObject.IxxComb / 1000000.0, 3)
+            Assert.Equal(1.4599, Member(f, "mIRmax"), 4)             ' 300e6/(355*578841)
+            Assert.Equal(0.4654, Member(f, "mIRv"), 4)               ' 250e3/(12*(300-61.6-20)*204.96)
+            ' DNV-RP-C201 7.5: tf = 35.84, Af = 1577, Aw = 3170, lambda_T = 0.915, fT = 271.6 MPa, fb = -518.3
+            Assert.Equal(1.908, Member(f, "mIR_LTB"), 3)
             Assert.Equal("X", f.lblPassFail1.Text)
             Assert.Equal(Color.Red, f.lblPassFail3.BackColor)
         End Using

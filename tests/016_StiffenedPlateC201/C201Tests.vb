@@ -2,14 +2,14 @@ Imports System.Drawing
 Imports StiffenedPlateC201
 
 ''' <summary>
-''' Case: plate 12 mm at 600 mm, HP 200x10, Fy 355 / 355, span 2500 mm (lT = span), M1,Sd = -60 kNm
+''' Case: plate 12 mm at 600 mm, HP 200x10, Fy 355 / 355, span 2500 mm (lT = span), M1,Sd = -30 kNm
 ''' (bulb in compression), V = 100 kN, rat hole 20 mm. Hand values (DNV-RP-C201, gammaM 1.15):
 ''' lamda_p = 0.525 x 600/12 x sqrt(355/210000) = 1.0793, Cxs = (1.0793 - 0.22)/1.0793^2 = 0.7377,
-''' se = 442.6 mm. With the table's HP 200x10 (A 2901, ybar 75.2, Ixx 10.806e6): A = 8212,
-''' NA 159.8 from the bulb edge, Ixx = 42.97e6 mm4, Wel bulb = 268.9e3 mm3, fb bulb = -223.1 MPa.
-''' 7.5.2 on the equivalent flange (tf 32.19, Af 1223, Aw 1678, b 38, ef 14, hw 167.8, Iz 285.8e3):
-''' fET = 822.7 MPa, lamda_T = 0.657, fT = 343.3 MPa, ratio 223.1 / (343.3/1.15) = 0.747 (governs;
-''' flange stress 0.723, shear 100 / 213.3 = 0.469).
+''' se = 442.6 mm. With the table's HP 200x10 (A 2363, ybar 86.5, Ixx 9.071e6): A = 7674,
+''' NA 169.2 from the bulb edge, Ixx = 32.50e6 mm4, Wel bulb = 192.1e3 mm3, fb bulb = -156.2 MPa.
+''' 7.5.2 on the equivalent flange (tf 20.16, Af 564.5, Aw 1798, b 28, ef 9, hw 179.8, Iz 71.7e3):
+''' fET = 313.2 MPa, lamda_T = 1.065, fT = 225.0 MPa, ratio 156.2 / (225.0/1.15) = 0.798 (governs;
+''' bulb stress 0.506, shear 100 / 261.1 = 0.383).
 ''' </summary>
 Public Class C201Tests
 
@@ -20,7 +20,7 @@ Public Class C201Tests
         Dim lst As ListBox = Member(f, "lstSections")
         lst.SelectedIndex = lst.Items.IndexOf("HP 200x10")
         Dim inputs As String(,) = {{"txtPlateThickness", "12"}, {"txtBFcentres", "600"}, {"txtPlateFy", "355"}, {"txtBF_Fy", "355"},
-                                   {"txtSpan", "2500"}, {"txtM1", "-60"}, {"txtVshear", "100"}, {"txtRatHole", "20"}}
+                                   {"txtSpan", "2500"}, {"txtM1", "-30"}, {"txtVshear", "100"}, {"txtRatHole", "20"}}
         For i As Integer = 0 To inputs.GetUpperBound(0)
             Member(f, inputs(i, 0)).Text = inputs(i, 1)
         Next
@@ -32,11 +32,11 @@ Public Class C201Tests
         Using f As frmC201 = LoadedForm()
             Assert.Equal("", Member(f, "lblError").Text)
             Assert.Equal("443", Member(f, "lblProp2").Text)
-            Assert.Equal(42.97, CDbl(Member(f, "lblProp3").Text), 2)
-            Assert.Equal(0.747, CDbl(Member(f, "mIR_T")), 3)
-            Assert.Equal("0.72", Member(f, "lblCodeOut1").Text)
-            Assert.Equal("0.47", Member(f, "lblCodeOut2").Text)
-            Assert.Equal("0.75", Member(f, "lblCodeOut3").Text)
+            Assert.Equal(32.5, CDbl(Member(f, "lblProp3").Text), 2)
+            Assert.Equal(0.798, CDbl(Member(f, "mIR_T")), 3)
+            Assert.Equal("0.51", Member(f, "lblCodeOut1").Text)
+            Assert.Equal("0.38", Member(f, "lblCodeOut2").Text)
+            Assert.Equal("0.80", Member(f, "lblCodeOut3").Text)
             Assert.Equal(Color.Lime, Member(f, "lblPassFail3").BackColor)
         End Using
     End Sub
@@ -56,17 +56,17 @@ Public Class C201Tests
             Member(f, "txt_Lt").Text = "1250"
             Dim fTshort As Double = Member(f, "mfT")
             Member(f, "txt_Lt").Text = "2500"
-            Assert.Equal(354.8, fTshort, 1)
-            Assert.Equal(343.3, CDbl(Member(f, "mfT")), 1)
+            Assert.Equal(253.0, fTshort, 1)
+            Assert.Equal(225.0, CDbl(Member(f, "mfT")), 1)
         End Using
     End Sub
 
     <Fact>
     Public Sub BulbInTensionHasNoTorsionalBucklingRatio()
         Using f As frmC201 = LoadedForm()
-            Member(f, "txtM1").Text = "60"
+            Member(f, "txtM1").Text = "30"
             Assert.Equal("0.00", Member(f, "lblCodeOut3").Text)
-            Assert.Equal("0.72", Member(f, "lblCodeOut1").Text)
+            Assert.Equal("0.51", Member(f, "lblCodeOut1").Text)
         End Using
     End Sub
 
@@ -75,7 +75,7 @@ Public Class C201Tests
         Using f As frmC201 = LoadedForm()
             Click(f, "cmdViewCalcs_Click")
             Dim d As frmCodeData = Application.OpenForms.OfType(Of frmCodeData)().Last()
-            Assert.Contains("fT = 343.3 MPa", d.txtData.Text)
+            Assert.Contains("fT = 225.0 MPa", d.txtData.Text)
             Assert.Contains("Effective width se (DNV-RP-C201 7.3) = 442.6", d.txtData.Text)
             d.Close()
         End Using
