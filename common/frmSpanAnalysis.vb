@@ -151,11 +151,6 @@ Public Class frmSpanAnalysis
         Me.Close()
     End Sub
 
-    ''' <summary>Run on its own (not from another program's form), closing this form ends the program.</summary>
-    Private Sub frmSpanAnalysis_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
-        If Not mIsCalledFromExe Then EndProgram()
-    End Sub
-
 #Region "Printing"
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
         PrintOutput(False)
