@@ -443,6 +443,16 @@ Friend Class cBeamAnalysis
         End If
     End Sub
 
+    ''' <summary>The calc sheet's three footnote lines at the foot of a page.</summary>
+    Public Shared Sub PrintFooters(ByVal e As PrintPageEventArgs)
+        Dim F As New Font("Courier New", 9, FontStyle.Regular)
+        Dim h As Single = F.GetHeight(e.Graphics)
+        Dim y As Single = e.MarginBounds.Bottom - 4 * h
+        e.Graphics.DrawString(Footer1, F, Brushes.Black, e.MarginBounds.Left, y) : y += h
+        e.Graphics.DrawString(Footer2, F, Brushes.Black, e.MarginBounds.Left, y) : y += h
+        e.Graphics.DrawString(Footer3, F, Brushes.Black, e.MarginBounds.Left, y)
+    End Sub
+
     ''' <summary>The maxima as lines of text, for a label or the print.</summary>
     Public Function ResultsText() As String
         If Not HaveResults Then Return ""

@@ -269,10 +269,7 @@ Public Class frmBeamAnalysisUnits
             If HasMember("PrintCodeCheck") Then mCallingObject.PrintCodeCheck(e, y)
             e.HasMorePages = False
         End If
-        y = e.MarginBounds.Bottom - 4 * h
-        e.Graphics.DrawString(Footer1, F, Brushes.Black, e.MarginBounds.Left, y) : y += h
-        e.Graphics.DrawString(Footer2, F, Brushes.Black, e.MarginBounds.Left, y) : y += h
-        e.Graphics.DrawString(Footer3, F, Brushes.Black, e.MarginBounds.Left, y)
+        cBeamAnalysis.PrintFooters(e)
     End Sub
 
     Private Function HasSummary() As Boolean

@@ -171,8 +171,6 @@ Public Class frmSpanAnalysis
 
     Private Sub Print_Output(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim y As Single
-        Dim F As New Font("Courier New", 9, FontStyle.Regular)
-        Dim h As Single = F.GetHeight(e.Graphics)
         Dim user As String = ""
         If mCallingForm IsNot Nothing AndAlso mCallingForm.GetType().GetProperty("RegisteredUser") IsNot Nothing Then user = mCallingForm.RegisteredUser
         If Not PrintCalcSheetHeaderNET(user, e, False) Then
@@ -181,10 +179,7 @@ Public Class frmSpanAnalysis
         End If
         y = 170
         mBA.PrintResults(e, y)
-        y = e.MarginBounds.Bottom - 4 * h
-        e.Graphics.DrawString(Footer1, F, Brushes.Black, e.MarginBounds.Left, y) : y += h
-        e.Graphics.DrawString(Footer2, F, Brushes.Black, e.MarginBounds.Left, y) : y += h
-        e.Graphics.DrawString(Footer3, F, Brushes.Black, e.MarginBounds.Left, y)
+        cBeamAnalysis.PrintFooters(e)
     End Sub
 #End Region
 
