@@ -47,7 +47,7 @@ Partial Friend Class frm_struct
 
     End Sub
 
-    Private Sub cmd_fat_wave_enter_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmd_fat_wave_enter_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_fat_wave_enter.Click
         Dim i As Integer
 
         ReadFatigueWaveGrid()
@@ -63,21 +63,21 @@ Partial Friend Class frm_struct
 
     End Sub
 
-    Private Sub cmd_load_save_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmd_load_save_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_load_save.Click
         mnuFileSaveFatigueWaves_Click(eventSender, eventArgs)
     End Sub
 
-    Private Sub cmd_load_restore_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmd_load_restore_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_load_restore.Click
         mnuFileOpenFatigueWaves_Click(eventSender, eventArgs)
     End Sub
 
-    Private Sub mnuPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub mnuPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPrint.Click
 
         PrintOutput(False, PrintDialog1, PrintPreviewDialog1)
 
     End Sub
 
-    Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintPreviewToolStripMenuItem.Click
         PrintOutput(True, PrintDialog1, PrintPreviewDialog1)
 
     End Sub
@@ -90,7 +90,7 @@ Partial Friend Class frm_struct
         Call DisplayAboutForm(Me, gAppName, gVersion, gVersionDate, gAppAboutMessage, gRegisteredUser)
     End Sub
 
-    Private Sub cmdViewCalcDetails_Click(eventSender As System.Object, eventArgs As System.EventArgs)
+    Private Sub cmdViewCalcDetails_Click(eventSender As System.Object, eventArgs As System.EventArgs) Handles cmdViewCalcDetails.Click
         Dim objViewData As frmCodeData = New frmCodeData()
 
         With objViewData

@@ -1,0 +1,98 @@
+Imports System.IO
+Imports AnodeNET
+
+''' <summary>frm_struct's three load cases and its files, driven through its own boxes, grid and menus.</summary>
+Public Class AnodeTests
+
+    Private Shared Function Form() As frm_struct
+        Dim f As New frm_struct
+        f.chk_anode.Checked = False
+        Return f
+    End Function
+
+    Private Shared Function Ratio(ByVal lbl As Label, ByVal word As String) As Double
+        Dim s As String = lbl.Text
+        Dim i As Integer = s.IndexOf(word) + word.Length
+        Return Val(s.Substring(i))
+    End Function
+
+    <Fact>
+    Public Sub FatigueGridReadsOnlyFullRows()
+        Dim f As frm_struct = Form()
+        f.grid_fatigue.Rows.Add("2", "6", "1000")
+        f.grid_fatigue.Rows.Add("", "", "")
+        f.grid_fatigue.Rows.Add("3", "7", "500")
+        f.grid_fatigue.Rows.Add("4", "8", "100")
+        f.ReadFatigueWaveGrid()
+        Assert.Equal(3, CInt(numb_waves))
+        Assert.Equal(New Double() {2, 3, 4}, {w_H(1), w_H(2), w_H(3)})
+        Assert.Equal(New Double() {6, 7, 8}, {w_T(1), w_T(2), w_T(3)})
+        Assert.Equal(New Double() {1000, 500, 100}, {w_occur(1), w_occur(2), w_occur(3)})
+    End Sub
+
+    <Fact>
+    Public Sub PileDrivingCoreStress()
+        ' M = 400 kg, 10 g along the member, DAF 1.5, two cores 114.3 x 8.6, h = 300, welds and doubler large.
+        ' F = 400 x 9.81 x 1.5 x 10 = 58860 N, per core V = 29430 N, M = 8.829E6 Nmm.
+        ' A = 2855.77 mm2, Z = 70247.8 mm3: sigma = 125.68, tau = 2V/A = 20.61, von Mises 130.66 MPa;
+        ' allowable 0.6 x 355 x 1.33 = 283.29 MPa: UC 0.461.
+        Dim f As frm_struct = Form()
+        f.txt_accel_0.Text = "10" : f.txt_accel_1.Text = "0" : f.txt_accel_4.Text = "0" : f.txt_DAFmin.Text = "1.5"
+        f.txt_a_in_6.Text = "50" : f.txt_dbl_0.Text = "100" : f.txt_dbl_1.Text = "2000" : f.txt_dbl_2.Text = "2000"
+        Click(f, "mnu_calc_Click")
+        Assert.Equal(0.461, Ratio(f._lbl_general_21, "utilisation "), 3)
+        Assert.Contains("PASS", f._lbl_general_21.Text)
+        f.txt_accel_0.Text = "30"                      ' three times the force: 1.384
+        Click(f, "mnu_calc_Click")
+        Assert.Contains("FAIL", f._lbl_general_21.Text)
+    End Sub
+
+    <Fact>
+    Public Sub StormMorisonForce()
+        ' H = 2 m, T = 6 s, d = 200 m (deep water, Airy): L = gT²/2pi = 56.21 m, k = 0.11178;
+        ' at 2 m below still water e^(-2k) = 0.7997: u = pi H/T x 0.7997 = 0.8374 m/s,
+        ' du/dt = g pi H/L x 0.7997 = 0.8769 m/s².
+        ' Drag amplitude a = 0.5 x 1025 x 1.0 x 0.25 x 2.5 x 0.8374² = 224.6 N,
+        ' inertia amplitude b = 1025 x 2 x 0.0625 x 2.5 x 0.8769 = 280.8 N; b < 2a so
+        ' Fmax = a + b²/4a = 312.4 N.
+        Dim f As frm_struct = Form()
+        f.txt_hydro_0.Text = "2" : f.txt_hydro_1.Text = "6" : f.txt_hydro_2.Text = "200" : f.txt_hydro_3.Text = "2"
+        f.txt_hydro_4.Text = "0" : f.txt_hydro_5.Text = "1" : f.txt_hydro_6.Text = "2" : f.txt_hydro_7.Text = "1025"
+        Click(f, "mnu_calc_Click")
+        Dim i As Integer = gCalcDetails.IndexOf("Largest Morison force on the anode ") + 35
+        Assert.Equal(0.312, Val(gCalcDetails.Substring(i)), 3)
+    End Sub
+
+    <Fact>
+    Public Sub FatigueDamageIsLinearInOccurrences()
+        Dim f As frm_struct = Form()
+        f.grid_fatigue.Rows.Add("4", "8", "200000")
+        f.grid_fatigue.Rows.Add("6", "9", "50000")
+        Click(f, "cmd_fat_wave_enter_Click")
+        Dim d1 As Double = w_damage(1) + w_damage(2)
+        Assert.True(d1 > 0)
+        Assert.False(f.cmd_fat_wave_enter.Enabled)
+        f.grid_fatigue.Rows(0).Cells(2).Value = "400000"
+        f.grid_fatigue.Rows(1).Cells(2).Value = "100000"
+        Assert.True(f.cmd_fat_wave_enter.Enabled)
+        Click(f, "cmd_fat_wave_enter_Click")
+        Assert.Equal(2 * d1, w_damage(1) + w_damage(2), 9)
+    End Sub
+
+    <Fact>
+    Public Sub AnodeAndWaveFilesRoundTrip()
+        Dim f As frm_struct = Form()
+        f.opt_a_1.Checked = True : f.txt_anode_d.Text = "320" : f.txt_a_in_3.Text = "612" : f.txt_hydro_0.Text = "14.5"
+        f.grid_fatigue.Rows.Add("2.5", "7", "3000")
+        Dim anode As String = Path.GetTempFileName(), waves As String = Path.GetTempFileName()
+        f.SaveAnodeFile(anode)
+        f.SaveFatigueWaves(waves)
+        Dim g As frm_struct = Form()
+        g.ReadAnodeFile(anode)
+        g.ReadFatigueWaves(waves)
+        Assert.True(g.opt_a_1.Checked)
+        Assert.Equal({"320", "612", "14.5"}, {g.txt_anode_d.Text, g.txt_a_in_3.Text, g.txt_hydro_0.Text})
+        Assert.False(g.chk_anode.Checked)
+        Assert.Equal({"2.5", "7", "3000"}, {g.fncCellContents(0, 0), g.fncCellContents(0, 1), g.fncCellContents(0, 2)})
+    End Sub
+End Class
