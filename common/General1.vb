@@ -91,6 +91,15 @@ Public Module General1
     End Function
 
     ''' <summary>
+    ''' Asks for the calc-sheet data before a print or preview starts, since a dialog opened from
+    ''' inside PrintPage while a preview paints crashes Mono. False when the user cancels: the
+    ''' caller then doesn't print.
+    ''' </summary>
+    Public Function AskCalcSheetData() As Boolean
+        Return Not CalcSheetData(True).PrintCancelled
+    End Function
+
+    ''' <summary>
     ''' Draws the calc-sheet header at the top of the first page (portrait, or landscape when
     ''' isLandscape). False when the user cancels the sheet data: the caller then stops the page.
     ''' </summary>

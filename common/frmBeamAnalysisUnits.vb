@@ -231,6 +231,10 @@ Public Class frmBeamAnalysisUnits
 
     Private Sub PrintOutput(ByVal IsPrintPreview As Boolean)
         If Not Analyse() Then Exit Sub
+        If Not AskCalcSheetData() Then Exit Sub
+        PrintDocument1.DefaultPageSettings.Margins = New Margins(40, 10, 15, 10)
+        ' Mono's preview leaves its own controller on the document: printing goes back to the printer.
+        PrintDocument1.PrintController = New StandardPrintController
         If IsPrintPreview Then
             PrintPreviewDialog1.ShowDialog()
         ElseIf PrintDialog1.ShowDialog() = DialogResult.OK Then

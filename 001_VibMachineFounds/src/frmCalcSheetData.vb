@@ -1,6 +1,7 @@
 ''' <summary>
-''' Dialog that collects the header and footnote text for a calculation printout. It is hidden, not
-''' closed, on Print or Cancel, so the caller reads the results through the read-only properties.
+''' Dialog that collects the header and footnote text for a calculation printout. Print or Cancel
+''' ends ShowDialog and keeps the instance, so the caller reads the results through the read-only
+''' properties.
 ''' </summary>
 Public Class frmCalcSheetData
 
@@ -118,8 +119,9 @@ Public Class frmCalcSheetData
 
     Private Sub Cmd_cancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmd_cancel.Click
         mPrintCancelled = True
-        ' Hide keeps the instance, so the entered values stay readable after the dialog returns.
-        Me.Hide()
+        ' Setting DialogResult ends ShowDialog and keeps the instance, so the entered values stay
+        ' readable after the dialog returns.
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
     ''' <summary>
@@ -172,10 +174,7 @@ Public Class frmCalcSheetData
             SaveSetting("EngineersToolkit", "PrintData", "Subject" & J, mSubjects(J))
         Next J
 
-        Me.Hide()
-        ' Lets pending messages run so the hidden dialog's area repaints before the caller carries
-        ' on.
-        System.Windows.Forms.Application.DoEvents()
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
     End Sub
 

@@ -163,6 +163,7 @@ Partial Friend Class frmMain
         ' must be reset before every print or preview.
         mPageNumber = 0
         mPageCount = 0
+        If Not General1.AskCalcSheetData() Then Exit Sub
 
         Dim lPrintDocument As New Printing.PrintDocument
         ' StandardPrintController prints without the page-progress status dialog.
@@ -218,10 +219,10 @@ Partial Friend Class frmMain
                 End If
 
             Case 1 'Pile group properties
-                ' mPageCount is set to -1 before the pile properties are printed. More pages stop
-                ' being requested only if the routine leaves it at 0.
-                mPageCount = -1
-                If PrintCalcSheetHeaderNET(mRegisteredUser, e, False) = True Then
+                ' On the first page mPageCount is set to -1 and the header drawn before the pile
+                ' properties are printed. More pages stop being requested only if the routine leaves it at 0.
+                If mPageNumber = 0 Then mPageCount = -1
+                If mPageNumber <> 0 OrElse PrintCalcSheetHeaderNET(mRegisteredUser, e, False) = True Then
                     ypos = 180
                 Else
                     Exit Sub
@@ -282,6 +283,9 @@ Partial Friend Class frmMain
                         e.HasMorePages = False
                     End If
                 End If
+
+            Case CONprintResults
+                PrintResultsDisplay(e)
         End Select
 
 

@@ -29,7 +29,7 @@ Module modMain
                 frmMain.Client = Client
                 frmMain.LicenceDataFile = LicenceDataFileName
             End If
-
+            Application.Run(frmMain)
         End If
     End Sub
 End Module

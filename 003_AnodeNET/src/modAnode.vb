@@ -48,6 +48,7 @@ Module modAnode
             If dlgPrint.ShowDialog() <> DialogResult.OK Then Exit Sub
             prtdoc.PrinterSettings.PrinterName = dlgPrint.PrinterSettings.PrinterName
         End If
+        If Not AskCalcSheetData() Then Exit Sub
         AddHandler prtdoc.BeginPrint, AddressOf Print_Begin
         AddHandler prtdoc.PrintPage, AddressOf Print_Page
         If isPreview Then

@@ -389,6 +389,7 @@ Friend Class frmApiPunchWSD_2000
 		PrtDoc.PrinterSettings.PrinterName = PrintDialog1.PrinterSettings.PrinterName
 		PrtDoc.DefaultPageSettings.Margins = New System.Drawing.Printing.Margins(50, 10, 10, 10)
 		PrtDoc.OriginAtMargins = True
+		If Not AskCalcSheetData() Then Exit Sub
 		AddHandler PrtDoc.PrintPage, AddressOf Me.PrtDoc_PrintPage
 		If mIsPrintPreview Then
 			PrintPreviewDialog1.Document = PrtDoc
@@ -463,6 +464,7 @@ Friend Class frmApiPunchWSD_2000
 
 	Private Sub mnuXchord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuXchord.Click
 		frmApiPunchWSD_3_2000.Show()
+		frmApiPunchWSD_3_2000.StartUpMain()
 	End Sub
 	Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
 		mIsPrintPreview = False

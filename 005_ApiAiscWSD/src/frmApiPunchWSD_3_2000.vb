@@ -45,21 +45,21 @@ Friend Class frmApiPunchWSD_3_2000
 	End Property
 
 	Private Sub calc_P()
-		' Example: Quax = 1, Qfax = 1, Fy = 345, T = 20 and theta of 90 degrees give 345 x 400 /
+		' Example: Quax = 1, Qfax = 1, Fmin = 345, T = 20 and theta of 90 degrees give 345 x 400 /
 		' 1.7 / 1000 = 81.18.
-		mP_1 = mQuax * mQfax * mChordFy * (mChord_x_T ^ 2) / (1.7 * Math.Sin(mTheta)) / 1000 ' in kN
-		mP_2 = mQuax * mQfax * mChordFy * (mChord_x_Tc ^ 2) / (1.7 * Math.Sin(mTheta)) / 1000 ' in kN
+		mP_1 = mQuax * mQfax * mChordFmin * (mChord_x_T ^ 2) / (1.7 * Math.Sin(mTheta)) / 1000 ' in kN
+		mP_2 = mQuax * mQfax * mChordFmin * (mChord_x_Tc ^ 2) / (1.7 * Math.Sin(mTheta)) / 1000 ' in kN
 		' L equal to 2.5 D still takes the 4.3.4-1a branch; only longer chords use P2 alone. With
 		' D = 1000, L = 2500 takes 1a and L = 2501 takes 1b.
 		If mChord_L > 2.5 * mChordD Then
 			mPxAllow = mP_2 * mAllow_SF
 			mEq4_3_4_1 = "4.3.4-1b"
 		Else
-			mPxAllow = mP_1 + mChord_L * (mP_2 - mP_1) / (2.5 * mChordD) * mAllow_SF
+			mPxAllow = (mP_1 + mChord_L * (mP_2 - mP_1) / (2.5 * mChordD)) * mAllow_SF
 			mEq4_3_4_1 = "4.3.4-1a"
 		End If
 
-		mIR_x = mP_applied / (mPxAllow * mAllow_SF)
+		mIR_x = mP_applied / mPxAllow
 
 		' "#,0.00" groups thousands and rounds to 2 dp, e.g. 12345.678 shows as 12,345.68.
 		lbl_P_out_0.Text = ("P1 = " & Format(mP_1, "#,0.00")) ' to 2 dp
@@ -141,6 +141,7 @@ Friend Class frmApiPunchWSD_3_2000
 		lbl_D.Text = ("Chord diameter = " & Val(mCallingForm.txtInput_0.Text))
 
 		mCallingForm = Nothing
+		re_calc_x()
 	End Sub
 
 	Private Sub DisplayThisScreenHelp()
@@ -152,7 +153,7 @@ Friend Class frmApiPunchWSD_3_2000
 		HelpStr = HelpStr + "and you can return to that screen to make" & vbCrLf
 		HelpStr = HelpStr + "amendments as required." & vbCrLf & vbCrLf
 		HelpStr = HelpStr + "This screen copies the chord thickness from" & vbCrLf
-		HelpStr = HelpStr + "the opening screen as Tc." & vbCrLf
+		HelpStr = HelpStr + "the opening screen as T." & vbCrLf
 		HelpStr = HelpStr + "The program will not run until it has sufficient" & vbCrLf
 		HelpStr = HelpStr + "input data." & vbCrLf & vbCrLf
 		HelpStr = HelpStr + "The joint type should be set as X" & vbCrLf
@@ -169,6 +170,7 @@ Friend Class frmApiPunchWSD_3_2000
 			PrtDoc = Nothing
 			Exit Sub
 		End If
+		If Not AskCalcSheetData() Then Exit Sub
 		' Specify the function of the printDocument object which controls printing.
 		AddHandler PrtDoc.PrintPage, AddressOf Me.print_output
 		' Controls printing.
@@ -379,7 +381,7 @@ Friend Class frmApiPunchWSD_3_2000
 		Lost_Focus(txt_P)
 	End Sub
 	Private Sub txt_Tcan_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_Tcan.TextChanged
-		mChord_x_T = Val(txt_Tcan.Text)
+		mChord_x_Tc = Val(txt_Tcan.Text)
 		re_calc_x()
 	End Sub
 	Private Sub txt_Tcan_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_Tcan.Enter
@@ -389,7 +391,7 @@ Friend Class frmApiPunchWSD_3_2000
 		Lost_Focus(txt_Tcan)
 	End Sub
 	Private Sub txt_Tchord_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_Tchord.TextChanged
-		mChord_x_Tc = Val(txt_Tchord.Text)
+		mChord_x_T = Val(txt_Tchord.Text)
 		re_calc_x()
 	End Sub
 	Private Sub txt_Tchord_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_Tchord.Enter

@@ -337,6 +337,7 @@ Public Class frmBulbFlat
         End If
 
 
+        If Not AskCalcSheetData() Then Exit Sub
         AddHandler PrintDoc.PrintPage, AddressOf Print_Output
 
         If IsPrintPreview = True Then
@@ -525,6 +526,7 @@ Public Class frmBulbFlat
         e.Graphics.DrawString("Note.", F, Brushes.Black, CT1, y)
         y += l
         e.Graphics.DrawString("A -ve moment puts the bulb into compression and an LTB check is done using Le.", F, Brushes.Black, CT1, y)
+        y += l
 
     End Sub
 

@@ -1399,6 +1399,7 @@ namespace DNV_C205_VIV
             // then stays visible until the values are corrected.
             if (CheckInputDataOK())
             {
+                ReadInputGrid();
                 // A zero wind speed is allowed through as a warning only, whereas a negative one
                 // is rejected by CheckInputDataOK.
                 if (mWindV == 0)
@@ -1804,7 +1805,7 @@ namespace DNV_C205_VIV
                     mKinematicV = Conversion.Val(LineArray[3]);
                     mDenSteel = Conversion.Val(LineArray[4]);
                     // Read straight into the field without dividing by 100, unlike the text box
-                    // path; the text boxes are not updated from the file.
+                    // path; the text boxes are set from the fields once the rows are in the grid.
                     mDampingRatio = Conversion.Val(LineArray[5]);
                     count = checked((short)(count + 1));
                 }
@@ -1838,6 +1839,12 @@ namespace DNV_C205_VIV
             FileSystem.FileClose(fnumber);
 
             RunFullCheck();
+            txtWindV.Text = Conversions.ToString(mWindV);
+            txtStrouhal.Text = Conversions.ToString(mStrouhal);
+            txtDenAir.Text = Conversions.ToString(mDenAir);
+            txtKinematicV.Text = Conversions.ToString(mKinematicV);
+            txtDenSteel.Text = Conversions.ToString(mDenSteel);
+            txtDampingRatio.Text = Conversions.ToString(mDampingRatio * 100);
             return;
         }
 
@@ -1872,6 +1879,7 @@ namespace DNV_C205_VIV
                     PD = null;
                     return;
                 }
+                if (!General1.AskCalcSheetData()) return;
                 PD.PrintPage += Print_Output;
 
                 if (IsPrintpreview)
@@ -2409,6 +2417,8 @@ namespace DNV_C205_VIV
                                 }
                                 iCol = checked(iCol + 1);
                             }
+                            if (iRow <= dgvInput.Rows.Count - 1)
+                                RunLineCheck(iRow);
                             iRow = checked(iRow + 1);
                         }
                     }

@@ -24,6 +24,7 @@ Partial Friend Class frmMain
     Public WriteOnly Property SectionObject() As cSectionProperties
         Set(ByVal Value As cSectionProperties)
             mS = Value
+            lblSection.Text = mS.UserDescription & "   tf = " & mS.Tflange & "   tw = " & mS.tweb
             ' Assigning a section recalculates at once, so the other inputs must already be valid
             ' or DataCheck will clear the results.
             RecalculateAll()
@@ -59,7 +60,6 @@ Partial Friend Class frmMain
 
         If Not mUserSectionCancelled Then
             RecalculateAll()
-            lblSection.Text = mS.UserDescription & "   tf = " & mS.Tflange & "   tw = " & mS.tweb
         End If
 
     End Sub

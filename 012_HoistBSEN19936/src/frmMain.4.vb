@@ -306,8 +306,8 @@ Partial Friend Class frmMain
             .aLT_c = 0.49
             .aLT_d = 0.76
             .Lb = mSpan_Lc
-            ' Zero lengths and design actions are supplied because only the resistances Chi_LT,
-            ' MbyRd and MczRd are read back.
+            ' Zero lengths and design actions (save My.Ed, which sets the section class) are supplied
+            ' because only the resistances Chi_LT, MbyRd and MczRd are read back.
             .LcolY = 0
             .LcolZ = 0
             .cMlt = 1.0
@@ -320,7 +320,7 @@ Partial Friend Class frmMain
             .Fy = mFy
             .Fu = 1.4 * mFy
             .Pdaxial = 0
-            .MdMajor = 0
+            .MdMajor = Math.Max(mMyy1_Ed, mMyy2_Ed)
             .MdMinor = 0
             .VSd = 0
             .CodeCheck()

@@ -81,7 +81,7 @@ Partial Friend Class frmMain
 		M2tip = c2 * mSpan1 / (3 * 205000 * mS.Imajor)
 		c1 = M2tip * mSpan2
 		' Adds the cantilever's own bending term to the rotation drop.
-		mDeflection2 = c1 + (WTotal * (mSpan2 - (mWheelCentres / 2)) ^ 3 / (205000 * mS.Imajor))
+		mDeflection2 = c1 + (WTotal * (mSpan2 - (mWheelCentres / 2)) ^ 3 / (3 * 205000 * mS.Imajor))
 
 		'Write to details file
         AddCalcDetails("Beam reactions  ULS (kN)")
@@ -295,6 +295,7 @@ Partial Friend Class frmMain
             prtdoc = Nothing
             Exit Sub
         End If
+        If Not General1.AskCalcSheetData() Then Exit Sub
         AddHandler prtdoc.PrintPage, AddressOf Print_Output
         If mIsPrintPreview Then
             PrintPreviewDialog1.Document = prtdoc

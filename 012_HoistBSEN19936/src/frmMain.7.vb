@@ -162,6 +162,7 @@ Partial Friend Class frmMain
         ' mS is replaced only after every line has been read, so a file that ends early leaves the
         ' current section as it was.
         mS = sec.CopySection()
+        lblSection.Text = mS.UserDescription & "   b = " & mS.Bflange & "   tf = " & mS.Tflange & "   tw = " & mS.tweb
 
 
         ' Weights are held at 1000 times the figure shown in the box. This divides back, and the
@@ -191,6 +192,8 @@ Partial Friend Class frmMain
         txtEndStopDistance.Text = mEndDistanceXe
         If mHaveEndSupport Then
             chkEndStop.Checked = True
+        Else
+            chkEndStop.Checked = False
         End If
         txtWheelDistance.Text = mWheelDistance
         If mIsFlangeParallel Then

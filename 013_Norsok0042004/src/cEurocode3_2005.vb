@@ -1206,13 +1206,13 @@ exitSub:
             Select Case mS.Shape
                 Case "I"
                     If (mIsRolled) Then
-                        If (d_b_ratio < 2) Then
+                        If (d_b_ratio <= 2) Then
                             alpha_LT = 0.21
                         Else
                             alpha_LT = 0.34
                         End If
                     Else
-                        If (d_b_ratio < 2) Then
+                        If (d_b_ratio <= 2) Then
                             alpha_LT = 0.49
                         Else
                             alpha_LT = 0.76
@@ -1300,13 +1300,13 @@ exitSub:
             Select Case mS.Shape
                 Case "I"
                     If (mIsRolled) Then
-                        If (d_b_ratio < 2) Then
+                        If (d_b_ratio <= 2) Then
                             alpha_LT = mAlphaLT_a
                         Else
                             alpha_LT = mAlphaLT_b
                         End If
                     Else
-                        If (d_b_ratio < 2) Then
+                        If (d_b_ratio <= 2) Then
                             alpha_LT = mAlphaLT_c
                         Else
                             alpha_LT = mAlphaLT_d
@@ -1415,13 +1415,13 @@ exitSub:
             Select Case mS.Shape
                 Case "I"
                     If (mIsRolled) Then
-                        If (d_b_ratio < 2) Then
+                        If (d_b_ratio <= 2) Then
                             alpha_LT = mAlphaLT_b
                         Else
                             alpha_LT = mAlphaLT_c
                         End If
                     Else
-                        If (d_b_ratio < 2) Then
+                        If (d_b_ratio <= 2) Then
                             alpha_LT = mAlphaLT_c
                         Else
                             alpha_LT = mAlphaLT_d

@@ -863,6 +863,9 @@ Class cEurocode3_2005_Run
             Exit Sub
         End If
 
+        ' The calc-sheet data is asked for before the pages are drawn: a dialog opened from inside
+        ' PrintPage while a preview paints crashes Mono.
+        If Not General1.AskCalcSheetData() Then Exit Sub
         ' The handler must stay attached while the preview dialog is open, because the preview
         ' draws its pages through PrintPage.
         AddHandler docToPrint.PrintPage, AddressOf Print_Output

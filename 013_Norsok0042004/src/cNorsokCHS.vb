@@ -200,10 +200,13 @@ Friend Class cNorsokCHS
         End Get
     End Property
 
-    Public ReadOnly Property HydrostaticCapForce() As Double
+    Public Property HydrostaticCapForce() As Double
         Get
             Return mHydroCapForce
         End Get
+        Set(ByVal value As Double)
+            mHydroCapForce = value
+        End Set
     End Property
 
     'Checks to see if the hydro check of equation 6.41 was used.

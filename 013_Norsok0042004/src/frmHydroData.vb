@@ -107,8 +107,9 @@ getapi_end:
 
     ''' <summary>
     ''' Index 0 cancels and 1 applies. The ring fields are already updated by the TextChanged
-    ''' handlers before this runs, so Cancel leaves them holding the edited values. The form is
-    ''' hidden, not closed, so those values stay on the instance for the next time it is shown.
+    ''' handlers before this runs, so Cancel leaves them holding the edited values. Setting
+    ''' DialogResult ends ShowDialog and keeps the instance, so those values stay on it for the next
+    ''' time it is shown.
     ''' </summary>
     Private Sub cmdExit_Click(ByVal Index As Short)
 
@@ -118,7 +119,7 @@ getapi_end:
         Select Case Index
             Case 0
                 ' Escape with no change.
-                Me.Hide()
+                Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 
             Case 1
 
@@ -158,7 +159,7 @@ getapi_end:
                 ' Release reference.
                 Ref = Nothing
 
-                Me.Hide()
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
         End Select
 

@@ -380,6 +380,8 @@ Partial Friend Class frmMain
 
             .ApplyHydrostaticLoad = mApplyHydro
             .HydrostaticPressure = mHydroPressure
+            ' End-cap force (kN) on the outer circle, which the run shows with the pressure.
+            .HydrostaticCapForce = mHydroPressure * Math.PI / 4 * (mS.Depth / 1000) ^ 2
             .HydrostaticCapForceInNsd = mHydroCapForceInNsd
 
             .RingSpacing = mRingSpacing

@@ -1203,6 +1203,7 @@ Class cEurocode3_2005_Run
 
         ' Print_Output draws the whole sheet on every PrintPage event. The preview may raise that
         ' event more than once.
+        If Not General1.AskCalcSheetData() Then Exit Sub
         AddHandler pd.PrintPage, AddressOf Print_Output
 
         If IsPrintPreview Then

@@ -840,6 +840,7 @@ L0:
 
         End If
 
+        If Not AskCalcSheetData() Then Exit Sub
         AddHandler objDocument.PrintPage, AddressOf Print_Output
         If IsPrintPreview = True Then
             dlgPrintPreview.Document = objDocument

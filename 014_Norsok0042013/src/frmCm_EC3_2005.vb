@@ -262,8 +262,8 @@ Friend Class frmCm_EC3_2005
                 Else
                     mCM = 0.9 + 0.1 * mMu
                 End If
-            Else 'larger end moment and span moment have the same sign
-                If (mMoment1 > 0 And mDel > 0) Or (mMoment1 < 0 And mDel < 0) Then
+            Else 'Table B.3: alpha h = Mh/Ms where |Mh| <= |Ms|, else alpha s = Ms/Mh
+                If Abs(mMoment1) <= Abs(mDel) Then
                     ' Example: mMoment1 = 40 and span moment 80 give mu = 0.5; with a uniform load
                     ' Cm = 0.95 + 0.025 = 0.975.
                     mMu = mMoment1 / mDel 'modification factor for lateral moments
@@ -286,8 +286,8 @@ Friend Class frmCm_EC3_2005
                             mCM = 0.9 - 0.1 * mMu * (1 + 2 * mPsi)
                         End If
                     End If
-                Else 'moments have opposite sign
-                    mAlpha = mMoment1 / mDel
+                Else 'span moment smaller than the larger end moment
+                    mAlpha = mDel / mMoment1
                     If mAlpha > 0 Then
                         mCM = 0.2 + 0.8 * mAlpha
                     Else
@@ -305,7 +305,7 @@ Friend Class frmCm_EC3_2005
                             End If
                         End If
                     End If
-                    ' This 0.4 floor applies only to the opposite-sign branch.
+                    ' This 0.4 floor applies only to the alpha s branch.
                     If mCM < 0.4 Then
                         mCM = 0.4
                     End If

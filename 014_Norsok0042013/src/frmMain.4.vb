@@ -261,6 +261,9 @@ Partial Friend Class frmMain
         txtInput_8.Text = ""
         txtInput_9.Text = ""
         txtInput_10.Text = ""
+        txtInput_6.Text = ""
+        txtShearVy.Text = ""
+        txtLcrT.Text = ""
 
         txtInput_3.Focus()
 

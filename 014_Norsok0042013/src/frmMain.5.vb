@@ -141,6 +141,9 @@ Partial Friend Class frmMain
         PrintLine(hFile, mSteelThicknesscode)
         PrintLine(hFile, mCmy_N)
         PrintLine(hFile, mCmz_N)
+        PrintLine(hFile, mMtsd)
+        PrintLine(hFile, mVyEd)
+        PrintLine(hFile, mLcolTorFlex)
 
         FileClose(hFile)
 
@@ -221,6 +224,12 @@ Partial Friend Class frmMain
         mSteelThicknesscode = LineInput(hFile).Trim
         mCmy_N = LineInput(hFile).Trim
         mCmz_N = LineInput(hFile).Trim
+        ' Mt, Vy.Ed and Lcr.T come last; older files end before them.
+        If Not EOF(hFile) Then
+            mMtsd = LineInput(hFile).Trim
+            mVyEd = LineInput(hFile).Trim
+            mLcolTorFlex = LineInput(hFile).Trim
+        End If
         FileClose(hFile)
         m_MruList.Add(fname)
         Me.Text = mTitle & "   File: " & Path.GetFileName(fname)
@@ -260,6 +269,9 @@ Partial Friend Class frmMain
         txtInput_10.Text = mVsd
         txtCHSinput_0.Text = mCmy_N
         txtCHSinput_1.Text = mCmz_N
+        txtInput_6.Text = mMtsd
+        txtShearVy.Text = mVyEd
+        txtLcrT.Text = mLcolTorFlex
 
         ' Recalculates only after every stored value and text box has been loaded, so the check
         ' never runs on a half-restored set of inputs.

@@ -51,7 +51,7 @@ Partial Friend Class frmNorsokPunch
 			.typetext("" & vbTab & " Dia" & vbTab & " t" & vbTab & " Fy" & vbTab)
 			.typetext(" Pax" & vbTab & " Mip" & vbTab & " Mop" & vbCrLf)
 			
-			.typetext("" & vbTab & "mm" & vbTab & "mm" & vbTab & "kN" & vbTab)
+			.typetext("" & vbTab & "mm" & vbTab & "mm" & vbTab & "MPa" & vbTab)
 			.typetext("kN" & vbTab & "kNm" & vbTab & "kNm" & vbCrLf)
 			
 			' chord data Ax, Mip, Mop are zero if user set A factor

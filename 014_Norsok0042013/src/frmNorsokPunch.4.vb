@@ -66,10 +66,11 @@ Partial Friend Class frmNorsokPunch
             Case 13 'theta ' angle deg
                 mTheta = Val(txtInput_13.Text)
                 ' Angles above 90 degrees are capped, and the box is rewritten so it shows the
-                ' value actually used.
+                ' value actually used; that raises TextChanged, which reads 90 and recalculates.
                 If mTheta > 90 Then
                     mTheta = 90
                     txtInput_13.Text = 90
+                    Exit Sub
                 End If
                 ' The angle is kept in radians from here on, so the range checks and the saved
                 ' file convert it back to degrees. A blank or zero entry stays 0, which
@@ -261,6 +262,7 @@ Partial Friend Class frmNorsokPunch
 
         'in plane and out of plane bending--assume the same
         x = (-mChordfa / mChordFy) ^ 2 + (mChordfip ^ 2 + mChordfop ^ 2) / (1.62 * mChordFy ^ 2)
+        mChord_A = Math.Sqrt(x)
 
         'axial loading
         'in plane and out of plane bending

@@ -265,7 +265,7 @@ Partial Friend Class frmNorsokPunch
 
     ''' <summary>
     ''' Cancelling the printer dialog returns without printing or previewing. Margins are in
-    ''' hundredths of an inch, and OriginAtMargins makes page drawing start at the margin corner.
+    ''' hundredths of an inch; the page code places its drawing from MarginBounds itself.
     ''' </summary>
     Private Sub PrintOutput(ByVal IsPrintPreview As Boolean)
         Dim m As PrintDocument = New PrintDocument
@@ -273,11 +273,11 @@ Partial Friend Class frmNorsokPunch
         If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             m.PrinterSettings.PrinterName = PrintDialog1.PrinterSettings.PrinterName
             m.DefaultPageSettings.Margins = New Margins(50, 10, 10, 10)
-            m.OriginAtMargins = True
         Else
             m = Nothing
             Exit Sub
         End If
+        If Not General1.AskCalcSheetData() Then Exit Sub
         AddHandler m.PrintPage, AddressOf Print_Output
         If IsPrintPreview Then
             PrintPreviewDialog1.Document = m

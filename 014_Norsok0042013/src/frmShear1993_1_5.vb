@@ -656,8 +656,8 @@ Friend Class frmShear1993_1_5
             If bearing_1 > mSs + mCend Then bearing_1 = mSs + mCend
 
 
-            bearing_2 = bearing_1 + mS.tweb * Sqrt(a_bar / 2 + (bearing_1 / mS.Tflange) ^ 2 + sf)
-            bearing_3 = bearing_1 + mS.tweb * Sqrt(a_bar + sf)
+            bearing_2 = bearing_1 + mS.Tflange * Sqrt(a_bar / 2 + (bearing_1 / mS.Tflange) ^ 2 + sf)
+            bearing_3 = bearing_1 + mS.Tflange * Sqrt(a_bar + sf)
 
             If bearing_2 < bearing_3 Then
                 bearing_4 = bearing_2
@@ -792,6 +792,7 @@ Friend Class frmShear1993_1_5
 
         ' The handler is attached only after a printer has been chosen. It is detached once
         ' printing or preview has finished.
+        If Not AskCalcSheetData() Then Exit Sub
         AddHandler prtSett.PrintPage, AddressOf Print_Output
 
         If IsPrintPreview Then

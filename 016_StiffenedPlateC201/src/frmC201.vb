@@ -416,6 +416,7 @@ Public Class frmC201
         PrintDoc.DefaultPageSettings.Margins = New Printing.Margins(40, 10, 15, 10)
         PrintDoc.OriginAtMargins = True
 
+        If Not AskCalcSheetData() Then Exit Sub
         AddHandler PrintDoc.PrintPage, AddressOf Print_Output
 
         If IsPrintPreview = True Then

@@ -99,7 +99,7 @@ Public Class ApiPunchWSDTests
     Private Shared Function OpenLoadTransfer() As frmApiPunchWSD_3_2000
         Dim main As frmApiPunchWSD_2000 = Global.ApiAiscWSD.My.MyProject.Forms.frmApiPunchWSD_2000
         main.optJoint_2.Checked = True
-        SetInputs(main, 0, 610, 1, 20, 2, 355, 3, 490, 7, 457, 8, 12.5, 13, 90, 15, 1, 10, -1200)
+        SetInputs(main, 0, 610, 1, 20, 2, 355, 3, 490, 7, 457, 8, 12.5, 13, 90, 15, 1.33, 10, -1200)
         Click(main, "mnuXchord_Click")
         Return Global.ApiAiscWSD.My.MyProject.Forms.frmApiPunchWSD_3_2000
     End Function
@@ -108,27 +108,38 @@ Public Class ApiPunchWSDTests
     Public Sub LoadTransferUses1aBelowAnd1bAbove2point5D()
         Dim x As frmApiPunchWSD_3_2000 = OpenLoadTransfer()
         Try
-            ' chord T = 20 copied into the Tc box; Qu = 13.996, Qf = 1, Fy = 355, theta = 90
+            ' nominal chord T = 20 copied into the T box; Qu = 13.996 (as the opening screen shows it), Qf = 1, theta = 90,
+            ' Fmin = min(355, 2/3 x 490 = 326.67) = 326.67, factor 1.33
             Assert.Equal("20", x.txt_Tchord.Text)
             Assert.Equal("Chord diameter = 610", x.lbl_D.Text)
             x.txt_Tcan.Text = "30"
-            x.txt_P.Text = "1500"
+            x.txt_P.Text = "3000"
             x.txt_L.Text = "1000"
-            ' P1 = 13.996 x 355 x 30^2 / 1.7 / 1000 = 2630.42; P2 (T = 20) = 1169.08
-            Assert.Equal("P1 = 2,630.42", x.lbl_P_out_0.Text)
-            Assert.Equal("P2 = 1,169.08", x.lbl_P_out_1.Text)
-            ' L = 1000 < 2.5 D = 1525: Pa = P1 + L (P2 - P1) / 2.5D = 1672.16 (4.3.4-1a)
-            Assert.Equal("P allow = 1,672.16", x.lbl_P_out_2.Text)
+            ' P1 = 13.996 x 326.67 x 20^2 / 1.7 / 1000 = 1075.77; P2 (Tc = 30) = 2420.48
+            Assert.Equal("P1 = 1,075.77", x.lbl_P_out_0.Text)
+            Assert.Equal("P2 = 2,420.48", x.lbl_P_out_1.Text)
+            ' L = 1000 < 2.5 D = 1525 (4.3.4-1a): Pa = (1075.77 + 1000 x 1344.71 / 1525) x 1.33 = 2603.54;
+            ' 3000 / 2603.54 = 1.15 fails
+            Assert.Equal("P allow = 2,603.54", x.lbl_P_out_2.Text)
             Assert.Equal("4.3.4-1a", x.lbl_text_2.Text)
-            Assert.Equal("", x.lbl_warning.Text)
-            ' L = 2000 > 1525: Pa = P2 (4.3.4-1b); 1500 / 1169.08 = 1.28 fails
-            x.txt_L.Text = "2000"
-            Assert.Equal("P allow = 1,169.08", x.lbl_P_out_2.Text)
-            Assert.Equal("4.3.4-1b", x.lbl_text_2.Text)
+            Assert.Equal("P applied  /  P allow = 1.15", x.lbl_P_out_3.Text)
             Assert.Equal("X", x.lbl_pass_fail.Text)
-            ' a chord thickness of 0 gives the form's error
+            Assert.Equal("", x.lbl_warning.Text)
+            ' L = 2000 > 1525 (4.3.4-1b): Pa = 2420.48 x 1.33 = 3219.24; 3000 / 3219.24 = 0.93 passes
+            x.txt_L.Text = "2000"
+            Assert.Equal("P allow = 3,219.24", x.lbl_P_out_2.Text)
+            Assert.Equal("4.3.4-1b", x.lbl_text_2.Text)
+            Assert.Equal("P applied  /  P allow = 0.93", x.lbl_P_out_3.Text)
+            Assert.Equal("", x.lbl_pass_fail.Text)
+            ' opening screen amended to Fy 300 (< 326.67, now governs), X form opened again from the menu:
+            ' P1 = 13.996 x 300 x 400 / 1.7 / 1000 = 987.95
+            Dim main As frmApiPunchWSD_2000 = Global.ApiAiscWSD.My.MyProject.Forms.frmApiPunchWSD_2000
+            SetInputs(main, 2, 300)
+            Click(main, "mnuXchord_Click")
+            Assert.Equal("P1 = 987.95", x.lbl_P_out_0.Text)
+            ' a can thickness of 0 gives the form's error
             x.txt_Tcan.Text = "0"
-            Assert.Equal("No chord thickness T", x.lbl_error.Text)
+            Assert.Equal("No chord thickness Tc", x.lbl_error.Text)
         Finally
             x.Close()
         End Try
@@ -193,7 +204,7 @@ Public Class ApiPunchWSDTests
             Dim rtf As String = File.ReadAllText(path)
             Assert.Contains("4.3.1 Simple tubular joints", rtf)
             Assert.Contains("Clause 4.3.4. Load Transfer Across Chord.", rtf)
-            Assert.Contains("P(1)     = 2630.42", rtf)
+            Assert.Contains("P(1)     = 1075.77", rtf)
             Assert.True(rtf.IndexOf("4.3.1 Simple") < rtf.IndexOf("Clause 4.3.4"))
         Finally
             File.Delete(path)

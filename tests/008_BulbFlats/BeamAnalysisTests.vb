@@ -77,6 +77,9 @@ Public Class BeamAnalysisTests
                 Dim e1 As Printing.PrintPageEventArgs = BitmapPage(bmp1)
                 CallPrivate(b, "Print_Output", b, e1)
                 Assert.True(e1.HasMorePages)    ' AllowSummaryPrintout: 008's PrintDesignLoads/PrintCodeCheck follow
+                ' With the 0.15 in top margin the header stays in its box (bottom line y = 150) and the body starts at 170.
+                Assert.Equal(0, DarkPixels(bmp1, 151, 168))
+                Assert.True(DarkPixels(bmp1, 170, 200) > 0)
                 Dim e2 As Printing.PrintPageEventArgs = BitmapPage(bmp2)
                 CallPrivate(b, "Print_Output", b, e2)
                 Assert.False(e2.HasMorePages)
@@ -87,7 +90,21 @@ Public Class BeamAnalysisTests
                     Next
                 Next
                 Assert.True(ink > 200, "summary drawn: " & ink)
+                ' PrintDesignLoads: a blank line, heading, units, loads and two note lines, so the next
+                ' member (the beam form's "Code check") starts 6 line heights lower, below the last line.
+                Dim yLoads As Single = 180
+                mBulbFlat.PrintDesignLoads(e2, yLoads)
+                Assert.Equal(180 + 6 * New Font("Courier New", 10).GetHeight(e2.Graphics), yLoads, 2)
             End Using
         End Using
     End Sub
+
+    ''' <summary>Dark pixels in rows y1 to y2, inside the page frame.</summary>
+    Private Shared Function DarkPixels(ByVal bmp As Bitmap, ByVal y1 As Integer, ByVal y2 As Integer) As Integer
+        For y As Integer = y1 To y2
+            For x As Integer = 45 To 812
+                If bmp.GetPixel(x, y).A > 0 AndAlso bmp.GetPixel(x, y).GetBrightness() < 0.5 Then DarkPixels += 1
+            Next
+        Next
+    End Function
 End Class

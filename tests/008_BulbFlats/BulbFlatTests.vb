@@ -69,6 +69,21 @@ Public Class BulbFlatTests
     End Sub
 
     <Fact>
+    Public Sub CalcSheetDialogEndsWithItsResultAndKeepsTheData()
+        ' Under Mono a dialog ended by Hide leaves its owner disabled: Print and Cancel set DialogResult.
+        Using d As New frmCalcSheetData
+            d.Show()
+            Click(d, "Cmd_cancel_Click")
+            Assert.Equal(DialogResult.Cancel, d.DialogResult)
+            Assert.True(d.PrintCancelled)
+            Click(d, "cmd_print_Click")
+            Assert.Equal(DialogResult.OK, d.DialogResult)
+            Assert.False(d.PrintCancelled)
+            Assert.False(d.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PrintPageDrawsTheCalcSheet()
         Using f As frmBulbFlat = NewForm()
             Check(f, "HP 200x10", "12", "600", "355", "355", "", "50", "100", "")

@@ -130,13 +130,55 @@ namespace DNV_C205_VIV.Tests
             var f = NewForm();
             EnterRow(f, "a", "10000", "273", "10", "0", "0", "9.9");
             EnterRow(f, "b", "10000", "273", "10", "0", "0", "22.4");
-            Call(f, "ReadInputGrid");
 
-            f.txtWindV.Text = "20";
+            f.txtWindV.Text = "20";   // the typed members stay and follow the new speed
 
+            Assert.Equal("a", Cell(f, 0, 0));
             Assert.Equal(1.932, Num(f, 0, 10), 2);   // 20/10.35
             Assert.Equal(0.854, Num(f, 1, 10), 2);   // 20/23.42
             Assert.Equal("F, but U<U*", Cell(f, 1, 13));
+
+            Call(f, "cmdClearGrid_Click", f, EventArgs.Empty);
+            f.txtWindV.Text = "30";   // cleared rows stay cleared
+            Assert.Equal(1, f.dgvInput.RowCount);
+        }
+
+        [Fact]
+        public void OpenFile_ShowsTheFilesGlobalsAndUsesThem()
+        {
+            string file = Path.Combine(Path.GetTempPath(), "viv_globals_" + Guid.NewGuid().ToString("N") + ".txt");
+            File.WriteAllText(file, "* U St rho_a nu rho_s xi\r\n30 0.2 1.25 1.45E-05 7800 0.002\r\nCHS 273x10\r\n10000 273 10 0 0 9.9\r\n");
+            try
+            {
+                var f = NewForm();
+                Call(f, "ReadFile", file);
+                Assert.Equal("30", f.txtWindV.Text);
+                Assert.Equal("7800", f.txtDenSteel.Text);
+                Assert.Equal("0.2", f.txtDampingRatio.Text);   // the box takes a percentage
+                Assert.Equal("CHS 273x10", Cell(f, 0, 0));
+                // By hand: m = 7800 x 8.262E-03 = 64.45 kg/m; f1 = 9.9/(2π).√(2.1E11 x 7.154E-05/(64.45 x 10⁴)) = 7.608 Hz
+                // U* = 7.608 x 0.273/0.2 = 10.38 m/s; U/U* = 30/10.38 = 2.889
+                // Ks = 4π x 64.45 x 0.002/(1.25 x 0.273²) = 17.39 >= 16: OK
+                Assert.Equal(64.45, Num(f, 0, 7), 1);
+                Assert.Equal(2.889, Num(f, 0, 10), 2);
+                Assert.Equal(17.39, Num(f, 0, 12), 2);
+                Assert.Equal("OK", Cell(f, 0, 13));
+            }
+            finally
+            {
+                File.Delete(file);
+            }
+        }
+
+        [Fact]
+        public void PastedRow_IsChecked()
+        {
+            var f = NewForm();
+            int r = f.dgvInput.Rows.Add();
+            Clipboard.SetText("CHS 273x10\t10000\t273\t10\t0\t0\t9.9");
+            f.dgvInput[0, r].Selected = true;
+            Call(f, "dgvContextPaste_Click", f, EventArgs.Empty);
+            Assert.Equal(10.35, Num(f, r, 9), 0.06);   // U* as in the row check above
         }
 
         [Fact]

@@ -22,8 +22,11 @@ Public Class FileAndPrintTests
             CallPrivate(f, "SaveData", file)
         End Using
         Using g = WithMruList(RunwayBeamTests.NewCase("UB 203x133x25 ", "optSpanSimple"))
+            Member(g, "chkEndStop").Checked = True
             CallPrivate(g, "RestoreData", file)
             Assert.Equal("UB 406x178x60", Member(g, "mS").UserDescription)
+            Assert.StartsWith("UB 406x178x60   b = ", Member(g, "lblSection").Text)
+            Assert.False(CBool(Member(g, "chkEndStop").Checked))   ' saved with the end free
             Assert.True(CBool(Member(g, "optSpanCantilever").Checked))
             Assert.Equal("1000", Member(g, "txtSpan2").Text)
             Assert.Equal(ratio, Governing(g), 9)
@@ -55,6 +58,22 @@ Public Class FileAndPrintTests
 
     <Fact>
     Public Sub UserSectionSentBackIsChecked()
+        ' IPE 300 as plates (h 300, b 150, tf 10.7, tw 7.1, no fillets), fy 275, rolled, L 5000: class 1,
+        ' Wpl,y = 150 x 10.7 x 289.3 + 7.1 x 278.6^2 / 4 = 602.1 cm3; Iz = 602.7 cm4,
+        ' It = (2 x 150 x 10.7^3 + 289.3 x 7.1^3) / 3 = 15.70 cm4, Iw = 289.3^2 x Iz,flange / 2 = 0.1259 dm6;
+        ' Mcr (C1 1.4, C2 -0.6, zg D/2) = 226.08 kNm; lambda_LT = 0.8558; h/b = 2.00 <= 2: curve b (0.34),
+        ' Phi = 0.8521, chi_LT = 0.7858 (curve c would give 0.7287)
+        Using u As New frmUserSection
+            Using f = RunwayBeamTests.NewCase("UB 203x133x25 ", "optSpanSimple")
+                CallPrivate(u, "frmUserSection_Load", u, EventArgs.Empty)
+                u.CallingObject = f
+                u.txtIn_1.Text = "300" : u.txtIn_2.Text = "150" : u.txtIn_3.Text = "10.7" : u.txtIn_4.Text = "7.1"
+                u.cboPreviousSections.Text = "IPE 300 plated"
+                Click(u, "cmdFinished_1_Click")
+                Assert.StartsWith("IPE 300 plated   tf = 10.7", Member(f, "lblSection").Text)
+                Assert.Equal(0.7858, CDbl(Member(f, "mChiLT")), 3)
+            End Using
+        End Using
         Using f = RunwayBeamTests.NewCase("UB 203x133x25 ", "optSpanSimple")
             Using u As New frmUserSection
                 CallPrivate(u, "frmUserSection_Load", u, EventArgs.Empty)

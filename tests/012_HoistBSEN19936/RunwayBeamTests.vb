@@ -62,6 +62,35 @@ Public Class RunwayBeamTests
     End Sub
 
     <Fact>
+    Public Sub Class3FlangeGivesMbRdOnTheElasticModulus()
+        ' UC 152x152x23 (table: h 152.4, b 152.2, tw 5.8, tf 6.8, r 7.6, Iy 1250 cm4, Iz 400 cm4, It 4.63 cm4,
+        ' Iw 0.0212 dm6) at fy 355: eps = 0.814, c/tf = (152.2 - 5.8 - 15.2) / 2 / 6.8 = 9.65 > 10 eps = 8.14,
+        ' <= 14 eps: class 3, Wel,y = 1250 / 7.62 = 164.0 cm3 (Wpl,y 184 would be class 1-2 only).
+        ' Mcr (C1 1.4, C2 -0.6, zg D/2, L 5000) = 84.66 kNm; lambda_LT = sqrt(164.0E3 x 355 / 84.66E6) = 0.829;
+        ' h/b = 1.00: curve b (0.34), lambda0 0.4, beta 0.75: Phi = 0.831, chi_LT = 0.8008; Mb,Rd = 46.63 kNm
+        Using f = NewCase("UC 152x152x23 ", "optSpanSimple")
+            Member(f, "txtFy").Text = "355"
+            Assert.Equal(0.8008, CDbl(Member(f, "mChiLT")), 3)
+            Assert.Equal(46.63, CDbl(Member(f, "mMy_Rd")), 2)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CantileverTipDeflectionIsPa2TimesL1PlusAOver3EI()
+        ' UB 305x165x40 (Iy 8500 cm4), span 4000 + cantilever 1200, P = 3 + 20 = 23 kN, Xw = 0:
+        ' delta = 23000 x 1200^2 x (4000 + 1200) / (3 x 205000 x 85.0E6) = 3.29 mm < 1200 / 250 = 4.8
+        Using f = NewCase("UB 305x165x40 ", "optSpanCantilever")
+            Member(f, "txtTrolleyWeight").Text = "3"
+            Member(f, "txtSWL").Text = "20"
+            Member(f, "txtSpan1").Text = "4000"
+            Member(f, "txtSpan2").Text = "1200"
+            Assert.Equal(3.2946, CDbl(Member(f, "mDeflection2")), 3)
+            Assert.Equal("3.29", Member(f, "lblResults10").Text)
+            Assert.Equal(Drawing.SystemColors.Control, Member(f, "lblResults10").BackColor)   ' no L/250 warning
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NoSpanTypeShowsTheErrorAndNoResults()
         Using f = NewCase(Ub457, "")
             Assert.Equal("Span type not set", Member(f, "lblError").Text)
@@ -91,7 +120,7 @@ Public Class RunwayBeamTests
         Dim err As Boolean
         Read_Input_File("Sect_UK.dat", New OpenFileDialog, err)
         Assert.False(err)
-        Assert.Equal(39, SectionsCollection.Count)
+        Assert.Equal(47, SectionsCollection.Count)
         Dim s As cSectionProperties = SectionByID("PFC 300x100x46")
         Assert.Equal("[", s.Shape)
         Assert.Equal(300, s.Depth)

@@ -161,7 +161,26 @@ Public Class EC3Tests
         w.SSTab1.SelectedIndex = 1
         Click(w, "cmd_6a_Click")
         Assert.InRange(Val(w.lblRes6.Text) - Val(w.lblRes2.Text) - 0.8 * 80000000.0 / (355 * 903600), -0.011, 0.011)
+        ' 6c, ss = 50, c = 0: kF = 2 + 6 x 50/334.6 = 2.897, le = min(kF E tw^2/(2 fy hw), 50) = 50, m1 = 170/8;
+        ' ly = le + tf sqrt(m1) = 108.54 (6.12) < (6.11) 114.91; Fcr = 0.9 kF E tw^3/hw = 837.7 kN,
+        ' lambdaF = 0.607, chiF = 0.824, F.Rd = 355 x 0.824 x 108.54 x 8 = 254.1 kN; 100/254.1
+        w.SSTab1.SelectedIndex = 1
+        w.txtSbearing.Text = "50" : w.txtCend.Text = "0"
+        Click(w, "cmd_6c_Click")
+        Assert.Equal("0.39", w.lblRes2.Text)
+        Assert.Contains("ly (from 6.5) mm = 108.54", CStr(Member(w, "mCalcDetails")))
         w.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CmTableB3TakesAlphaSWhenTheSpanMomentIsSmaller()
+        Using c As New frmCm_EC3_2005
+            c.Show()
+            c.txtMoments_0.Text = "-60" : c.txtMoments_1.Text = "30" : c.txtMoments_2.Text = "-60"
+            Click(c, "cmdExit_1_Click")
+            ' Mh = -60, psi = 1, Ms = 30 (UDL): |Ms| < |Mh|, alpha s = 30/-60 = -0.5; Cm = 0.1 - 0.8 alpha s = 0.50
+            Assert.Equal("Cm = 0.50", c.lblBeta.Text)
+        End Using
     End Sub
     <Fact>
     Public Sub StockyMemberExemptionsLeaveCrossSectionCheck()

@@ -94,6 +94,7 @@ Public Class MemberCheckTests
         h.txtHydroPresUnfact.Text = "500"
         h.txtLoadFactor.Text = "1.2"
         Click(h, "cmdApply_Click")
+        Assert.Equal(DialogResult.OK, h.DialogResult)   ' ends ShowDialog (Hide left frmMain disabled under Mono)
         ' 600 kPa factored: fp.Sd = 0.6 x 508 / (2 x 12.5) = 12.19 MPa; no rings, l = 10 m:
         ' fhe = fh = 111.89 MPa (6.19-6.21), gM = 1.15 -> (6.15) fp.Sd / fh.Rd = 0.13
         Assert.Equal("6.3.9.2 Axial compression and bending", f.lbl_res_4.Text)
@@ -120,15 +121,40 @@ Public Class MemberCheckTests
         Dim f As frmMain = MainWithCHS(273, 10)
         f.GetType().GetProperty("m_MruList", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, New cMruList("NORSOK_N004_test", "frmMainMRU", f.mnuFileM, 5), Nothing)
         Loads(f, "15000", "500", "30", "20")
+        f.txtInput_6.Text = "20" : f.txtShearVy.Text = "30" : f.txtLcrT.Text = "4000"
+        ' (6.14) Mt.Rd = 2 Ip fy / (D sqrt3 gM) = 2 x 1.4308e8 x 355 / (273 x 1.732 x 1.15) = 186.8 kNm; 20/186.8
+        Assert.Equal("0.11", f.lbl_res_24.Text)
         CallPrivate(f, "SaveData", fname)
-        Loads(f, "5000", "100", "10", "0")
-        Assert.NotEqual("1.56", f.lbl_res_9.Text)
+        Click(f, "cmdReset_Click")
+        Assert.Equal("", f.txtInput_6.Text & f.txtShearVy.Text & f.txtLcrT.Text)
+        Assert.NotEqual("0.11", f.lbl_res_24.Text)
         CallPrivate(f, "m_MruList_OpenFile", fname)
         Assert.Equal(500, Val(f.txtInput_7.Text))
         Assert.Equal(15000, Val(f.txtInput_4.Text))
         Assert.Equal("1.56", f.lbl_res_9.Text)
         Assert.Equal(515.75, Num(f.lblSecRd_2), 1)
+        Assert.Equal("0.11", f.lbl_res_24.Text)
+        Assert.Equal(30, Val(f.txtShearVy.Text))
+        Assert.Equal(4000, Val(f.txtLcrT.Text))
+        Click(f, "cmdReset_Click")
         File.Delete(fname)
+    End Sub
+
+    <Fact>
+    Public Sub RhsFilterListsTheBoxSectionsOfTheUkTable()
+        Dim f As frmMain = MainWithCHS(273, 10)
+        f.Combo_sect.Text = "British"
+        Click(f, "cmdShape_RHS_Click")
+        Assert.Equal(8, f.lstSections.Items.Count)
+        Assert.All(f.lstSections.Items.Cast(Of String)(), Sub(id) Assert.Equal("[]", SectionByID(Trim(id)).Shape))
+        f.lstSections.SelectedItem = "RHS 200x100x8 "
+        Loads(f, "3000", "0", "0", "0")
+        f.txtInput_3.Text = "3000"
+        f.txtShearVy.Text = "100"
+        ' rolled RHS 6.2.6(3): Av.y = A b/(b + h) = 4480 x 100/300 = 1493.3; Vy.Rd = 1493.3 x 355/sqrt3/1.15 = 266.2 kN
+        Assert.Equal(266.15, Num(f.lblSecRd_9), 1)
+        Assert.Equal("0.38", f.lblVy_IR.Text)
+        f.txtShearVy.Text = ""
     End Sub
 
     <Fact>

@@ -63,6 +63,20 @@ Public Class TubularJointTests
             Assert.Equal(5396.07, Lbl(f, "lbl_cap_1"), 0)
             Assert.Equal(1181.96, Lbl(f, "lbl_cap_2"), 0)
             Assert.Equal(0.35, Lbl(f, "lblIR4"), 2)
+            ' A^2 = (fa/fy)^2 + fmy^2/(1.62 fy^2); A = 69822 mm2, Z = 1.5105e7 mm3:
+            ' fa = 42.97, fmy = 13.24 MPa; A^2 = 0.01465 + 0.00086 = 0.01551, A = 0.12
+            Assert.Equal(0.12, Lbl(f, "lbl_chord_A"), 2)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BraceAngleAbove90IsCheckedAt90()
+        Using f As frmNorsokPunch = OpenJointForm()
+            EnterJoint(f, "100", {"0", "0", "0"}, {"2000", "100", "50"})
+            Member(f, "optJoint_1").Checked = True
+            ' capped to 90: the same IR as TYJointMatchesHandValues, 0.77
+            Assert.Equal("90", Member(f, "txtInput_13").Text)
+            Assert.Equal(0.77, Lbl(f, "lblIR4"), 2)
         End Using
     End Sub
 
@@ -125,6 +139,7 @@ Public Class TubularJointTests
             File.Delete(doc)
             Assert.Contains("6.4 Tubular joints", text)
             Assert.Contains("Nc.Rd       = 3150.3", text)
+            Assert.Contains("mm\tab mm\tab MPa", text)
         End Using
     End Sub
 End Class
