@@ -47,6 +47,7 @@ Public Class frmSaddle
             Exit Sub
         End If
 
+        If Not General1.AskCalcSheetData() Then Exit Sub
         AddHandler doc.PrintPage, AddressOf PrintNET
 
         If IsPrintPreview Then

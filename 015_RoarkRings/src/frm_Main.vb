@@ -178,6 +178,7 @@ cancel_line:
         ' Val gives 0 for a non-numeric count line, so nothing is loaded. The file must then hold
         ' six lines per case, or LineInput throws at end of file.
         array_count = Val(txt)
+        ReDim comb_(array_count, 6)
 
         'Clear Roark load collection
         mcolRoarkLoads = New Collection
@@ -364,7 +365,7 @@ cancel_line:
         mPi = 3.1415927
         A_2D = False
         Main()
-        RecordUse("RoarkRings", RegisteredUser)
+        RecordUse("RoarkRings", ROARK1.RegisteredUser)
         SSTab1.SelectedIndex = 0 'Tabbed dialog to the top
 
         ' Initialise the common dialog.

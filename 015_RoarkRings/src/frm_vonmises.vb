@@ -361,6 +361,7 @@ Partial Public Class frm_vonmises
             Exit Sub
         End If
 
+        If Not General1.AskCalcSheetData() Then Exit Sub
         ' The handler is added for this document only and removed afterwards, so repeated prints
         ' do not stack handlers. Preview ShowDialog blocks, so removal waits until the preview is
         ' closed.

@@ -1,0 +1,61 @@
+Imports RoarkRings
+
+Public Class TwoDTests
+    <Fact>
+    Public Sub RingHeldAtTheBottomUnderATopLoadMatchesRoarkAndIsSymmetric()
+        Dim App = RoarkTests.AppForms
+        App.frm_plots = Nothing
+        Using f = StartTests.OpenMain()
+            f.txt_degrees.Text = "5"                         ' 72 nodes, node i at (i-1) x 5 deg
+            f.SSTab1.SelectedIndex = 2
+            CallPrivate(f, "SSTab1_SelectedIndexChanged", f, EventArgs.Empty)
+            Assert.True(A_2D)
+            StartTests.AddCase(f, "img_2D2", "10", "", "0")  ' case 92: W = 10 kN down at the top
+            CallPrivate(f, "cmd_to_geometry_Click")
+        End Using
+        RoarkTests.TypeSection(App.frm_section, "1", "", "", "20", "10", "", "", "1010")
+        Click(App.frm_section, "cmd_to_analysis_Click")
+        Dim c As frm_calc_forces = App.frm_calc_forces
+        Assert.Equal(73, c.lst_nodes.Items.Count)
+        c.lst_nodes.SetSelected(37, True)                    ' node 37, at 180 deg, fixed
+        Click(c, "cmdAnalyse_Click")
+        Assert.False(c.lbl_warn.Visible, c.lbl_warn.Text)
+        ' Roark case 1 (W held by an equal W opposite), R = 1 m: M under the load = WR/pi =
+        ' 3.183 kNm, at 90 deg -WR(1/2 - 1/pi) = -1.817 kNm; 72 straight members are within 1%
+        Assert.Equal(3.183, moment_tot(1), 1)
+        Assert.InRange(moment_tot(1), 3.15, 3.22)
+        Assert.InRange(moment_tot(19), -1.84, -1.79)
+        For k As Integer = 1 To 35
+            Assert.Equal(moment_tot(1 + k), moment_tot(73 - k), 4)
+            ' deflections up to 1100 mm (a slender ring); the form's single-precision pi places
+            ' the nodes a little off true symmetry
+            Assert.InRange(Math.Abs(delta_y(1 + k) - delta_y(73 - k)), 0, 0.01)
+            Assert.InRange(Math.Abs(delta_x(1 + k) + delta_x(73 - k)), 0, 0.01)
+        Next k
+        Assert.True(delta_y(1) < 0)                          ' the top moves down
+        App.frm_deflections.Show()
+        Assert.Equal(72, App.frm_deflections.grdDeflections.Rows.Count)
+        App.frm_deflections.Close()
+        App.frm_plots.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SavedSectionReopensWithTheSameDimensions()
+        Dim file As String = IO.Path.GetTempFileName()
+        Using f As New frm_section
+            f.Show()
+            RoarkTests.TypeSection(f, "15", "200", "20", "180", "10", "15", "120", "1000")
+            SectionSave(file)
+        End Using
+        Using g As New frm_section
+            g.Show()
+            CallPrivate(g, "SectionRestore", file)
+            Assert.Equal("15", gSectionShape)
+            Assert.Equal({"200", "20", "180", "10", "15", "120", "1000"}, Enumerable.Range(0, 7).Select(Function(i) CType(Member(g, "txt_sect" & i), TextBox).Text).ToArray())
+            Assert.Equal(1000.0, gcRing.OuterRadius)
+            Assert.Equal(120.0, gcRing.InnerFlangeWidth)
+            Assert.Equal(15.0, gcRing.InnerFlangeThickness)
+        End Using
+        IO.File.Delete(file)
+    End Sub
+End Class
