@@ -421,6 +421,16 @@ Public Class cSectionProperties
         Return Math.Sqrt(i / a)
     End Function
 
+    ''' <summary>rT of a doubly symmetric I for an unbraced length Lb (m for a section in mm, ft for one
+    ''' in inches): the rT that puts the elastic lateral-torsional buckling stress Mcr/Sxx, with St Venant
+    ''' torsion and warping (G = E/2.6), in the form pi^2 E/(Lb/rT)^2. rtSymmetricIbeam when Lb is 0.</summary>
+    Public Function rtAISC_WSD_SymmetricIbeam(ByVal Lb As Double) As Double
+        If Lb <= 0 Or Zxx <= 0 Then Return rtSymmetricIbeam()
+        Dim L As Double = Lb * If(Units = "inch", 12.0, 1000.0)
+        Dim McrE As Double = Math.PI / L * Math.Sqrt(Iyy * Jtorsion / 2.6 + (Math.PI / L) ^ 2 * Iyy * Iwarping)
+        Return L * Math.Sqrt(McrE / (Math.PI ^ 2 * Zxx))
+    End Function
+
     ''' <summary>rT of a channel: compression flange plus one sixth of the web, about the axis
     ''' through their own centroid parallel to the web.</summary>
     Public Function rtSymmetricChannel() As Double

@@ -68,6 +68,12 @@ Public Class cSteelYield
     ' BS 4360 weldable structural steel grades (listed only).
     Private Shared ReadOnly BS4360_Grades As String() = {"43", "50", "55"}
 
+    ' BS 4360 minimum yield strength of the same grades by thickness.
+    Private Shared ReadOnly BS4360_Table As Object() = { _
+        New Object() {"43", 16.0, 275.0, 40.0, 265.0, 63.0, 255.0, 100.0, 245.0}, _
+        New Object() {"50", 16.0, 355.0, 40.0, 345.0, 63.0, 340.0, 100.0, 325.0}, _
+        New Object() {"55", 16.0, 450.0, 25.0, 430.0, 40.0, 415.0, 63.0, 400.0}}
+
     ''' <summary>"UK" for N/mm2 (the default) or "US" for ksi.</summary>
     Public Property OutputUnits() As String
         Get
@@ -99,7 +105,7 @@ Public Class cSteelYield
 
     ''' <summary>
     ''' Fy for Grade and thickness under a material code: "AISC", "EN10025", "BS5950_2000" or
-    ''' "NORSOK". 0 when the grade is not in that code's table or the thickness is beyond it.
+    ''' "NORSOK" or "BS4360". 0 when the grade is not in that code's table or the thickness is beyond it.
     ''' </summary>
     Public Function FyByMaterialCode(ByVal materialCode As String) As Double
         Dim fy As Double
@@ -113,6 +119,8 @@ Public Class cSteelYield
                 fy = LookUp(BS5950_Table, mGrade, mThickness)
             Case "NORSOK"
                 fy = LookUp(Norsok_Table, mGrade, mThickness)
+            Case "BS4360"
+                fy = LookUp(BS4360_Table, mGrade, mThickness)
             Case Else
                 Return 0
         End Select

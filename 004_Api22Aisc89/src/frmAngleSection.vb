@@ -277,7 +277,7 @@ Partial Friend Class frmAngleSection
 
     End Sub
 
-    Private Sub mnuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelp.Click
 
         Dim s As String
 
@@ -310,14 +310,14 @@ Partial Friend Class frmAngleSection
 
     End Sub
 
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
 
         ' False is passed here for direct printing, and the preview menu item passes True.
         PrintOutputNET(False)
 
     End Sub
 
-    Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintPreview.Click
 
         PrintOutputNET(True)
 
@@ -528,7 +528,7 @@ Partial Friend Class frmAngleSection
         txtInput_TextChanged(10)
     End Sub
 
-    Private Sub cmdViewCalcs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdViewCalcs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdViewCalcs.Click
         ' Each click opens a new, separate editor window holding the current calculation details.
         Dim f As New frmMainTextEditor
         With f
@@ -541,7 +541,7 @@ Partial Friend Class frmAngleSection
 
     End Sub
 
-    Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpAbout.Click
         DisplayAboutForm(Me, mAppName, mAppVersion, mAppVersionDate, mAppAboutMessage, mRegisteredUser)
     End Sub
 

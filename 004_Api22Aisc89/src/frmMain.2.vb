@@ -153,7 +153,7 @@ Partial Friend Class frmMain
     ''' Lengths, loads and the allowable stress factor are reset, but Cb, Cmx and Cmy in boxes 0 to
     ''' 2 keep their values.
     ''' </summary>
-    Private Sub cmdReset_Click()
+    Private Sub cmdReset_Click() Handles cmdReset.Click
         txtInput_3.Text = ""
         txtInput_4.Text = ""
         txtInput_5.Text = ""
@@ -167,7 +167,7 @@ Partial Friend Class frmMain
     End Sub
 
 #Region "User Section"
-    Private Sub cmdUserSection_Click()
+    Private Sub cmdUserSection_Click() Handles cmdUserSection.Click
         With frmUserSection
             .CallingObject = Me
             ' The units frame is disabled so the user section is entered in the units this form is
@@ -182,7 +182,7 @@ Partial Friend Class frmMain
 
 #End Region
 #Region "Combo_sect and List Box"
-    Private Sub Combo_sect_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Combo_sect_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo_sect.SelectedIndexChanged
         ' The data file is read before the list box is filled, so the list is built from the newly
         ' chosen tables.
         If IsInitializing Then Exit Sub
@@ -335,7 +335,7 @@ Partial Friend Class frmMain
 
 #End Region
 
-    Private Sub lstSections_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub lstSections_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstSections.SelectedIndexChanged
         If IsInitializing Then Exit Sub
         ' With Option Strict Off, a missing selection compares equal to "" and exits here.
         If lstSections.SelectedItem = "" Then Exit Sub
@@ -419,7 +419,7 @@ Partial Friend Class frmMain
         PassInputData()
     End Sub
 
-    Private Sub optRT_F1_3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optRT_C_F1_1.CheckedChanged
+    Private Sub optRT_F1_3_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optRT_F1_3.CheckedChanged
         If IsInitializing Then Exit Sub
         PassInputData()
     End Sub
@@ -512,7 +512,7 @@ Partial Friend Class frmMain
         PassInputData()
     End Sub
 
-    Private Sub optIsRolled_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optIsRolled_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optIsRolled.CheckedChanged
         If IsInitializing Then Exit Sub
         ' Unchecking does nothing here. The partner button's handler sets the flag, so one switch
         ' runs PassInputData twice.
@@ -522,7 +522,7 @@ Partial Friend Class frmMain
         PassInputData()
     End Sub
 
-    Private Sub optIsWelded_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optIsWelded_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optIsWelded.CheckedChanged
         ' This mirrors optIsRolled: only the newly checked button changes mIsRolled.
         If optIsWelded.Checked Then
             mIsRolled = False
@@ -539,7 +539,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_0_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_0.LostFocus
         Lost_focus_txt(txtInput_0)
     End Sub
-    Private Sub txtInput_0_TextChanged()
+    Private Sub txtInput_0_TextChanged() Handles txtInput_0.TextChanged
         txt_Input(0)
     End Sub
 
@@ -552,7 +552,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_1_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_1.LostFocus
         Lost_focus_txt(txtInput_1)
     End Sub
-    Private Sub txtInput_1_TextChanged()
+    Private Sub txtInput_1_TextChanged() Handles txtInput_1.TextChanged
         txt_Input(1)
     End Sub
 
@@ -565,7 +565,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_2_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_2.LostFocus
         Lost_focus_txt(txtInput_2)
     End Sub
-    Private Sub txtInput_2_TextChanged()
+    Private Sub txtInput_2_TextChanged() Handles txtInput_2.TextChanged
         txt_Input(2)
     End Sub
 
@@ -578,7 +578,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_3_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_3.LostFocus
         Lost_focus_txt(txtInput_3)
     End Sub
-    Private Sub txtInput_3_TextChanged()
+    Private Sub txtInput_3_TextChanged() Handles txtInput_3.TextChanged
         txt_Input(3)
     End Sub
 
@@ -591,7 +591,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_4_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_4.LostFocus
         Lost_focus_txt(txtInput_4)
     End Sub
-    Private Sub txtInput_4_TextChanged()
+    Private Sub txtInput_4_TextChanged() Handles txtInput_4.TextChanged
         txt_Input(4)
     End Sub
 
@@ -604,7 +604,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_5_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_5.LostFocus
         Lost_focus_txt(txtInput_5)
     End Sub
-    Private Sub txtInput_5_TextChanged()
+    Private Sub txtInput_5_TextChanged() Handles txtInput_5.TextChanged
         txt_Input(5)
     End Sub
 
@@ -617,7 +617,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_6_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_6.LostFocus
         Lost_focus_txt(txtInput_6)
     End Sub
-    Private Sub txtInput_6_TextChanged()
+    Private Sub txtInput_6_TextChanged() Handles txtInput_6.TextChanged
         txt_Input(6)
     End Sub
 
@@ -630,7 +630,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_7_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_7.LostFocus
         Lost_focus_txt(txtInput_7)
     End Sub
-    Private Sub txtInput_7_TextChanged()
+    Private Sub txtInput_7_TextChanged() Handles txtInput_7.TextChanged
         txt_Input(7)
     End Sub
 
@@ -643,7 +643,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_8_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_8.LostFocus
         Lost_focus_txt(txtInput_8)
     End Sub
-    Private Sub txtInput_8_TextChanged()
+    Private Sub txtInput_8_TextChanged() Handles txtInput_8.TextChanged
         txt_Input(8)
     End Sub
 
@@ -656,7 +656,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_9_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_9.LostFocus
         Lost_focus_txt(txtInput_9)
     End Sub
-    Private Sub txtInput_9_TextChanged()
+    Private Sub txtInput_9_TextChanged() Handles txtInput_9.TextChanged
         txt_Input(9)
     End Sub
 
@@ -669,7 +669,7 @@ Partial Friend Class frmMain
     Private Sub txtInput_10_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtInput_10.LostFocus
         Lost_focus_txt(txtInput_10)
     End Sub
-    Private Sub txtInput_10_TextChanged()
+    Private Sub txtInput_10_TextChanged() Handles txtInput_10.TextChanged
         txt_Input(10)
     End Sub
 

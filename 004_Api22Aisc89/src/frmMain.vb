@@ -232,10 +232,10 @@ Partial Friend Class frmMain
     End Property
 
     ''' <summary>
-    ''' This has no Handles clause and runs only when called directly. It converts section area and
-    ''' Ixx into the load unit system before showing the units form modelessly.
+    ''' It converts section area and Ixx into the load unit system before showing the units form
+    ''' modelessly.
     ''' </summary>
-    Private Sub cmd_calc_loads_Click()
+    Private Sub cmd_calc_loads_Click() Handles cmd_calc_loads.Click
         'Moved to local routine note that this is where the initial
         'LoadDataObject contnts was introcued and assigned with
         'assignLoadData_Click()
@@ -293,7 +293,7 @@ Partial Friend Class frmMain
     End Sub
 #End Region
 #Region "Batch Analysis"
-    Private Sub cmdBatchAnalysis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdBatchAnalysis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBatchAnalysis.Click
         Dim frm As frmBatchAnalysis
         ' frmBatchAnalysis here is the default form instance, so repeated clicks reuse the same
         ' window.

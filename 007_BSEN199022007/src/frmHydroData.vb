@@ -302,14 +302,14 @@ Friend Class frmHydroData
             .optHydro_0.Checked = True
         End With
 
-        ' Hide keeps the instance, so the entered values are still there when the dialog is shown
-        ' again.
-        Me.Hide()
+        ' Setting DialogResult ends ShowDialog and keeps the instance, so the entered values are
+        ' still there when the dialog is shown again.
+        Me.DialogResult = System.Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
         ' Cancel does not undo edits. The fields keep what was typed, but frmMain is not updated.
-        Me.Hide()
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub txtRingInput_4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRingInput_4.KeyPress
