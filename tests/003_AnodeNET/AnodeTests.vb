@@ -80,6 +80,23 @@ Public Class AnodeTests
     End Sub
 
     <Fact>
+    Public Sub CalcSheetPrintsTheDetailsAndEnds()
+        Dim f As frm_struct = Form()
+        Click(f, "mnu_calc_Click")
+        AnswerCalcSheetData(GetType(AnodeNET.General1))
+        GetType(modAnode).GetMethod("Print_Begin", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {Nothing, Nothing})
+        Dim pages As Integer = 0
+        Dim e As Drawing.Printing.PrintPageEventArgs
+        Do
+            e = BitmapPage(New Drawing.Bitmap(827, 1169))
+            Print_Page(Nothing, e)
+            pages += 1
+        Loop While e.HasMorePages And pages < 5
+        Assert.False(e.Cancel)
+        Assert.Equal(1, pages)
+    End Sub
+
+    <Fact>
     Public Sub AnodeAndWaveFilesRoundTrip()
         Dim f As frm_struct = Form()
         f.opt_a_1.Checked = True : f.txt_anode_d.Text = "320" : f.txt_a_in_3.Text = "612" : f.txt_hydro_0.Text = "14.5"
