@@ -192,7 +192,7 @@ Partial Friend Class frmMain
 
 #Region "Shape Manager"
     '----------------------------------------------------------------------------------------------------
-    Private Sub Combo_sect_SelectedIndexChanged()
+    Private Sub Combo_sect_SelectedIndexChanged() Handles Combo_sect.SelectedIndexChanged
 
         If IsInitialising Then Exit Sub
         Dim i As Integer
@@ -210,7 +210,7 @@ Partial Friend Class frmMain
     End Sub
 
 
-    Private Sub lstSections_SelectedIndexChanged()
+    Private Sub lstSections_SelectedIndexChanged() Handles lstSections.SelectedIndexChanged
 
         Dim exc As Exception
         If IsInitialising Then Exit Sub
@@ -337,11 +337,11 @@ Partial Friend Class frmMain
         Call KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtCol_Kx_GotFocus()
+    Private Sub txtCol_Kx_GotFocus() Handles txtCol_Kx.GotFocus
         Call Got_focus_txt(txtCol_Kx)
     End Sub
 
-    Private Sub txtCol_Kx_LostFocus()
+    Private Sub txtCol_Kx_LostFocus() Handles txtCol_Kx.LostFocus
         Call Lost_focus_txt(txtCol_Kx)
     End Sub
 
@@ -361,11 +361,11 @@ Partial Friend Class frmMain
         PassInputData()
     End Sub
 
-    Private Sub txtCol_Ky_GotFocus()
+    Private Sub txtCol_Ky_GotFocus() Handles txtCol_Ky.GotFocus
         Call Got_focus_txt(txtCol_Ky)
     End Sub
 
-    Private Sub txtCol_Ky_LostFocus()
+    Private Sub txtCol_Ky_LostFocus() Handles txtCol_Ky.LostFocus
         Call Lost_focus_txt(txtCol_Ky)
     End Sub
 #End Region
@@ -683,29 +683,29 @@ quit_sub:
 
     '---------------------------------------------------------------------------
 
-    Private Sub txtInput_0_TextChanged()
+    Private Sub txtInput_0_TextChanged() Handles txtInput_0.TextChanged
         Call InputData(0)
     End Sub
     Private Sub txtInput_0_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_0.KeyPress
         Call KeyPress_TAB(e)
     End Sub
-    Private Sub txtInput_0_GotFocus()
+    Private Sub txtInput_0_GotFocus() Handles txtInput_0.GotFocus
         Call Got_focus_txt(txtInput_0)
     End Sub
-    Private Sub txtInput_0_LostFocus()
+    Private Sub txtInput_0_LostFocus() Handles txtInput_0.LostFocus
         Call Lost_focus_txt(txtInput_0)
     End Sub
 
-    Private Sub txtInput_1_TextChanged()
+    Private Sub txtInput_1_TextChanged() Handles txtInput_1.TextChanged
         Call InputData(1)
     End Sub
     Private Sub txtInput_1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_1.KeyPress
         Call KeyPress_TAB(e)
     End Sub
-    Private Sub txtInput_1_GotFocus()
+    Private Sub txtInput_1_GotFocus() Handles txtInput_1.GotFocus
         Call Got_focus_txt(txtInput_1)
     End Sub
-    Private Sub txtInput_1_LostFocus()
+    Private Sub txtInput_1_LostFocus() Handles txtInput_1.LostFocus
         Call Lost_focus_txt(txtInput_1)
     End Sub
 
