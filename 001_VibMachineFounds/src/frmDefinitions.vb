@@ -35,5 +35,6 @@ Friend Class frmDefinitions
             "RX RY RZ rotations about the X, Y, Z axes (radians)." & vbCrLf & _
             "Data     points whose vibration amplitudes are reported." & vbCrLf & _
             "points"
+        txtDefinitions.Select(0, 0)
     End Sub
 End Class

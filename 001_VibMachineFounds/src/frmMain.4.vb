@@ -151,7 +151,7 @@ Partial Friend Class frmMain
 
         ' Tab 3: piles
         p = _tabMain_TabPage3
-        Frame2 = New GroupBox With {.Text = "Generate a rectangular pile group", .Location = New Point(8, 4), .Size = New Size(250, 170)}
+        Frame2 = New GroupBox With {.Text = "Generate a rectangular pile group", .Location = New Point(8, 4), .Size = New Size(250, 200)}
         p.Controls.Add(Frame2)
         _lblPiles_0 = Lbl(Frame2, "X of first pile", 8, 20, 130) : txtPiles_0 = Txt(Frame2, 150, 18, 80)
         _lblPiles_1 = Lbl(Frame2, "Y of first pile", 8, 44, 130) : txtPiles_1 = Txt(Frame2, 150, 42, 80)
@@ -159,15 +159,15 @@ Partial Friend Class frmMain
         _lblPiles_3 = Lbl(Frame2, "Number along Y", 8, 92, 130) : txtPiles_3 = Txt(Frame2, 150, 90, 80)
         _lblPiles_4 = Lbl(Frame2, "Spacing", 8, 116, 130) : txtPiles_4 = Txt(Frame2, 150, 114, 80)
         cmdGeneratePiles = Btn(Frame2, "Generate", 8, 140, 80)
-        lblPileGenError = Lbl(Frame2, "", 92, 144, 150)
+        lblPileGenError = Lbl(Frame2, "", 8, 164, 236, 32)
         lblPileGenError.ForeColor = Color.Red
-        Frame1 = New Panel With {.Location = New Point(8, 178), .Size = New Size(250, 50)}
+        Frame1 = New Panel With {.Location = New Point(8, 208), .Size = New Size(250, 50)}
         p.Controls.Add(Frame1)
         optPileShape_0 = Opt(Frame1, "Square", 4, 2, 80)
         optPileShape_1 = Opt(Frame1, "Circular", 90, 2, 80)
         _lblPiles_5 = Lbl(Frame1, "Breadth / diameter", 4, 26, 140) : txtPileData_0 = Txt(Frame1, 150, 24, 80)
-        _lblPiles_6 = Lbl(p, "Piles: number, X, Y", 8, 232, 200)
-        gridPiles = Grid(p, 8, 250, 250, 160, "Pile", "X", "Y")
+        _lblPiles_6 = Lbl(p, "Piles: number, X, Y", 8, 258, 200)
+        gridPiles = Grid(p, 8, 276, 250, 134, "Pile", "X", "Y")
         cmdPiles_0 = Btn(p, "Add row", 8, 414, 80)
         cmdPiles_1 = Btn(p, "Delete row", 92, 414, 80)
         _lblPiles_7 = Lbl(p, "Stiffness of one pile", 270, 6, 200)

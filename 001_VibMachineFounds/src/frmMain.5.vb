@@ -31,7 +31,7 @@ Partial Friend Class frmMain
         mAppName = "Machine foundation vibration"
         mAppVersion = My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build
         mAppVersionDate = ""
-        mAppAboutMessage = "Mass properties of a machine foundation and its equipment, the foundation as a rigid block on soil springs (CP 2012, Barkan) or on piles: natural frequencies, mode shapes and forced vibration."
+        mAppAboutMessage = "Mass properties of a machine foundation; the rigid block on soil (CP 2012, Barkan) or on piles: frequencies, modes, forced vibration."
         mHomeDirectory = Application.StartupPath
         mHelpFile = Path.Combine(mHomeDirectory, "VibMachineFounds.chm")
         mSaveDir = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -161,6 +161,11 @@ Partial Friend Class frmMain
         If sender Is gridMass Then mUsingGrid = conBASE
         If sender Is gridPiles Then mUsingGrid = conPILE
         If sender Is gridDataPoints Then mUsingGrid = conDATAPOINTS
+    End Sub
+
+    ''' <summary>A right click does not enter a grid: the context menu acts on the grid it was opened over.</summary>
+    Private Sub dgvContextMenuStrip_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dgvContextMenuStrip.Opening
+        grid_Enter(dgvContextMenuStrip.SourceControl, e)
     End Sub
 
     Private Function UsingGrid() As DataGridView

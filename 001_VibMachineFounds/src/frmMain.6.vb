@@ -164,7 +164,7 @@ Partial Friend Class frmMain
             For c As Integer = 0 To 3
                 If Not IsNumeric(Cell(gridDataPoints, r, c)) Then bad = True
             Next
-            If bad OrElse mcolDataPoints.Contains(Cell(gridDataPoints, r, 0)) Then
+            If bad OrElse mcolDataPoints.Contains(CStr(CInt(Cell(gridDataPoints, r, 0)))) Then
                 lstErrors.Items.Add("Data point row " & (r + 1) & ": enter a new point number and X, Y, Z.")
                 ok = False
                 Continue For

@@ -365,6 +365,7 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub mnuSlabWord_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuSlabWord.Click
+        If mResultsObject Is Nothing OrElse mResultsObject.PileGroup IsNot Nothing Then lstErrors.Items.Add("Run the analysis of the block on soil first.") : Exit Sub
         WordReport(CP2012Lines().Concat(DynamicLines()).Concat(DataPointLines()))
     End Sub
 

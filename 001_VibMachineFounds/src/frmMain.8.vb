@@ -188,6 +188,7 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub mnuPileAnalysisWord_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPileAnalysisWord.Click
+        If mResultsObject Is Nothing OrElse mResultsObject.PileGroup Is Nothing Then lstErrors.Items.Add("Run the analysis of the pile foundation first.") : Exit Sub
         WordReport(PileAnalysisLines().Concat(PileLoadLines()).Concat(DynamicLines()).Concat(DataPointLines()))
     End Sub
 

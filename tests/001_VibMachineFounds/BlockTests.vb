@@ -39,6 +39,16 @@ Public Class BlockTests
     End Sub
 
     <Fact>
+    Public Sub DataPointNumberTypedTwiceIsRefused()
+        Using f = Block(NewMain())
+            ' "01" is point 1 again
+            AddRow(f, "gridDataPoints", "1", "0", "0", "0") : AddRow(f, "gridDataPoints", "01", "1", "0", "0")
+            Click(f, "cmdRunCP2012_Click")
+            Assert.Contains("Data point row 2: enter a new point number and X, Y, Z.", CType(Member(f, "lstErrors"), ListBox).Items.Cast(Of String))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SlabReportEndsAfterItsThreeSections()
         Using f = BlockOnSoil("100", "10")
             ' main page, frequencies and modes, data points
