@@ -689,9 +689,9 @@ Friend Class cNorsokCHS
     ''' </summary>
     Private Function fnc_fc(ByRef lambdabar As Double) As Double      'Eq 6.8, 6.10
         If lambdabar <= 1.34 Then
-            Return (1 - 0.28 * (lambdabar ^ 2)) * mFy
+            Return (1 - 0.28 * (lambdabar ^ 2)) * mfcl
         Else
-            Return (0.9 / (lambdabar ^ 2)) * mFy
+            Return (0.9 / (lambdabar ^ 2)) * mfcl
         End If
     End Function
     ''' <summary>

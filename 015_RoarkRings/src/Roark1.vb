@@ -749,8 +749,8 @@ Public Module ROARK1
         If A_2D Then Return (i - 1) * step_phase Else Return i * step_phase
     End Function
 
-    ''' <summary>A polar diagram: values drawn out from the ring (+ve outward), the largest at w/5.</summary>
-    Private Function DrawPolarBMP(ByVal values() As Double, ByVal w As Integer, ByVal h As Integer, ByVal units As String) As Image
+    ''' <summary>A polar diagram: values drawn out from the ring (+ve outward, or inward with sign -1), the largest at w/5.</summary>
+    Private Function DrawPolarBMP(ByVal values() As Double, ByVal w As Integer, ByVal h As Integer, ByVal units As String, Optional ByVal sign As Integer = 1) As Image
         Dim g As Graphics = Nothing
         Dim bmp As Bitmap = NewRingBitmap(w, h, g)
         Dim first, last, i As Integer
@@ -765,7 +765,7 @@ Public Module ROARK1
         Dim r0 As Double = w / 4, k As Double = (w / 5) / Math.Abs(vmax)
         Dim pts(last - first + 1) As PointF
         For i = first To last
-            Dim a As Double = ResultAngle(i), r As Double = r0 + k * values(i)
+            Dim a As Double = ResultAngle(i), r As Double = r0 + sign * k * values(i)
             pts(i - first) = New PointF(r * Math.Sin(a), -r * Math.Cos(a))
             g.DrawLine(Pens.LightGray, CSng(r0 * Math.Sin(a)), CSng(-r0 * Math.Cos(a)), pts(i - first).X, pts(i - first).Y)
         Next i
@@ -778,7 +778,8 @@ Public Module ROARK1
     End Function
 
     Public Function DrawBendingMomentBMP(ByVal w As Integer, ByVal h As Integer) As Image
-        Return DrawPolarBMP(moment_tot, w, h, "kNm")
+        ' +ve M is tension inside: drawn inward, on the tension side, as the results form's note says
+        Return DrawPolarBMP(moment_tot, w, h, "kNm", -1)
     End Function
 
     Public Function DrawShearForceBMP(ByVal w As Integer, ByVal h As Integer) As Image

@@ -13,6 +13,7 @@ Public Class frm_geometry
     Public Sub New()
         MyBase.New()
         Me.Text = "Ring geometry - Roark analysis"
+        Frame1.Text = "Ring input data  (Roark analysis)"
         cmdAnalyse = New System.Windows.Forms.Button
         With cmdAnalyse
             .Name = "cmdAnalyse"

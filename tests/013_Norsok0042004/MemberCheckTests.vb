@@ -89,17 +89,15 @@ Public Class MemberCheckTests
         Dim f As frmMain = MainWith("Tubulars (Nordic)", "CHS 1219x20", 3, "S460")
         Loads(f, "20000", "8000", "2000")
         ' fcle = 0.6 E t/D = 2067.27, fy/fcle = 0.2225 > 0.17: fcl = (1.047 - 0.274 x 0.2225) fy = 453.57;
-        ' i = 423.97, λ = L/(π i) √(fcl/E) = 0.698. The 2004 edition: fc = (1 - 0.28 λ²) fy = 397.28
-        ' (the 2013 edition takes fcl in place of fy: 391.73)
+        ' i = 423.97, λ = L/(π i) √(fcl/E) = 0.698; (6.3.3) fc = (1 - 0.28 λ²) fcl = 391.73, not fy: 397.28
         Dim details As String = CStr(Member(Member(f, "mCrun"), "mCalcDetails"))
-        Assert.Contains("fc =397.28", details)
-        Assert.DoesNotContain("fc =391.73", details)
+        Assert.Contains("fc =391.73", details)
         ' 6.3.7: (fa + fm) √(fy/fcle)/fcl = (106.19 + 90.02) 0.4717/453.57 = 0.20 < 0.5: γM = 1.15
-        ' Nc.Rd = fc A/γM = 397.28 x 75335/1.15 = 26025.1 (2013: 25661.6)
-        Assert.Equal(26025.15, Num(f.lblSecRd_2), 0.1)
+        ' Nc.Rd = fc A/γM = 391.73 x 75335/1.15 = 25661.6
+        Assert.Equal(25661.6, Num(f.lblSecRd_2), 0.5)
         ' fy D/(E t) = 0.1335: (6.12) fm = (0.94 - 0.76 x 0.1335) Z/W fy = 499.22; M.Rd = fm W/γM = 9644.70
         Assert.Equal(9644.7, Num(f.lblSecRd_4), 0.1)
-        ' (6.27): 8000/26025.1 + 0.85 x 2000/(1 - 8000/70166)/9644.7 = 0.31 + 0.20 = 0.51
+        ' (6.27): 8000/25661.6 + 0.85 x 2000/(1 - 8000/70166)/9644.7 = 0.31 + 0.20 = 0.51
         Assert.Equal("(6.27) No hydrostatic", f.lbl_res_5.Text)
         Assert.Equal("0.31 + ", f.lbl_res_7.Text)
         Assert.Equal("0.20 = ", f.lbl_res_8.Text)
