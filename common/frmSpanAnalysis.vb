@@ -118,6 +118,12 @@ Public Class frmSpanAnalysis
         Return True
     End Function
 
+    ''' <summary>The analysis of the beam as entered, for a calling form that reads the diagrams; Nothing on bad input.</summary>
+    Friend Function AnalysisResults() As cBeamAnalysis
+        If Not Analyse() Then Return Nothing
+        Return mBA
+    End Function
+
     Private Sub cmdAnalyse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAnalyse.Click
         Analyse()
     End Sub

@@ -119,7 +119,7 @@ Partial Friend Class frmBatchAnalysis
             End If
             f.txtInput_3.Text = CStr(L) : f.txtInput_4.Text = CStr(L) : f.txtInput_5.Text = CStr(L)
             f.MomentMajor = Math.Round(M, 4)
-            Dim run As cApiAiscWsdRun = f.CodeCheckObject
+            Dim run As Object = f.CodeCheckObject
             mRatios.Add(run.MaxRatio)
             lstResults.Items.Add("L = " & L & " m   w = " & Format(w, "0.000") & " kN/m   M = " & Format(M, "0.00") & " kN-m   ratio = " & Format(run.MaxRatio, "0.000") & If(run.MaxRatio <= 1, "  PASS", "  FAIL"))
         Next

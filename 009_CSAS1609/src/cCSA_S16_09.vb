@@ -104,6 +104,8 @@ Public Class cCSA_S16_09
                 flangeF = New Double() {13000 / Fy, 18000 / Fy, 66000 / Fy}
                 flangeC = 23000 / Fy
         End Select
+        SlenderX = If(Lx > 0, Kx * Lx / S.rxx, 0)
+        SlenderY = If(Ly > 0, Ky * Ly / S.ryy, 0)
         ClassFlexure = Math.Max(ClassOf(FlangeRatio, flangeF), If(sh = "O", 1, ClassOf(WebRatio, webF)))
         ClassCompression = If(FlangeRatio <= flangeC And WebRatio <= webC, 3, 4)
         Note("")
@@ -121,8 +123,6 @@ Public Class cCSA_S16_09
         End If
 
         ' 13.3 compression: flexural buckling about both axes, torsional / flexural-torsional buckling
-        SlenderX = If(Lx > 0, Kx * Lx / S.rxx, 0)
-        SlenderY = If(Ly > 0, Ky * Ly / S.ryy, 0)
         Fex = Euler(SlenderX) : Fey = Euler(SlenderY) : Fet = Double.PositiveInfinity
         Dim r0sq As Double = S.rxx ^ 2 + S.ryy ^ 2
         If Lz > 0 And (sh = "I" Or sh = "[") Then

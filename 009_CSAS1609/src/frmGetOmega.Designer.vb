@@ -18,11 +18,8 @@ Partial Class frmGetOmega
         Me.Label3 = New Label With {.Text = "Loads between supports (13.8.5)", .Location = New Point(12, 92), .Size = New Size(250, 16)}
         Me.cboLoading = New ComboBox With {.Name = "cboLoading", .DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(12, 110), .Size = New Size(250, 21)}
         Me.cboLoading.Items.AddRange(New Object() {"None: ω1 = 0.6 - 0.4κ ≥ 0.4", "Distributed or a series of point loads: ω1 = 1.0", "Concentrated load or moment: ω1 = 0.85"})
-        Me.Label4 = New Label With {.Text = "Moments for ω2 (13.6), optional: Mmax, and at the quarter, centre and three-quarter points Ma, Mb, Mc", .Location = New Point(12, 140), .Size = New Size(260, 44)}
+        Me.Label4 = New Label With {.Text = "Largest moment within the length, optional: ω2 = 1.0 when it exceeds M2 (13.6)", .Location = New Point(12, 140), .Size = New Size(260, 44)}
         Me.txtMmax = New TextBox With {.Name = "txtMmax", .Location = New Point(12, 186), .Size = New Size(60, 20)}
-        Me.txtMa = New TextBox With {.Name = "txtMa", .Location = New Point(78, 186), .Size = New Size(60, 20)}
-        Me.txtMb = New TextBox With {.Name = "txtMb", .Location = New Point(144, 186), .Size = New Size(60, 20)}
-        Me.txtMc = New TextBox With {.Name = "txtMc", .Location = New Point(210, 186), .Size = New Size(60, 20)}
         Me.lblKappa = New Label With {.Name = "lblKappa", .Location = New Point(12, 216), .Size = New Size(120, 16)}
         Me.lblOmega1 = New Label With {.Name = "lblOmega1", .Location = New Point(12, 236), .Size = New Size(120, 16)}
         Me.lblOmega2 = New Label With {.Name = "lblOmega2", .Location = New Point(12, 256), .Size = New Size(120, 16)}
@@ -31,7 +28,7 @@ Partial Class frmGetOmega
         Me.cmdOmega2 = New Button With {.Name = "cmdOmega2", .Text = "Use as ω2", .Location = New Point(150, 264), .Size = New Size(120, 24)}
         Me.cmdClose = New Button With {.Name = "cmdClose", .Text = "Close", .Location = New Point(150, 296), .Size = New Size(120, 24)}
         Me.cboLoading.SelectedIndex = 0
-        Me.Controls.AddRange(New Control() {Label1, txtM1, Label2, txtM2, optSingle, optDouble, Label3, cboLoading, Label4, txtMmax, txtMa, txtMb, txtMc, _
+        Me.Controls.AddRange(New Control() {Label1, txtM1, Label2, txtM2, optSingle, optDouble, Label3, cboLoading, Label4, txtMmax, _
             lblKappa, lblOmega1, lblOmega2, cmdOmega1x, cmdOmega1y, cmdOmega2, cmdClose})
         Me.ClientSize = New Size(284, 330)
         Me.FormBorderStyle = FormBorderStyle.FixedToolWindow
@@ -40,7 +37,7 @@ Partial Class frmGetOmega
     End Sub
 
     Friend WithEvents Label1, Label2, Label3, Label4, lblKappa, lblOmega1, lblOmega2 As Label
-    Friend WithEvents txtM1, txtM2, txtMmax, txtMa, txtMb, txtMc As TextBox
+    Friend WithEvents txtM1, txtM2, txtMmax As TextBox
     Friend WithEvents optSingle, optDouble As RadioButton
     Friend WithEvents cboLoading As ComboBox
     Friend WithEvents cmdOmega1x, cmdOmega1y, cmdOmega2, cmdClose As Button

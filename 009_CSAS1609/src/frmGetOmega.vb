@@ -1,14 +1,14 @@
 ''' <summary>
 ''' The moment gradient factors from the moments along the member: omega1 (S16-09 13.8.5) from the end
-''' moments and the loading between supports, omega2 (13.6) from the end moments, or from the
-''' moments at the quarter points when they are given. "Use" sends a value back to frmMain.
+''' moments and the loading between supports, omega2 (13.6) from the end moments, or 1.0 when a
+''' moment within the length is larger than the larger end moment. "Use" sends a value back to frmMain.
 ''' </summary>
 Public Class frmGetOmega
     Private mOmega1, mOmega2 As Double
 
     ''' <summary>kappa = M1/M2, the smaller over the larger end moment, positive in double curvature.</summary>
     Private Sub Recalculate() Handles txtM1.TextChanged, txtM2.TextChanged, optDouble.CheckedChanged, cboLoading.SelectedIndexChanged, _
-            txtMmax.TextChanged, txtMa.TextChanged, txtMb.TextChanged, txtMc.TextChanged
+            txtMmax.TextChanged
         Dim m1 As Double = Math.Abs(Val(txtM1.Text)), m2 As Double = Math.Abs(Val(txtM2.Text))
         Dim kappa As Double = 0
         If Math.Max(m1, m2) > 0 Then kappa = Math.Min(m1, m2) / Math.Max(m1, m2) * If(optDouble.Checked, 1, -1)
@@ -18,8 +18,8 @@ Public Class frmGetOmega
             Case Else : mOmega1 = Math.Max(0.6 - 0.4 * kappa, 0.4)
         End Select
         Dim mmax As Double = Math.Abs(Val(txtMmax.Text))
-        If mmax > 0 Then
-            mOmega2 = 4 * mmax / Math.Sqrt(mmax ^ 2 + 4 * Val(txtMa.Text) ^ 2 + 7 * Val(txtMb.Text) ^ 2 + 4 * Val(txtMc.Text) ^ 2)
+        If mmax > Math.Max(m1, m2) Then
+            mOmega2 = 1.0
         Else
             mOmega2 = 1.75 + 1.05 * kappa + 0.3 * kappa ^ 2
         End If

@@ -30,6 +30,7 @@ Partial Friend Class frmMain
     Private Shared Function Lst(ByVal p As Control, ByVal name As String, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer) As ListBox
         Dim l As ListBox = Place(New ListBox, p, name, "", x, y, w, h)
         l.IntegralHeight = False
+        l.HorizontalScrollbar = True
         Return l
     End Function
     Private Shared Function Pnl(ByVal p As Control, ByVal name As String, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer) As Panel

@@ -62,7 +62,7 @@ Partial Friend Class frmMain
         frm.Show()
         frm.CallingForm = Me
         frm.IsCalledFromExe = True
-        frm.Units = "SI"
+        frm.Units = mLoadUnits
         frm.fraUnits.Visible = False
         frm.cmdUseMomentValue.Visible = True
         frm.cmdUseShearValue.Visible = True

@@ -45,6 +45,8 @@
 	Public WithEvents optShape_CHS As System.Windows.Forms.RadioButton
 	Public WithEvents optShape_UB As System.Windows.Forms.RadioButton
 	Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+	' Callers that take only doubly symmetric sections disable this choice; the form builds equal flanges, so it starts disabled.
+	Public WithEvents optSymmetry_1 As System.Windows.Forms.RadioButton
 	Public WithEvents Label4 As System.Windows.Forms.Label
 	Public WithEvents lbl_PG As System.Windows.Forms.Label
 	Public WithEvents lblSy As System.Windows.Forms.Label
@@ -755,6 +757,8 @@
 		Me.BackColor = System.Drawing.SystemColors.Control
 		Me.ClientSize = New System.Drawing.Size(582, 226)
 		Me.ControlBox = False
+		Me.optSymmetry_1 = New System.Windows.Forms.RadioButton With {.Location = New System.Drawing.Point(9, 190), .Size = New System.Drawing.Size(169, 17), .Text = "Singly symmetric I", .Enabled = False, .Name = "optSymmetry_1"}
+		Me.Controls.Add(Me.optSymmetry_1)
 		Me.Controls.Add(Me.fraUnits)
 		Me.Controls.Add(Me.cboPreviousSections)
 		Me.Controls.Add(Me.cmdFinished_1)

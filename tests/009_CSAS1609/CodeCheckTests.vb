@@ -86,6 +86,8 @@ Public Class CodeCheckTests
             CallPrivate(g, "cmdUse_Click", g.cmdOmega2, EventArgs.Empty)
             g.optSingle.Checked = True
             Assert.Equal("ω2 = 1.300", g.lblOmega2.Text)
+            g.txtMmax.Text = "120"                              '13.6: a moment within the length above M2 = 100 gives omega2 = 1.0
+            Assert.Equal("ω2 = 1.000", g.lblOmega2.Text)
         End Using
         Assert.Equal("2.35", f.txtInput_2.Text)
         Assert.Equal("ω2 = 2.35", f.lbl_res_9.Text)

@@ -485,10 +485,10 @@ Public Class frmAISC360_16_Tee
 
         DisplayError(Me.lblError, "clear")
 
-        ' The checks run in this order and only the first failure is reported. Limits apply to the
-        ' number as typed, before unit conversion. A blank Fy reads as 0, so this is the first
+        ' The checks run in this order and only the first failure is reported. The Fy limits apply to
+        ' Fy in MPa, whatever the units typed. A blank Fy reads as 0, so this is the first
         ' message on an empty form.
-        If mFy < 100.0# Or mFy > 800.0# Then
+        If mFy * mcvF * 6.895 < 100.0# Or mFy * mcvF * 6.895 > 800.0# Then
             DisplayError(Me.lblError, "100 > Fy > 800 MPa")
             HaveError = True
             Exit Sub
@@ -817,6 +817,7 @@ Public Class frmAISC360_16_Tee
             Exit Sub
         End If
 
+        If Not General1.AskCalcSheetData() Then Exit Sub
         'Add handler
         AddHandler fd_print.PrintPage, AddressOf Print_Output
 

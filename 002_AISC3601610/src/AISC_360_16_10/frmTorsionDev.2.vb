@@ -126,7 +126,6 @@ Partial Public Class frmTorsionDev
         SetUp_dgv_output(dgvResults)
         SetUp_dgv_output(dgvTop10)
 
-        On Error GoTo 0
     End Sub
     '===========================================================
     Private Sub frmMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -224,7 +223,7 @@ Partial Public Class frmTorsionDev
         End Try
     End Sub
 
-    Private Sub cboSections_SelectedIndexChanged()
+    Private Sub cboSections_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSections.SelectedIndexChanged
         ' With Option Strict Off, a Nothing SelectedItem also compares equal to "" and is skipped
         ' here.
         If cboSections.SelectedItem = "" Then
@@ -377,7 +376,7 @@ Partial Public Class frmTorsionDev
         PrintOutput(False)
     End Sub
 
-    Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintPreview.Click
         PrintOutput(True)
     End Sub
     Private Sub mnuPrintWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -436,7 +435,7 @@ Partial Public Class frmTorsionDev
         General1.DisplayAboutForm(Me, mAppName, mAppVersion, mAppVersionDate, mAppAboutMessage, mRegisteredUser)
     End Sub
 
-    Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpen.Click
         ' Let the user select the file to open
 
         dlgOpen.Title = "Open existing data file"
@@ -447,7 +446,7 @@ Partial Public Class frmTorsionDev
         End If
     End Sub
 
-    Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
         'opens a file dialog to allow a user to enter a file name to save
         'writes the details of the current load case analysis to that file
         dlgSave.Title = "Save code check data"
@@ -459,7 +458,7 @@ Partial Public Class frmTorsionDev
             m_MruList.Add(dlgSave.FileName)
         End If
     End Sub
-    Private Sub optDesignLRFD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optDesignLRFD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDesignLRFD.CheckedChanged
         If IsInitialising Then Exit Sub
         ' Both design option buttons raise this event on a switch, so SetScreenForDesignMethod
         ' runs twice, once from each handler.
@@ -469,7 +468,7 @@ Partial Public Class frmTorsionDev
         SetScreenForDesignMethod()
     End Sub
 
-    Private Sub optDesignASD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub optDesignASD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optDesignASD.CheckedChanged
         If IsInitialising Then Exit Sub
         If optDesignASD.Checked Then
             mDesignMethod = "ASD"
@@ -477,7 +476,7 @@ Partial Public Class frmTorsionDev
         SetScreenForDesignMethod()
     End Sub
     '*************************************
-    Private Sub cmdShape_I_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdShape_I_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShape_I.Click
         Dim iSecordD As Integer
         iSecordD = mSectPropsData.LoadSectionsComboBoxByShape("I", cboSections, mReverseOrder)
         ' When no sections of this shape are found, mSelectedShape keeps its previous value, so
@@ -489,7 +488,7 @@ Partial Public Class frmTorsionDev
         End If
     End Sub
 
-    Private Sub cmdShape_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdShape_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShape_C.Click
         Dim iSecordD As Integer
         iSecordD = mSectPropsData.LoadSectionsComboBoxByShape("[", cboSections, mReverseOrder)
         If iSecordD = 0 Then
@@ -500,7 +499,7 @@ Partial Public Class frmTorsionDev
     End Sub
 
     '*************************************
-    Private Sub cmdShape_reverse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdShape_reverse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShape_reverse.Click
         Dim iSecordD As Integer
         ' Reloads the current shape filter in the opposite order. After a new section file this is
         ' "ALL".
@@ -530,63 +529,63 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub txtTorque_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtTorque_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTorque.Enter
         General1.Got_focus_txt(txtTorque)
         lbl_Fy_set.Enabled = True
     End Sub
 
-    Private Sub txtTorque_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtTorque_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtTorque.Leave
         General1.Lost_focus_txt(txtTorque)
     End Sub
 
-    Private Sub txtTorque_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTorque_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtTorque.KeyPress
         General1.KeyPress_TAB(eventArgs)
     End Sub
 
-    Private Sub txtTorque_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtTorque_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTorque.TextChanged
         InputTextChanged(1)
     End Sub
 
-    Private Sub txtZ_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtZ_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaL.Enter
         General1.Got_focus_txt(txtAlphaL)
         lbl_Fy_set.Enabled = True
     End Sub
 
-    Private Sub txtZ_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtZ_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaL.Leave
         General1.Lost_focus_txt(txtAlphaL)
     End Sub
 
-    Private Sub txtZ_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtZ_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAlphaL.KeyPress
         General1.KeyPress_TAB(eventArgs)
     End Sub
 
-    Private Sub txtZ_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtZ_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAlphaL.TextChanged
         InputTextChanged(2)
     End Sub
 
-    Private Sub txtSpan_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtSpan_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSpan.Enter
         General1.Got_focus_txt(txtSpan)
         lbl_Fy_set.Enabled = True
     End Sub
 
-    Private Sub txtSpan_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtSpan_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSpan.Leave
         General1.Lost_focus_txt(txtSpan)
     End Sub
 
-    Private Sub txtSpan_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtSpan_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSpan.KeyPress
         General1.KeyPress_TAB(eventArgs)
     End Sub
 
-    Private Sub txtSpan_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSpan_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSpan.TextChanged
         InputTextChanged(4)
     End Sub
 
-    Private Sub btnRunCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRunCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRunCheck.Click
         mUseCheckPointsTable = True
         RunCheck()
     End Sub
 
-    Private Sub btnDGVdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDGVdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDGVdelete.Click
         'delete selected rows from the datagrid view
         For Each r As DataGridViewRow In Me.dgvFlexPoints.SelectedRows
             ' Removing the uncommitted new row throws. The exception is swallowed so that the
@@ -602,7 +601,7 @@ Partial Public Class frmTorsionDev
         SaveCheckPointsCollection()
     End Sub
 
-    Private Sub lsvLoadCases_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lsvLoadCases_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lsvLoadCases.SelectedIndexChanged
         'display the load case and set appropriate screen controls
         'handles grpLoadCase which frames the component controls
         'handles lsvLoadCases which is contained in the grpLoadCase frame
@@ -640,7 +639,7 @@ Partial Public Class frmTorsionDev
         End If
 
     End Sub
-    Private Sub cmdUserSection_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdUserSection_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUserSection.Click
         'open and fill the user member properties form
         frmUserSection.CallingObject = Me
         frmUserSection.Show()
@@ -656,7 +655,7 @@ Partial Public Class frmTorsionDev
         End If
     End Sub
 
-    Private Sub btnRun2Danalysis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnRun2Danalysis_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRun2Danalysis.Click
         'set command for RunCheck() to fill the check points table
         'If this is not being used, then fill the 1-d array of loading and vee
         mUseCheckPointsTable = False
@@ -665,11 +664,11 @@ Partial Public Class frmTorsionDev
         btnAnalyse2D.Enabled = True
     End Sub
 
-    Private Sub btnAnalyse2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnAnalyse2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnalyse2D.Click
         Run2DAnalysisCheck()
     End Sub
 
-    Private Sub btnHelp2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnHelp2D_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp2D.Click
         Dim s As String
 
         s = "Press the 'Run 2D analysis' button to see the analysis form." & vbCrLf
@@ -679,7 +678,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
 
-    Private Sub dgvTop10_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs)
+    Private Sub dgvTop10_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs) Handles dgvTop10.SortCompare
         ' ROW sort compare is not allowed in DataGridView, only by column
         ' This code (SortCompare) makes the whole column name return as the
         ' "sort value" for all rows. The code block sorts whatever was
@@ -690,7 +689,7 @@ Partial Public Class frmTorsionDev
         e.Handled = True
     End Sub
 
-    Private Sub dgvResults_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs)
+    Private Sub dgvResults_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs) Handles dgvResults.SortCompare
         ' ROW sort compare is not allowed in DataGridView, only by column
         ' This code (SortCompare) makes the whole column name return as the
         ' "sort value" for all rows. The code block sorts whatever was
@@ -700,7 +699,7 @@ Partial Public Class frmTorsionDev
         e.Handled = True
     End Sub
 
-    Private Sub dgvTop10_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvTop10_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTop10.CellContentClick
         ' The collapsed and expanded sizes share a bottom edge at 261 px (0 + 261 and 82 + 179),
         ' so the grid grows upward only.
         mTop10Expanded = Not mTop10Expanded
@@ -721,7 +720,7 @@ Partial Public Class frmTorsionDev
         End With
     End Sub
 
-    Private Sub dgvFlexPoints_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvFlexPoints_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvFlexPoints.CellContentClick
         mFlexPointsExpanded = Not mFlexPointsExpanded
         With dgvFlexPoints
             'bring the chosen dgv to the front above the other one
@@ -739,7 +738,7 @@ Partial Public Class frmTorsionDev
         End With
     End Sub
 
-    Private Sub dgvResults_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgvResults_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvResults.CellContentClick
         mResultsExpanded = Not mResultsExpanded
 
         With dgvResults
