@@ -493,9 +493,9 @@ Friend Class cBSEN19902run
                     PassFail(.lblPass_Fail_1, sum)
 
                     .lbl_res_11.Text = "(13.4-20)"
-                    sum = mCC.ir4 + mCC.ir5
-                    .lbl_res_13.Text = Format(mCC.ir4, "0.00") & " + "
-                    .lbl_res_14.Text = Format(mCC.ir5, "0.00") & " = "
+                    sum = mCC.ir3 + mCC.ir4
+                    .lbl_res_13.Text = Format(mCC.ir3, "0.00") & " + "
+                    .lbl_res_14.Text = Format(mCC.ir4, "0.00") & " = "
                     .lbl_res_15.Text = Format(sum, "0.00")
                     PassFail(.lblPass_Fail_2, sum)
 
@@ -846,6 +846,7 @@ Friend Class cBSEN19902run
             newprint = Nothing
             Exit Sub
         End If
+        If Not AskCalcSheetData() Then Exit Sub
         ' print page handler
         AddHandler newprint.PrintPage, AddressOf Print_Output
 
@@ -1098,7 +1099,7 @@ Friend Class cBSEN19902run
             sum5 = mCC.ir5 + mCC.ir6
             e.Graphics.DrawString("fx > 0.5 * fhe / gR,h & fxe/gR,c > 0.5 * fhe/gR,h", font_italic, Brushes.Black, s, y)
             y += h
-            e.Graphics.DrawString("(13.4-20)", font, Brushes.Black, s, y)
+            e.Graphics.DrawString("(13.4-18)", font, Brushes.Black, s, y)
             Dim txt As String
             txt = Format(mCC.ir5, "0.00") & " + " & Format(mCC.ir6, "0.00") & " = " & Format(sum5, "0.00")
             e.Graphics.DrawString(txt, font, Brushes.Black, w_2, y)
@@ -1553,7 +1554,7 @@ Friend Class cBSEN19902run
                 .font.italic = True
                 .typetext("fx > 0.5 * fhe / gR,h & fxe/gR,c > 0.5 * fhe/gR,h" & vbCrLf)
                 .font.italic = False
-                .typetext("(13.4-20)" & vbTab & Format(mCC.ir5, "0.00") & " + ")
+                .typetext("(13.4-18)" & vbTab & Format(mCC.ir5, "0.00") & " + ")
                 .typetext(Format(mCC.ir6, "0.00") & " = ")
                 .typetext(Format(sum5, "0.00") & vbCrLf)
             End If

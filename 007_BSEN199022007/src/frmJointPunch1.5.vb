@@ -83,7 +83,7 @@ Partial Public Class frmJointPunch1
         Select Case mJointType
             Case "T/Y"
                 C2 = 25.0 : C5 = 11.0
-            Case "X"
+            Case "X", "X with"
                 C2 = 20.0 : C5 = 22.0
             Case "K"
                 C2 = 14.0 : C5 = 43.0
@@ -172,7 +172,7 @@ Partial Public Class frmJointPunch1
                 mQuT = 30.0 * mBeta
                 mQuC = (1.9 + 19.0 * mBeta) * mQbeta ^ 0.5
                 mQuip = 4.5 * mBeta * mGamma ^ 0.5
-            Case "X"
+            Case "X", "X with"
                 If mBeta <= 0.9 Then
                     mQuT = 23.0 * mBeta
                 Else
@@ -183,8 +183,8 @@ Partial Public Class frmJointPunch1
                 mQuC = (2.8 + (12.0 + 0.1 * mGamma) * mBeta) * mQbeta
                 mQuip = 4.5 * mBeta * mGamma ^ 0.5
             Case Else
-                ' An unrecognised joint type, including "X with", shows a message and then
-                ' terminates the whole application.
+                ' An unrecognised joint type shows a message and then terminates the whole
+                ' application.
                 MsgBox("Fall through in Qu, sub Calc_member_cap")
                 End
         End Select
@@ -258,7 +258,7 @@ Partial Public Class frmJointPunch1
         PrintLine(data_file, mJointType)
         ' The value order from here on must match the read order in OpenDataFile line for line.
         PrintLine(data_file, mChordD)
-        PrintLine(data_file, mChordT)
+        PrintLine(data_file, mChordTnom)
         PrintLine(data_file, mChordFy)
         PrintLine(data_file, mChordPc)
         PrintLine(data_file, mChordMcip)
@@ -388,14 +388,14 @@ Partial Public Class frmJointPunch1
         End With
 
     End Sub
-    Private Sub mnuFileOpen_Click()
+    Private Sub mnuFileOpen_Click() Handles mnuFileOpen.Click
         With dlgOpen
             .Title = "Open existing load data file"
             .Filter = "All files (*.*)|*.*"
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then OpenDataFile(.FileName)
         End With
     End Sub
-    Private Sub mnuFileSave_Click()
+    Private Sub mnuFileSave_Click() Handles mnuFileSave.Click
         With dlgSave
             .Title = "Save load data"
 
@@ -419,10 +419,10 @@ Partial Public Class frmJointPunch1
     Private Sub txtInput_0_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_0.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtInput_0_GotFocus()
+    Private Sub txtInput_0_GotFocus() Handles txtInput_0.GotFocus
         Got_focus_txt(txtInput_0)
     End Sub
-    Private Sub txtInput_0_LostFocus()
+    Private Sub txtInput_0_LostFocus() Handles txtInput_0.LostFocus
         Lost_focus_txt(txtInput_0)
     End Sub
     Private Sub txtInput_0_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInput_0.TextChanged
@@ -431,10 +431,10 @@ Partial Public Class frmJointPunch1
     Private Sub txtInput_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_1.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtInput_1_GotFocus()
+    Private Sub txtInput_1_GotFocus() Handles txtInput_1.GotFocus
         Got_focus_txt(txtInput_1)
     End Sub
-    Private Sub txtInput_1_LostFocus()
+    Private Sub txtInput_1_LostFocus() Handles txtInput_1.LostFocus
         Lost_focus_txt(txtInput_1)
     End Sub
     Private Sub txtInput_1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInput_1.TextChanged
@@ -443,37 +443,37 @@ Partial Public Class frmJointPunch1
     Private Sub txtInput_2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_2.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtInput_2_GotFocus()
+    Private Sub txtInput_2_GotFocus() Handles txtInput_2.GotFocus
         Got_focus_txt(txtInput_2)
     End Sub
-    Private Sub txtInput_2_LostFocus()
+    Private Sub txtInput_2_LostFocus() Handles txtInput_2.LostFocus
         Lost_focus_txt(txtInput_2)
     End Sub
     Private Sub txtInput_2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtInput_2.TextChanged
         InputData(2)
     End Sub
-    Private Sub txtInput_3_TextChanged()
+    Private Sub txtInput_3_TextChanged() Handles txtInput_3.TextChanged
         InputData(3)
     End Sub
     Private Sub txtInput_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_3.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtInput_3_GotFocus()
+    Private Sub txtInput_3_GotFocus() Handles txtInput_3.GotFocus
         Got_focus_txt(txtInput_3)
     End Sub
-    Private Sub txtInput_3_LostFocus()
+    Private Sub txtInput_3_LostFocus() Handles txtInput_3.LostFocus
         Lost_focus_txt(txtInput_3)
     End Sub
-    Private Sub txtInput_4_TextChanged()
+    Private Sub txtInput_4_TextChanged() Handles txtInput_4.TextChanged
         InputData(4)
     End Sub
     Private Sub txtInput_4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput_4.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtInput_4_GotFocus()
+    Private Sub txtInput_4_GotFocus() Handles txtInput_4.GotFocus
         Got_focus_txt(txtInput_4)
     End Sub
-    Private Sub txtInput_4_LostFocus()
+    Private Sub txtInput_4_LostFocus() Handles txtInput_4.LostFocus
         Lost_focus_txt(txtInput_4)
     End Sub
 End Class

@@ -253,6 +253,7 @@ Partial Public Class frmJointPunch1
 
         ' The handler is attached for this call only and removed once preview or printing returns,
         ' so repeated prints never run Print_Output twice per page.
+        If Not AskCalcSheetData() Then Exit Sub
         AddHandler docToPrint.PrintPage, AddressOf Me.Print_Output
 
         If IsPrintPreview = True Then

@@ -177,12 +177,12 @@ Partial Friend Class frmMain
     ''' These values go into the round-tube panel, which is shown only when the section shape is
     ''' "O".
     ''' </summary>
-    Public WriteOnly Property CmyBSEN19902() As Double
+    Public WriteOnly Property Cmy_N() As Double
         Set(ByVal value As Double)
             Me.txtCHSinput_0.Text = value
         End Set
     End Property
-    Public WriteOnly Property CmzBSEN19902() As Double
+    Public WriteOnly Property Cmz_N() As Double
         Set(ByVal value As Double)
             Me.txtCHSinput_1.Text = value
         End Set

@@ -261,13 +261,13 @@ Partial Friend Class frmMain
     End Sub
 
 	Private Sub cmdCalcCm_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCalcCm.Click
-		With frmCmFactors
+		With frmCmFactorsNorsok
 			.NcSd = mNsd
 			.Area = mS.Area
 			.kLy = mLcolMajor
 			.kLz = mLcolMinor
-			.ry = mS.rmajor
-			.rz = mS.rminor
+			.iy = mS.rmajor
+			.iz = mS.rminor
 			.ShowDialog()
 			' The plot frame is hidden after the dialog closes, so the next opening starts with it
 			' hidden.

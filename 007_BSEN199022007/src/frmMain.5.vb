@@ -168,7 +168,7 @@ Partial Friend Class frmMain
 
             Case 20
                 'Lcr(tension flange)
-                mkcLTB = VB.Val(txtLcrT.Text)
+                mLcolTorFlex = VB.Val(txtLcrT.Text)
             Case 21
                 'Vyed
                 mVyEd = VB.Val(txtVyEd.Text)

@@ -45,3 +45,14 @@ Namespace My
         End Property
     End Class
 End Namespace
+
+Namespace My
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As Global.BS_EN_19902_2007.My.MySettings
+            Get
+                Return Global.BS_EN_19902_2007.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
