@@ -10,7 +10,7 @@ Partial Public Class frmMain_117
 	''' combo is filled. Both failure paths call End, which stops the process at once without the
 	''' usual form closing events.
 	''' </summary>
-	Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
         'Step one. Check that the user is an allowed user.
         'If trial has expired then exit the app.
@@ -167,19 +167,23 @@ l7:
 	End Sub
 	
 	'UPGRADE_WARNING: Event lstSections.DblClick may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'
-	Private Sub lstSections_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub lstSections_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstSections.DoubleClick
 		' A double-click does the same as pressing the first apply button.
 		cmdApplySectionData_0_Click()
 	End Sub
 #End Region
 
 #Region "mnu side menu - prints and runs"
-    Sub mnuFileExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mnuFileExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFileExit.Click
         Me.Close()
     End Sub
-    Sub mnuPrintScreen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mnuPrintScreen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPrintScreen.Click
+        SetPrintJob(False, False, False, False, False)
+        mPrintScreenImage = New Bitmap(Me.Width, Me.Height)
+        Graphics.FromImage(mPrintScreenImage).CopyFromScreen(Me.Location, Point.Empty, Me.Size)
+        PrintReport(False)
     End Sub
-    Sub mnuViewDataM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub mnuViewDataM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuViewDataM.Click, cmdViewCalcDetails.Click
         ' The form is shown first and then sized. It gets a copy of mCalcDetails as it is now, and
         ' later changes are not shown until this runs again.
         With frmCodeData
@@ -721,7 +725,7 @@ l7:
 	''' The static ct is initialised only on the first call and then holds the last selected index.
 	''' Tab 0 moves focus nowhere.
 	''' </summary>
-	Private Sub SSTabSection_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub SSTabSection_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles SSTabSection.SelectedIndexChanged
 		
 		' Register the section tab in use.
 		Static ct As Short = SSTabSection.SelectedIndex

@@ -31,73 +31,73 @@ Partial Public Class frmMain_117
     ''' Every input box in this region follows the same trio of shared helpers: highlight on
     ''' entering, reformat on leaving, and KeyPress lets the Enter key move on.
     ''' </summary>
-    Private Sub txtSection_0_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSection_0_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtSection_0.Leave
         General1.Lost_focus_txt(txtSection_0)
     End Sub
     ''' <summary>
     ''' The helper receives the key event arguments rather than the box, since it acts on the key
     ''' press itself.
     ''' </summary>
-    Private Sub txtSection_0_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtSection_0_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSection_0.KeyPress
         General1.KeyPress_TAB(e)
     End Sub
-    Private Sub txtSection_1_Enter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSection_1_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles txtSection_1.Enter
         General1.Got_focus_txt(txtSection_1)
     End Sub
-    Private Sub txtSection_1_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSection_1_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtSection_1.Leave
         General1.Lost_focus_txt(txtSection_1)
     End Sub
-    Private Sub txtSection_1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtSection_1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSection_1.KeyPress
         General1.KeyPress_TAB(e)
     End Sub
-    Private Sub txtSection_2_Enter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSection_2_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles txtSection_2.Enter
         General1.Got_focus_txt(txtSection_2)
     End Sub
-    Private Sub txtSection_2_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSection_2_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtSection_2.Leave
         General1.Lost_focus_txt(txtSection_2)
     End Sub
-    Private Sub txtSection_2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtSection_2_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSection_2.KeyPress
         General1.KeyPress_TAB(e)
     End Sub
-    Private Sub txtSection_3_Enter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSection_3_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles txtSection_3.Enter
         General1.Got_focus_txt(txtSection_3)
     End Sub
-    Private Sub txtSection_3_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSection_3_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtSection_3.Leave
         General1.Lost_focus_txt(txtSection_3)
     End Sub
-    Private Sub txtSection_3_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtSection_3_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSection_3.KeyPress
         General1.KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtSection_4_Enter(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSection_4_Enter(ByVal sender As Object, ByVal e As EventArgs) Handles txtSection_4.Enter
         General1.Got_focus_txt(txtSection_4)
     End Sub
-    Private Sub txtSection_4_Leave(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtSection_4_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtSection_4.Leave
         General1.Lost_focus_txt(txtSection_4)
     End Sub
-    Private Sub txtSection_4_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtSection_4_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtSection_4.KeyPress
         General1.KeyPress_TAB(e)
     End Sub
     ''' <summary>
     ''' Declared without parameters; VB's relaxed delegate conversion still lets it handle an
     ''' EventHandler event.
     ''' </summary>
-    Private Sub txtcoverPlate_0_Enter()
+    Private Sub txtcoverPlate_0_Enter() Handles txtcoverPlate_0.Enter
         General1.Got_focus_txt(txtcoverPlate_0)
     End Sub
-    Private Sub txtcoverPlate_0_Leave()
+    Private Sub txtcoverPlate_0_Leave() Handles txtcoverPlate_0.Leave
         General1.Lost_focus_txt(txtcoverPlate_0)
     End Sub
-    Private Sub txtcoverPlate_0_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtcoverPlate_0_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtcoverPlate_0.KeyPress
         General1.KeyPress_TAB(e)
     End Sub
-    Private Sub txtcoverPlate_1_Enter()
+    Private Sub txtcoverPlate_1_Enter() Handles txtcoverPlate_1.Enter
         General1.Got_focus_txt(txtcoverPlate_1)
     End Sub
-    Private Sub txtcoverPlate_1_Leave()
+    Private Sub txtcoverPlate_1_Leave() Handles txtcoverPlate_1.Leave
         General1.Lost_focus_txt(txtcoverPlate_1)
     End Sub
-    Private Sub txtcoverPlate_1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub txtcoverPlate_1_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtcoverPlate_1.KeyPress
         General1.KeyPress_TAB(e)
     End Sub
 
@@ -240,14 +240,14 @@ Partial Public Class frmMain_117
     End Sub
 
 
-    Private Sub optF_Useblast_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub optF_Useblast_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optF_Useblast.CheckedChanged
         pnlForce.Visible = False
         ' The flag is written only when this button becomes checked, so this button's uncheck
         ' event leaves it alone. The panel visibility is set on both check and uncheck.
         If optF_Useblast.Checked Then mIsUsingForcing = False
     End Sub
 
-    Private Sub optF_Useforce_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub optF_Useforce_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles optF_Useforce.CheckedChanged
         pnlForce.Visible = True
         ' Same rule as the blast option: visibility changes on every CheckedChanged, but the flag
         ' changes only when this button turns on.
@@ -259,13 +259,13 @@ Partial Public Class frmMain_117
     ''' Unlike the duration box, editing the force stores the value without calling
     ''' DisplaySDOFperiod.
     ''' </summary>
-    Private Sub txtForceF_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtForceF_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtForceF.TextChanged
         ' Val reads only the leading number, with a period as the decimal point, and returns 0 for
         ' blank or non-numeric text. So "1,5" gives 1, "12kN" gives 12 and "" gives 0.
         mForcingF = Val(txtForceF.Text)
     End Sub
 
-    Private Sub txtForceT_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtForceT_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtForceT.TextChanged
         mForcingT = Val(txtForceT.Text)
         ' TextChanged fires on every keystroke, so the period display is also refreshed for
         ' partial entries. For example, "0." parses to 0 while the user is still typing.
@@ -274,11 +274,11 @@ Partial Public Class frmMain_117
 
 
     'training purpose...not use.
-    Private Sub txtUserSDOF_0_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtUserSDOF_0_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtUserSDOF_0.TextChanged
         DisplaySDOFperiod()
     End Sub
 
-    Private Sub txtUserSDOF_1_TextChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtUserSDOF_1_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtUserSDOF_1.TextChanged
         DisplaySDOFperiod()
     End Sub
 
