@@ -29,9 +29,9 @@ Public Class frmAISCwebCrushing
         Dim menu As New MenuStrip
         mnuSetFactors = New ToolStripMenuItem("Use LRFD factors (360)") With {.CheckOnClick = True}
         menu.Items.Add(mnuSetFactors)
-        Dim l1 As New Label With {.Text = "Concentrated load R"} : l1.SetBounds(8, 34, 200, 17)
+        Dim l1 As New Label With {.Text = "Load R (kN; US kip)"} : l1.SetBounds(8, 34, 200, 17)
         txtLoad = New TextBox With {.TextAlign = HorizontalAlignment.Right} : txtLoad.SetBounds(212, 32, 80, 20)
-        Dim l2 As New Label With {.Text = "Bearing length N"} : l2.SetBounds(8, 60, 200, 17)
+        Dim l2 As New Label With {.Text = "Bearing length N (mm; US in)"} : l2.SetBounds(8, 60, 200, 17)
         txtN = New TextBox With {.TextAlign = HorizontalAlignment.Right} : txtN.SetBounds(212, 58, 80, 20)
         optInterior = New RadioButton With {.Text = "Load farther than d from the member end", .Checked = True} : optInterior.SetBounds(8, 84, 300, 20)
         optEnd = New RadioButton With {.Text = "Load at the member end"} : optEnd.SetBounds(8, 106, 300, 20)

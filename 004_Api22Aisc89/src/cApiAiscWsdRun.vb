@@ -314,9 +314,9 @@ Public Class cApiAiscWsdRun
                 Fby_ = Fbx_
             Case "O"
                 If isAPI Then
-                    If Dt <= 10340 / Fy Then
+                    If Dt <= 1500 / Fy Then
                         Fbx_ = 0.75 * Fy : mClassText = "API 3.2.3-1"
-                    ElseIf Dt <= 20680 / Fy Then
+                    ElseIf Dt <= 3000 / Fy Then
                         Fbx_ = (0.84 - 1.74 * Fy * Dt / E) * Fy : mClassText = "API 3.2.3-2"
                     Else
                         Fbx_ = (0.72 - 0.58 * Fy * Dt / E) * Fy : mClassText = "API 3.2.3-3"
@@ -359,7 +359,7 @@ Public Class cApiAiscWsdRun
             If isAPI Then
                 Dim fbr As Double = Math.Sqrt(fbx ^ 2 + fby ^ 2)
                 mH1_1 = fa / Fa_ + Math.Sqrt((mCmx * fbx / (1 - fa / Fex)) ^ 2 + (mCmy * fby / (1 - fa / Fey)) ^ 2) / Fbx_
-                mH1_2 = fa / (If(Dt >= 60, Math.Min(Fxe, Fxc), 0.6 * Fy) * mASF) + fbr / Fbx_
+                mH1_2 = fa / (0.6 * If(Dt >= 60, Math.Min(Fxe, Fxc), Fy) * mASF) + fbr / Fbx_
                 mH1_3 = fa / Fa_ + fbr / Fbx_
             Else
                 mH1_1 = fa / Fa_ + mCmx * fbx / ((1 - fa / Fex) * Fbx_) + mCmy * fby / ((1 - fa / Fey) * Fby_)
@@ -425,7 +425,7 @@ Public Class cApiAiscWsdRun
                 Dim endF As Double = If(mAddHydroEndForce, 0.5 * fh, 0)
                 Dim ratio As Double = fh / Fha                                                  'API 3.2.5-3
                 If fa < 0 Then
-                    Dim aa As Double = (-fa + fb - endF) * SFx / Fy, bb As Double = fh * SFh / Fhc
+                    Dim aa As Double = (-fa + fb - endF) * 1.67 / mASF / Fy, bb As Double = fh * SFh / Fhc
                     ratio = Math.Max(ratio, aa ^ 2 + bb ^ 2 + 2 * 0.3 * Math.Abs(aa) * bb)       'API 3.3.4-1
                 Else
                     Dim fx As Double = fa + fb + endF

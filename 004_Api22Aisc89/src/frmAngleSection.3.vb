@@ -83,8 +83,8 @@ Partial Friend Class frmAngleSection
 
         Me.Frame1 = New GroupBox With {.Text = "Angle, material, lengths and loads"} : Me.Frame1.SetBounds(8, 30, 330, 420)
         Me.Frame3 = New GroupBox With {.Text = "Units"} : Me.Frame3.SetBounds(8, 16, 314, 44)
-        Me.optUnits_0 = New RadioButton With {.Text = "mm, kN, N/mm2", .Checked = True} : Me.optUnits_0.SetBounds(8, 16, 140, 20)
-        Me.optUnits_1 = New RadioButton With {.Text = "in, kip, ksi"} : Me.optUnits_1.SetBounds(160, 16, 140, 20)
+        Me.optUnits_0 = New RadioButton With {.Text = "mm, kN, kN-m, N/mm2", .Checked = True} : Me.optUnits_0.SetBounds(8, 16, 170, 20)
+        Me.optUnits_1 = New RadioButton With {.Text = "in, kip, kip-in, ksi"} : Me.optUnits_1.SetBounds(180, 16, 130, 20)
         Me.Frame3.Controls.AddRange(New Control() {optUnits_0, optUnits_1})
         Me.Frame1.Controls.Add(Frame3)
         Me.lblGen_0 = L(Frame1, "Long leg D", 8, 70, 200) : Me.lblGen_1 = L(Frame1, "Short leg B", 8, 94, 200) : Me.lblGen_2 = L(Frame1, "Thickness t", 8, 118, 200)

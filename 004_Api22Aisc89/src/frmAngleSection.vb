@@ -530,6 +530,7 @@ Partial Friend Class frmAngleSection
 
     Private Sub cmdViewCalcs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdViewCalcs.Click
         ' Each click opens a new, separate editor window holding the current calculation details.
+        If mA Is Nothing Then Exit Sub
         Dim f As New frmMainTextEditor
         With f
             .Show()

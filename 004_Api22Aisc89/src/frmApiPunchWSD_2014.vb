@@ -51,8 +51,8 @@ Partial Friend Class frmApiPunchWSD_2014
         Me.txtInput_12 = txt(12) : Me.txtInput_13 = txt(13) : Me.txtInput_14 = txt(14) : Me.txtInput_15 = txt(15) : Me.txtInput_16 = txt(16)
 
         Me.Frame6 = New GroupBox With {.Text = "Units"} : Me.Frame6.SetBounds(8, 28, 300, 44)
-        Me.optUnitsSI = New RadioButton With {.Text = "mm, N/mm2, kN", .Checked = True} : Me.optUnitsSI.SetBounds(8, 16, 130, 20)
-        Me.optUnitsUS = New RadioButton With {.Text = "in, ksi, kip"} : Me.optUnitsUS.SetBounds(150, 16, 130, 20)
+        Me.optUnitsSI = New RadioButton With {.Text = "mm, N/mm2, kN, kN-m", .Checked = True} : Me.optUnitsSI.SetBounds(8, 16, 160, 20)
+        Me.optUnitsUS = New RadioButton With {.Text = "in, ksi, kip, kip-in"} : Me.optUnitsUS.SetBounds(170, 16, 126, 20)
         Me.Frame6.Controls.AddRange(New Control() {optUnitsSI, optUnitsUS})
 
         Me.Frame1 = New GroupBox With {.Text = "Joint"} : Me.Frame1.SetBounds(8, 76, 300, 330)
@@ -231,10 +231,10 @@ Partial Friend Class frmApiPunchWSD_2014
         lbl_ir_0.Text = Format(r0, "0.000") & " + " : lbl_ir_1.Text = Format(r1, "0.000") & " + " : lbl_ir_2.Text = Format(r2, "0.000")
         lblIR4.Text = "IR = " & Format(IR, "0.00")
         lblPass_Fail_0.Text = If(IR <= 1, "PASS", "FAIL") : lblPass_Fail_0.BackColor = If(IR <= 1, Color.LightGreen, Color.Red)
-        Dim Ab As Double = Math.PI / 4 * (db ^ 2 - (db - 2 * tb) ^ 2), Zb As Double = (db ^ 3 - (db - 2 * tb) ^ 3) / 6
-        lbl_stresses_0.Text = "chord fa = " & Format(Pc / Ac, "0.0") & su : lbl_stresses_1.Text = "chord fb = " & Format(Mc / Zc, "0.0") & su
+        Dim Ab As Double = Math.PI / 4 * (db ^ 2 - (db - 2 * tb) ^ 2)
+        lbl_stresses_0.Text = "chord fa = " & Format(Pc / Ac, "0.0") & su : lbl_stresses_1.Text = "chord fb = " & Format(Mc / (Math.PI / 32 * (D ^ 4 - (D - 2 * T) ^ 4) / D), "0.0") & su
         lbl_stresses_2.Text = "brace fa = " & Format(P * lf / Ab, "0.0") & su
-        lbl_stresses_3.Text = "brace fb = " & Format(Math.Sqrt(Mi ^ 2 + Mo ^ 2) * mf / Zb, "0.0") & su
+        lbl_stresses_3.Text = "brace fb = " & Format(Math.Sqrt(Mi ^ 2 + Mo ^ 2) * mf / (Math.PI / 32 * (db ^ 4 - (db - 2 * tb) ^ 4) / db), "0.0") & su
         lbl_stresses_4.Text = "FS = " & Format(FS, "0.000")
         mDetails = "API RP2A-WSD 22nd Ed. 4.3, " & If(optJoint_0.Checked, "K", If(optJoint_1.Checked, "T/Y", "X")) & " joint" & vbCrLf & _
             "beta = d/D = " & Format(Beta, "0.000") & "  gamma = D/2T = " & Format(Gamma, "0.00") & "  tau = t/T = " & Format(Tau, "0.000") & "  theta = " & theta & vbCrLf & _

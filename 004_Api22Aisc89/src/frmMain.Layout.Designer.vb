@@ -141,7 +141,7 @@ Partial Class frmMain
         Next
         Me.lbl_res_1 = r(1) : Me.lbl_res_2 = r(2) : Me.lbl_res_3 = r(3) : Me.lbl_res_4 = r(4) : Me.lbl_res_5 = r(5)
         Me.lbl_res_6 = r(6) : Me.lbl_res_7 = r(7) : Me.lbl_res_8 = r(8) : Me.lbl_res_9 = r(9) : Me.lbl_res_10 = r(10)
-        Me.lbl_res_8.Width = 318 : Me.lbl_res_9.Width = 318
+        Me.lbl_res_8.Width = 318 : Me.lbl_res_9.Width = 318 : Me.lbl_res_9.Height = 34
         ' pass/fail beside fa/Fa, the governing interaction, shear, hydrostatic, (spare), maximum
         Me.lblPass_Fail_0 = NewLabel(Me, "", 830, 308, 60) : Me.lblPass_Fail_1 = NewLabel(Me, "", 830, 326, 60) : Me.lblPass_Fail_2 = NewLabel(Me, "", 830, 380, 60)
         Me.lblPass_Fail_3 = NewLabel(Me, "", 830, 398, 60) : Me.lblPass_Fail_4 = NewLabel(Me, "", 830, 434, 0) : Me.lblPass_Fail_5 = NewLabel(Me, "", 830, 416, 60)

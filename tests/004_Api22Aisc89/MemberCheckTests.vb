@@ -84,8 +84,8 @@ Public Class MemberCheckTests
     Public Sub ChsWithHydrostaticPressureMatchesHandApiValues()
         ' CHS 610 x 12.7, Fy 345 N/mm2, P 1000 kN, Mx 300 kN-m, KL = Lb = 10 m (in kip, in, ksi inside).
         ' D/t = 48 < 60: Fxc = Fy. A = 37.00 in2, r = 8.316 in, KL/r = 47.34: Fa = 170.8 N/mm2, fa = 41.96.
-        ' 3.2.3: D/t <= 10340/Fy = 206.6: Fb = 0.75 Fy = 258.75; fb = 86.06.
-        ' H1-1 (3.3.1-1) = 0.246 + 0.85 x 86.06/((1 - fa/F'e) 258.75) = 0.557; H1-2 = 0.535.
+        ' 3.2.3-2 (1500/Fy = 30 < D/t <= 3000/Fy, Fy in ksi): Fb = (0.84 - 1.74 Fy D/(E t)) Fy = 240.05; fb = 86.06.
+        ' H1-1 (3.3.1-1) = 0.246 + 0.85 x 86.06/((1 - fa/F'e) 240.05) = 0.581; H1-2 = fa/0.6Fy + fb/Fb = 0.561.
         ' Wave L 150 m, H 10 m, d 50 m, z 20 m: Hz = 73.17 ft, p = 64 Hz/144000 ksi, fh = pD/2t = 5.385 N/mm2.
         ' M = L/D sqrt(2D/t) = 160.7 >= 1.6 D/t: Ch = 0.44 t/D, Fhe = 2 Ch E t/D = 76.27 = Fhc (<= 0.55 Fy);
         ' Fha = Fhc/2 = 38.13. 3.3.4-4: fx = fa + fb + fh/2 > Fha/2:
@@ -94,8 +94,8 @@ Public Class MemberCheckTests
         s.ID = "CHS610x12.7" : s.UserDescription = "CHS 610 x 12.7"
         s.SetDimensionsByShape("O", 610, 0, 0, 0, 0, 12.7)
         Dim f As frmMain = MainForm("UK", "345", {"1", "0.85", "0.85", "10", "10", "10", "1", "1000", "300", "0", "0"}, s)
-        Assert.Equal(0.557, Num(f.lbl_res_2), 3)
-        Assert.Equal(0.535, Num(f.lbl_res_3), 3)
+        Assert.Equal(0.581, Num(f.lbl_res_2), 3)
+        Assert.Equal(0.561, Num(f.lbl_res_3), 3)
         ' the hydro-data form's Apply (cmdHydroData opens it) sends the wave to frmMain and checks "apply"
         Using h As New frmHydroData
             h.Show()
@@ -107,7 +107,22 @@ Public Class MemberCheckTests
         Assert.Equal(0.748, Num(f.lbl_res_6), 3)
         Assert.Equal(0.748, Num(f.lbl_res_7), 3)
         Assert.Equal("PASS", f.lblPass_Fail_5.Text)
+        ' P = -1000 kN (tension), 3.3.4-1 with SFx = 1.67: A = (|fa| + fb - fh/2) 1.67/Fy = 0.6067,
+        ' B = fh 2/Fhc = 0.1412: A^2 + B^2 + 0.6 A B = 0.439
+        f.txtInput_7.Text = "-1000"
+        Assert.Equal(0.439, Num(f.lbl_res_6), 3)
         f.optHydro_1.Checked = True
+    End Sub
+
+    <Fact>
+    Public Sub SlenderTubeTakesFxcForFyInH1_2()
+        ' CHS 1000 x 12, Fy 345, P 3000 kN, KL = 1 m: D/t = 83.3 > 60, Fxc = (1.64 - 0.23 (D/t)^0.25) Fy = 326.05;
+        ' A = 37247 mm2, fa = 80.54; H1-2 (3.3.1-2, Fxc for Fy) = fa/(0.6 Fxc) = 0.412
+        Dim s As New cSectionProperties
+        s.SetDimensionsByShape("O", 1000, 0, 0, 0, 0, 12)
+        Dim f As frmMain = MainForm("UK", "345", {"1", "0.85", "0.85", "1", "1", "1", "1", "3000", "0", "0", "0"}, s)
+        Assert.Equal(326.1, Num(f.lblCodeCheck_16), 1)
+        Assert.Equal(0.412, Num(f.lbl_res_3), 3)
     End Sub
 
     <Fact>
