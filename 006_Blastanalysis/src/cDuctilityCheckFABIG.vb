@@ -3,7 +3,7 @@ Option Explicit On
 
 ''' <summary>
 ''' Post yield check of a steel beam under blast: the section is classified (flange outstand and
-''' web in bending, limits 9/10/14 and 72/83/124 times epsilon = sqrt(275/Fy)) and the ductility
+''' web in bending, limits 9/10/14 and 72/83/124 times epsilon = sqrt(235/Fy)) and the ductility
 ''' ratio and support rotation of the response are set against the response limits for its class:
 ''' class 1 (plastic) mu 6 and 2 deg, class 2 (compact) mu 3 and 1.2 deg, class 3 (semi-compact)
 ''' mu 1.5 and 0.6 deg, class 4 (slender) elastic only.
@@ -22,7 +22,7 @@ Friend Class cDuctilityCheckFABIG
     Public Details As String
 
     Public Sub Run()
-        Dim eps As Double = Math.Sqrt(275 / Fy)
+        Dim eps As Double = Math.Sqrt(235 / Fy)
         Dim cf As Double = (B - tw - 2 * r) / 2 / tf
         Dim cw As Double = (D - 2 * tf - 2 * r) / tw
         Dim classF As Integer = IIf(cf <= 9 * eps, 1, IIf(cf <= 10 * eps, 2, IIf(cf <= 14 * eps, 3, 4)))

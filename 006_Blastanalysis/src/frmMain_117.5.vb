@@ -97,6 +97,7 @@ Partial Public Class frmMain_117
         p.PlotTitle = title
         p.LabelX = labelX
         p.LabelY = labelY
+        p.XaxisPlotTicksPrimary = True : p.YaxisPlotTicksPrimary = True : p.XaxisNumberTicksPrimary = 4
         p.Xarray = x
         p.Yarray(y)
         If y2 IsNot Nothing Then p.Yarray(y2)

@@ -235,7 +235,7 @@ Partial Public Class frmMain_117
             lblCodeClause_5.Text = "Support rotation"
             lblCodeOut_5.Text = Format(.SupportRotation, "0.00") & " / " & .RotationLimit & " deg"
             lblPassFail_5.Text = IIf(.RotationOK, "Pass", "Fail")
-            lblCodeClause_6.Text = "Section class"
+            lblCodeClause_6.Text = "Overall (class)"
             lblCodeOut_6.Text = CStr(.SectionClass)
             lblPassFail_6.Text = IIf(.DuctilityOK And .RotationOK, "Pass", "Fail")
             lstCapacity.Items.Clear()

@@ -32,6 +32,7 @@ Partial Class frmPlotDLF
 			p.PlotObject = g : p.WidthX = bm.Width : p.HeightY = bm.Height
 			p.BorderX = 0.15 : p.BorderY = 0.15
 			p.PlotTitle = titles(k) : p.LabelX = "td/T" : p.LabelY = "DLF"
+			p.XaxisPlotTicksPrimary = True : p.YaxisPlotTicksPrimary = True
 			p.Xarray = x
 			p.Yarray(y)
 			p.DrawTheGraph()

@@ -35,7 +35,7 @@ Public Class BeamDesignTests
     ' 4000 kN falling to 0 in 10 ms: impulse 20 kNs on a resistance of 647 kN; the energy
     ' 20000^2 / (2 x 780) = 256 kJ needs a displacement near 0.4 m against a yield displacement
     ' 647e3 / 2.14e7 = 0.030 m, so mu is about 13, beyond 6 for a class 1 section
-    ' (flange c/tf = (189.9 - 8.5 - 20.4) / 2 / 12.7 = 6.3 <= 9).
+    ' (flange c/tf = (189.9 - 8.5 - 20.4) / 2 / 12.7 = 6.3 <= 9 eps = 9 sqrt(235 / 275) = 8.3).
     <Fact>
     Public Sub DuctilityAboveTheLimitFails()
         Dim f = SdofTests.BeamCase("0", "4000", "0.01", "0")
@@ -43,5 +43,15 @@ Public Class BeamDesignTests
         Assert.True(Member(f, "mMuMaximum") > 6)
         Assert.Equal("1", f.lblCodeOut_6.Text)
         Assert.Equal("Fail", f.lblPassFail_4.Text)
+    End Sub
+
+    ' The limits 9/10/14 eps are EC3's, eps = sqrt(235 / fy): Fy 275 gives eps 0.924, so a flange
+    ' c/tf = (200 - 10) / 2 / 11 = 8.64 lies between 9 eps = 8.32 and 10 eps = 9.24: class 2, mu <= 3.
+    <Fact>
+    Public Sub FlangeBetweenNineAndTenEpsilonIsClassTwo()
+        Dim c As New cDuctilityCheckFABIG With {.Fy = 275, .D = 300, .B = 200, .tf = 11, .tw = 10, .r = 0, .Ductility = 4}
+        c.Run()
+        Assert.Equal(2, c.SectionClass)
+        Assert.False(c.DuctilityOK)
     End Sub
 End Class
