@@ -23,7 +23,7 @@ Public Class MemberCheckTests
         Next
     End Sub
 
-    ' W 12x50 (table, mm -> in): A 14.600, Ix 391.01, Iy 56.30, Zx 71.886, J 1.7101, Cw 1833.6,
+    ' W 12x50 (table, mm -> in): A 14.600, Ix 391.01, Iy 56.30, Zx 71.886, J 1.7101, Cw 1880.0,
     ' d 12.201, tf 0.6417; Sx = Ix/(d/2) = 64.095, rx 5.175, ry 1.9637. Fy 50, Lc = Lb = 180 in.
     '  E3: Fey = pi^2 E/(180/1.9637)^2 = 34.065 ksi (Fez 79.95 does not govern),
     '      Fcr = 0.658^(50/34.065) x 50 = 27.050, Pc = 0.9 x 27.050 x 14.600 = 355.44 kip
@@ -102,6 +102,7 @@ Public Class MemberCheckTests
             s.ID = "CHS 219.1x8.2"
             s.SetDimensionsByShape("O", 219.1, 0, 0, 0, 0, 8.2)
             f.SectionObject = s
+            Assert.Equal("CHS 219.1x8.2", Member(f, "lblsection").Text)
             Member(f, "lstSteel").SelectedItem = "A500 Gr C"
             Assert.True(Member(f, "txtMz_Torsion").Enabled)
             Member(f, "txtMz_Torsion").Text = "30"

@@ -530,7 +530,7 @@ Namespace AISC_360_16_10
                         Cv = 1
                         If IsLRFD And PhiAISC_v <= 0 Then fac = 1.0#
                         If (Not IsLRFD) And Omega_v <= 0 Then fac = 1 / 1.5
-                        Vc_eqn = "G2-1 (G2.1a rolled I, Cv = 1)"
+                        Vc_eqn = "G2-1 G2.1a Cv1 = 1"
                     ElseIf Spec2010 Then
                         Cv = Cv2(ht, 5.34) : Vc_eqn = "G2-1 Cv (G2-3..5)"
                     Else

@@ -64,10 +64,10 @@ Partial Class frmMain
 
     ''' <summary>A result value in the next cell of Frame5's three-column grid, with its caption.</summary>
     Private Function Res(ByVal caption As String) As Label
-        Dim x As Integer = 8 + (mResultCell Mod 3) * 190, y As Integer = 20 + (mResultCell \ 3) * 17
+        Dim x As Integer = 8 + (mResultCell Mod 3) * 230, y As Integer = 20 + (mResultCell \ 3) * 17
         mResultCell += 1
-        Lbl(Frame5, x, y, 110, caption)
-        Return Lbl(Frame5, x + 110, y, 78)
+        Lbl(Frame5, x, y, 106, caption)
+        Return Lbl(Frame5, x + 106, y, 122)
     End Function
 
     Private Function Mnu(ByVal parent As ToolStripMenuItem, ByVal text As String) As ToolStripMenuItem
@@ -80,7 +80,7 @@ Partial Class frmMain
         Me.components = New System.ComponentModel.Container()
         Me.SuspendLayout()
         Me.Font = New Font("Microsoft Sans Serif", 8.25!)
-        Me.ClientSize = New Size(1210, 640)
+        Me.ClientSize = New Size(1330, 640)
         Me.Text = "AISC 360-16 / 360-10"
         Me.Name = "frmMain"
         Me.dlgOpen = New OpenFileDialog
@@ -190,7 +190,7 @@ Partial Class frmMain
         fraMessages.Controls.Add(lstErrors) : fraMessages.Controls.Add(lstWarnings)
 
         ' ---- results ----
-        Me.Frame5 = New GroupBox With {.Text = "Results", .Location = New Point(620, 30), .Size = New Size(580, 600)}
+        Me.Frame5 = New GroupBox With {.Text = "Results", .Location = New Point(620, 30), .Size = New Size(700, 600)}
         Me.lbl_res_1 = Res("flange b/t") : Me.lbl_res_2 = Res("  lp / lr") : Me.lbl_res_3 = Res("  class")
         Me.lbl_res_4 = Res("web h/tw") : Me.lbl_res_5 = Res("  lp / lr") : Me.lbl_res_6 = Res("  class")
         Me.lbl_res_7 = Res("Lc.x/rx") : Me.lbl_res_8 = Res("Lc.y/ry") : Me.lbl_res_9 = Res("Fe x / y")

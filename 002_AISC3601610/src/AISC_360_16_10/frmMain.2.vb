@@ -102,7 +102,6 @@ Partial Public Class frmMain
         If lstSections.SelectedIndex < 0 Then Exit Sub
         ' the list shows each section's ID, its table name with a trailing space
         Dim s As cSectionProperties = mSectData.SectionByID(Trim(lstSections.Text))
-        ShowSectionName(s)
         SectionObject = s
     End Sub
 
@@ -263,6 +262,7 @@ Partial Public Class frmMain
 
     ''' <summary>Runs cAISC2016 on the section (in inch) with the inputs converted to kip, inch and ksi, and fills the results.</summary>
     Private Sub RunAISC()
+        ShowSectionName(mS)         'a table section, or one frmUserSection hands over
         Dim cv As New cCodeUnitConvert
         Dim fL As Double, fF As Double, fM As Double, fS As Double
         If mUnits = "US" Then
