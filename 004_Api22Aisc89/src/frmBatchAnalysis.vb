@@ -121,7 +121,7 @@ Partial Friend Class frmBatchAnalysis
             f.MomentMajor = Math.Round(M, 4)
             Dim run As Object = f.CodeCheckObject
             mRatios.Add(run.MaxRatio)
-            lstResults.Items.Add("L = " & L & " m   w = " & Format(w, "0.000") & " kN/m   M = " & Format(M, "0.00") & " kN-m   ratio = " & Format(run.MaxRatio, "0.000") & If(run.MaxRatio <= 1, "  PASS", "  FAIL"))
+            lstResults.Items.Add("L = " & Format(L, "0.###") & " m   w = " & Format(w, "0.000") & " kN/m   M = " & Format(M, "0.00") & " kN-m   ratio = " & Format(run.MaxRatio, "0.000") & If(run.MaxRatio <= 1, "  PASS", "  FAIL"))
         Next
     End Sub
 
