@@ -166,7 +166,7 @@ Partial Class frm_struct
     Me.cmd_load_save = New Button With {.Text = "Save waves..."} : Me.cmd_load_save.SetBounds(8, 134, 200, 26)
     Me.cmd_load_restore = New Button With {.Text = "Open waves..."} : Me.cmd_load_restore.SetBounds(8, 168, 200, 26)
     Me.grid_fatigue = New DataGridView : Me.grid_fatigue.SetBounds(396, 8, 360, 220)
-    Me.grid_fatigue.Columns.Add("H", "H (m)") : Me.grid_fatigue.Columns.Add("T", "T (s)") : Me.grid_fatigue.Columns.Add("occ", "Occurrences / year")
+    Me.grid_fatigue.Columns.Add("H", "H (m)") : Me.grid_fatigue.Columns.Add("T", "T (s)") : Me.grid_fatigue.Columns.Add("occ", "Waves / year")
     Me.TabPageFatigue.Controls.AddRange(New Control() {_Frame5_0, cmd_fat_wave_enter, cmd_load_save, cmd_load_restore, grid_fatigue})
 
     Me.Controls.AddRange(New Control() {Frame1, Frame2, Label1, _lbl_general_21, _lbl_general_22, _lbl_general_23, _lbl_general_13, cmdViewCalcDetails, Label6, tabLoading, MainMenu1})

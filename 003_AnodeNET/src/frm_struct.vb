@@ -15,6 +15,7 @@ Partial Friend Class frm_struct
 
         ' The wave arrays are filled from index 1; n counts the accepted rows.
         n = 1
+        numb_waves = 0
         For i = 0 To grid_fatigue.RowCount
             ' A row counts only when all three cells parse to values above zero; Val gives 0 for
             ' blank or non-numeric text, so those rows are skipped.

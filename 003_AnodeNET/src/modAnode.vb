@@ -20,7 +20,7 @@ Module modAnode
     Public gCalcDetails As String = ""
 
     Public numb_waves As Short
-    Public w_H() As Double, w_T() As Double, w_occur() As Double, w_d() As Double
+    Public w_H(0) As Double, w_T(0) As Double, w_occur(0) As Double, w_d(0) As Double
     ' per-wave results: force range on the anode (N), stress range at the core weld toe (MPa),
     ' cycles to failure and damage over the design life
     Public w_dF() As Double, w_dS() As Double, w_N() As Double, w_damage() As Double

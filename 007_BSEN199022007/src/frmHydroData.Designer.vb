@@ -184,7 +184,7 @@
 		Me.Label6.Location = New System.Drawing.Point(9, 36)
 		Me.Label6.Name = "Label6"
 		Me.Label6.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.Label6.Size = New System.Drawing.Size(154, 40)
+		Me.Label6.Size = New System.Drawing.Size(165, 45)
 		Me.Label6.TabIndex = 34
 		Me.Label6.Text = "Does the Design Axial Load include the hydrostatic closed end force?"
 		Me.Label5.BackColor = System.Drawing.SystemColors.Control
@@ -377,7 +377,7 @@
 		Me.lblGeneral_6.Location = New System.Drawing.Point(9, 93)
 		Me.lblGeneral_6.Name = "lblGeneral_6"
 		Me.lblGeneral_6.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.lblGeneral_6.Size = New System.Drawing.Size(103, 13)
+		Me.lblGeneral_6.Size = New System.Drawing.Size(121, 17)
 		Me.lblGeneral_6.TabIndex = 25
 		Me.lblGeneral_6.Text = "Ring spacing  (mm)"
 		Me.Image2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D

@@ -252,13 +252,13 @@ Friend Class frmHydroData
 
     Private Sub optEndForce_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optEndForce_0.CheckedChanged
         If optEndForce_0.Checked Then
-            mHydroCapForceIsInPd = False
+            mHydroCapForceIsInPd = True
         End If
     End Sub
 
     Private Sub optEndForce_1_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optEndForce_1.CheckedChanged
         If optEndForce_1.Checked Then
-            mHydroCapForceIsInPd = True
+            mHydroCapForceIsInPd = False
         End If
     End Sub
 

@@ -231,6 +231,8 @@ Partial Public Class frmJointPunch1
                 ' apply the factor twice.
                 mPuj_T = mPuj_T * mCanFactor
                 mPuj_C = mPuj_C * mCanFactor
+                mPd_T = mPuj_T / mGammaRj
+                mPd_C = mPuj_C / mGammaRj
 
                 AddCalcDetails("(14.3-11) Can axial resistances (= representative strength * can factor)")
                 AddCalcDetails("Puj (C) = " & Format(mPuj_C, "0.000"))

@@ -190,10 +190,10 @@ Partial Friend Class frmMain
 
     Public WriteOnly Property HydroDataLoaded() As Boolean
         Set(ByVal value As Boolean)
-            ' Only records whether hydro data exists. The wave and ring values are set through
-            ' their own properties.
+            ' Records whether hydro data exists. The wave and ring values are set through
+            ' their own properties; new data reruns the check when hydrostatic load is applied.
             mHaveHydroData = value
-            ' a change to hydro data does not change other info, so no need to re-do validation or show result here
+            If optHydro_0.Checked Then PassInputData()
         End Set
     End Property
 

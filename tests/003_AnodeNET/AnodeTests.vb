@@ -28,6 +28,10 @@ Public Class AnodeTests
         Assert.Equal(New Double() {2, 3, 4}, {w_H(1), w_H(2), w_H(3)})
         Assert.Equal(New Double() {6, 7, 8}, {w_T(1), w_T(2), w_T(3)})
         Assert.Equal(New Double() {1000, 500, 100}, {w_occur(1), w_occur(2), w_occur(3)})
+        ' a table emptied again holds no waves
+        f.grid_fatigue.Rows.Clear()
+        f.ReadFatigueWaveGrid()
+        Assert.Equal(0, CInt(numb_waves))
     End Sub
 
     <Fact>

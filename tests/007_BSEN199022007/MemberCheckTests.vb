@@ -86,7 +86,7 @@ Public Class MemberCheckTests
         Dim h As frmHydroData = BS_EN_19902_2007.My.MyProject.Forms.frmHydroData
         h.Show()
         h.txtInput_0.Text = "100" : h.txtInput_1.Text = "50" : h.txtInput_2.Text = "20" : h.txtInput_3.Text = "300"
-        h.optEndForce_0.Checked = True                         'capped-end force not in P (method A)
+        h.optEndForce_1.Checked = True                         '"No": capped-end force not in P (method A)
         Click(h, "cmdApplyData_Click")
         Assert.True(f.optHydro_0.Checked)
         ' Hz = 50 + 20/2 cosh(k (100 - 50))/cosh(100 k), k = 2 pi/300: 53.88 m; p = 1.3 x 1025 x 9.81 x 53.88 = 704.34 kPa
@@ -105,6 +105,13 @@ Public Class MemberCheckTests
         Assert.Equal(0.58, Num(f.lbl_res_15), 2)
         ' sigma x = 110 + 85 = 194.95 > 0.5 fhe/1.25 = 44.76: (13.4-18) (194.95 - 44.76)/(3100.4/1.18 - 44.76) + (1.25 x 14.31/111.89)^2 = 0.06 + 0.03
         Assert.Equal(0.08, Num(f.lbl_res_31), 2)
+        ' "Yes", P includes the cap force (method B): (13.4-20) axial term 1.18 x 102.78/355 = 0.34
+        h.optEndForce_0.Checked = True
+        Click(h, "cmdApplyData_Click")
+        Assert.Equal("Cap load is in P", f.lbl_add_data_3.Text)
+        Assert.Equal(0.34, Num(f.lbl_res_13), 2)
+        h.optEndForce_1.Checked = True
+        Click(h, "cmdApplyData_Click")
         f.optHydro_1.Checked = True
         Assert.Equal(0.61, Num(f.lbl_res_9), 2)
     End Sub

@@ -50,6 +50,10 @@ Public Class TubularJointTests
             Txt(f, 15, "2000")
             Txt(f, 3, "35")
             Assert.Equal(13.06, Lbl(f, "lbl_sym_2"), 2)
+            ' 14.3.5 can: r = Lc/2.5D = 0.875, factor r + (1 - r)(Tn/Tc)^2 = 0.939;
+            ' Pd(C) = 355 x 35^2 x 12.46 x 0.939/1.05 = 4845.33; Uj = 0.41 + 0.00 + 0.05 = 0.47
+            Assert.Equal(4845.33, Lbl(f, "lbl_cap_1"), 1)
+            Assert.Equal(0.47, Lbl(f, "lbl_IRout_3"), 2)
         Finally
             f.Close()
         End Try
