@@ -450,28 +450,28 @@ Class cEurocode3_2005_Run
                     PassFail(.lblPass_Fail_1, sumIRs)
 
                 Case 3
-                    ' Class 3 and class 4 both report the single ratio ir21, under different
-                    ' clause references.
-                    sumIRs = mCC.ir21
+                    ' Class 3 and class 4 both report the sum of the axial and the two bending
+                    ' terms, under different clause references.
+                    sumIRs = mCC.ir21 + mCC.ir22 + mCC.ir23
                     AddInteractionRatio(mcolIRs, "6.2.9.2", sumIRs, "(6.42)")
                     ' Page 2
                     .lbl_res_4.Text = ""
                     .lbl_res_5.Text = "6.2.9.2 Class 3 section (6.42) "
-                    .lbl_res_6.Text = ""
-                    .lbl_res_7.Text = ""
-                    .lbl_res_8.Text = Format(mCC.ir21, "0.00") & " = "
+                    .lbl_res_6.Text = Format(mCC.ir21, "0.00") & " + "
+                    .lbl_res_7.Text = Format(mCC.ir22, "0.00") & " + "
+                    .lbl_res_8.Text = Format(mCC.ir23, "0.00") & " = "
                     .lbl_res_9.Text = Format(sumIRs, "0.00")
                     PassFail(.lblPass_Fail_1, sumIRs)
 
                 Case 4
-                    sumIRs = mCC.ir21
+                    sumIRs = mCC.ir21 + mCC.ir22 + mCC.ir23
                     AddInteractionRatio(mcolIRs, "6.2.9.3", sumIRs, "(6.43)")
                     ' Page 2
                     .lbl_res_4.Text = ""
                     .lbl_res_5.Text = "6.2.9.3 Class 4 section (6.43) "
-                    .lbl_res_6.Text = ""
-                    .lbl_res_7.Text = ""
-                    .lbl_res_8.Text = Format(mCC.ir21, "0.00") & " = "
+                    .lbl_res_6.Text = Format(mCC.ir21, "0.00") & " + "
+                    .lbl_res_7.Text = Format(mCC.ir22, "0.00") & " + "
+                    .lbl_res_8.Text = Format(mCC.ir23, "0.00") & " = "
                     .lbl_res_9.Text = Format(sumIRs, "0.00")
                     PassFail(.lblPass_Fail_1, sumIRs)
 
@@ -674,13 +674,13 @@ Class cEurocode3_2005_Run
             End Select
         End With
 
-        ' Only sumIRs, sumIRs2 and, for class 3 and above, ir21 decide mCodeCheckPassed. The shear
+        ' Only sumIRs, sumIRs2 and, for class 3 and above, the (6.42)/(6.44) sum decide mCodeCheckPassed. The shear
         ' ratios and the 6.2.1 sum get their own pass/fail marks but do not enter this test. For
         ' loadings that set only one ratio, sumIRs2 stays 0, so the result rests on sumIRs alone.
         If sumIRs <= 1 And sumIRs2 <= 1 Then
             If mS.SectionClass <= 2 Then
                 mCodeCheckPassed = True
-            ElseIf mCC.ir21 <= 1 Then
+            ElseIf mCC.ir21 + mCC.ir22 + mCC.ir23 <= 1 Then
                 mCodeCheckPassed = True
             Else
                 mCodeCheckPassed = False

@@ -295,7 +295,7 @@ Friend Class frmCm_EC3_2005
                             If mHaveUDL Then
                                 mCM = 0.1 - 0.8 * mAlpha
                             Else
-                                mCM = 0.1 - 0.8 * mAlpha
+                                mCM = -0.8 * mAlpha
                             End If
                         Else
                             If mHaveUDL Then

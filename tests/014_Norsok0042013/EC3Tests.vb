@@ -180,6 +180,10 @@ Public Class EC3Tests
             Click(c, "cmdExit_1_Click")
             ' Mh = -60, psi = 1, Ms = 30 (UDL): |Ms| < |Mh|, alpha s = 30/-60 = -0.5; Cm = 0.1 - 0.8 alpha s = 0.50
             Assert.Equal("Cm = 0.50", c.lblBeta.Text)
+            ' point load, Ms = 45: alpha s = -0.75, Cm = -0.8 alpha s = 0.60
+            c.optLoadType_1.Checked = True : c.txtMoments_1.Text = "45"
+            Click(c, "cmdExit_1_Click")
+            Assert.Equal("Cm = 0.60", c.lblBeta.Text)
         End Using
     End Sub
     <Fact>
@@ -194,5 +198,15 @@ Public Class EC3Tests
         f.opt6312_4_on.Checked = False
         f.opt6322_4_on.Checked = False
         Assert.Equal("6.3.3 Bending and axial (6.61)", f.lbl_res_16.Text)
+    End Sub
+    <Fact>
+    Public Sub Class3SectionSumsTheThreeTermsOf642()
+        ' IPE 360 with 7 mm flanges: c/tf = (170 - 8 - 36)/2/7 = 9.0, above 10 eps = 8.14, class 3.
+        ' (6.42) with gamma M0 1.0: My/(Wel,y fy) + Mz/(Wel,z fy) = 80E6/(903600 x 355) + 10E6/(122800 x 355) = 0.249 + 0.229 = 0.48.
+        Dim s As cSectionProperties = IPE360()
+        s.Tflange = 7
+        Dim f As frmMain = MainForm(s, 1000, 0, 80, 10, 0)
+        Assert.Equal(3, CInt(Member(Member(f, "mCrun"), "mCC").SectionClassUsed))
+        Assert.Equal(0.48, Val(f.lbl_res_9.Text), 2)
     End Sub
 End Class

@@ -148,6 +148,7 @@ Public Class MemberCheckTests
         Assert.Equal(8, f.lstSections.Items.Count)
         Assert.All(f.lstSections.Items.Cast(Of String)(), Sub(id) Assert.Equal("[]", SectionByID(Trim(id)).Shape))
         f.lstSections.SelectedItem = "RHS 200x100x8 "
+        f.txtInput_11.Text = "1.13"   ' C1 as Load sets it; the EN 1993-1-1 run stops on C1 <= 0.5
         Loads(f, "3000", "0", "0", "0")
         f.txtInput_3.Text = "3000"
         f.txtShearVy.Text = "100"
