@@ -162,7 +162,7 @@ Public Class frm_plots
         LoadformSectionStresses()
     End Sub
 
-    Private Sub ContextMenuLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContextMenuStripLoad.Click
+    Private Sub ContextMenuLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         ' Clearing first leaves nothing from an earlier copy on the clipboard alongside the image.
         Clipboard.Clear()
         Clipboard.SetImage(Pic_load.Image)
