@@ -144,4 +144,20 @@ Public Class MemberCheckTests
             End Try
         End Using
     End Sub
+
+    ' A welded I 24 x 12 in (tf 1, tw 0.5) built from frmMain on the US screen, Fy 50, compact, short:
+    '  Zx = 2 x 12 x 1 x 11.5 + 0.5 x 22^2 / 4 = 336.5 in3, Mc = 0.9 x 50 x 336.5 = 15143 kip-in = 1261.9 kip-ft
+    <Fact>
+    Public Sub UserSectionBuiltOnTheUsScreenIsReadInInches()
+        Using f = Setup(New frmMain, "W 12x50", "A992")
+            Type(f, "txtInput_3", "1", "txtInput_4", "1", "txtInput_5", "1", "txt_KzL", "1")
+            Click(f, "cmdUserSection_Click")
+            Dim u As frmUserSection = Application.OpenForms.OfType(Of frmUserSection).Last()
+            u.txtIn_1.Text = "24" : u.txtIn_2.Text = "12" : u.txtIn_3.Text = "1" : u.txtIn_4.Text = "0.5"
+            u.cboPreviousSections.Text = "Welded 24x12"
+            Click(u, "cmdFinished_1_Click")
+            u.Close()
+            Assert.Equal(1261.9, CType(f.CodeCheckObject, cAISC2016).Mcx / 12, 1)
+        End Using
+    End Sub
 End Class

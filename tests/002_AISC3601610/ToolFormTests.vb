@@ -24,6 +24,20 @@ Public Class ToolFormTests
         Assert.Equal(0.9, CType(f.CodeCheckObject, cAISC2016).phi_c, 3)
     End Sub
 
+    ' W 21x44 A992, rolled, h/tw 53.6 <= 2.24 sqrt(E/Fy) = 53.9: G2.1(a) phi.v = 1.0,
+    ' Vc = 0.6 x 50 x 20.7 x 0.35 = 217.4 kip; changing phi.c alone keeps it.
+    <Fact>
+    Public Sub ChangingPhiCLeavesTheRolledWebShearFactor()
+        Dim f As frmMain = MemberCheckTests.Setup(DefaultMain(), "W 21x44", "A992")
+        Using p As New frmAISC360_phi_omega
+            p.DesignMethod_ASD_LRFD = "LRFD"
+            p.txtFactor_1.Text = "0.85"
+            Click(p, "cmdOK_Click")
+        End Using
+        Assert.Equal(0.85, CType(f.CodeCheckObject, cAISC2016).phi_c, 3)
+        Assert.Equal(217.4, CType(f.CodeCheckObject, cAISC2016).Vc, 1)
+    End Sub
+
     ' 1 kip-ft = 4.44822 kN x 0.3048 m = 1.3558 kNm
     <Fact>
     Public Sub ConverterGivesKipFeetInKilonewtonMetres()

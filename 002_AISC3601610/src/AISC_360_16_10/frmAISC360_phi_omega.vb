@@ -77,7 +77,7 @@ Namespace AISC_360_16_10
                     MsgBox("Each factor must be greater than zero.", MsgBoxStyle.Exclamation, Me.Text)
                     Exit Sub
                 End If
-                If v(i) <> code(i) Then nonStandard = True
+                If v(i) <> code(i) Then nonStandard = True Else v(i) = 0 ' 0: the run class keeps the code's own choice
             Next
             If mCaller Is Nothing Then mCaller = frmMain
             If mDesignMethod = "LRFD" Then

@@ -139,8 +139,8 @@ Partial Public Class frmMain
 
     Private Sub cmdUserSection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUserSection.Click
         frmUserSection.CallingObject = Me
-        frmUserSection.CodeCheckUnits = If(mUnits = "US", "in", "mm")
         frmUserSection.Show()
+        frmUserSection.CodeCheckUnits = If(mUnits = "US", "in", "mm")
     End Sub
 
     Private Sub cmdViewSection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdViewSection.Click
