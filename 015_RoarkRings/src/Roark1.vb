@@ -411,6 +411,7 @@ Public Module ROARK1
         Dim n As Integer = no_points
         Dim i, k, row As Integer
         If supportNodes.Count = 0 Then Return "Select the support nodes."
+        If supportNodes.Count = 1 And Not fixedSupports Then Return "Select a second support node or fixed supports: on one pin the ring can turn."
         If gcRing Is Nothing OrElse gcRing.RadiusToCentroid <= 0 Then Return "No ring section."
         If E <= 0 Then Return "Enter Young's modulus."
         If gNode_Array Is Nothing OrElse UBound(gNode_Array, 1) < n Then Return "No ring nodes: set the section first."

@@ -1366,9 +1366,10 @@ cancel_line:
 
         'Remove case from load collection
         If mcolRoarkLoads.Count = 1 Then
-            ' Removing the only remaining case just resets the collection, grid and combination
-            ' picture.
+            ' Removing the only remaining case just resets the collection, grid, combination
+            ' array and picture.
             mcolRoarkLoads = New Collection
+            BuildCombArrayFromCollection(mcolRoarkLoads)
             grdloading.Rows.Clear()
             Pic_comb.Image = Nothing
             Exit Sub

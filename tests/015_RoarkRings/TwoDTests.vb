@@ -40,6 +40,31 @@ Public Class TwoDTests
     End Sub
 
     <Fact>
+    Public Sub OnePinnedSupportIsRefusedAndDeletingTheOnlyCaseLeavesNothingToAnalyse()
+        Dim App = RoarkTests.AppForms
+        Using f = StartTests.OpenMain()
+            f.txt_degrees.Text = "5"
+            f.SSTab1.SelectedIndex = 2
+            CallPrivate(f, "SSTab1_SelectedIndexChanged", f, EventArgs.Empty)
+            StartTests.AddCase(f, "img_2D1", "20", "", "0")  ' case 91
+            Click(f, "cmdLoadCaseDelete_Click")
+            Assert.Equal(0, UBound(comb_, 1))                ' cmd_to_geometry finds no case
+            Assert.Equal(0S, array_count)
+            StartTests.AddCase(f, "img_2D1", "20", "", "0")
+            CallPrivate(f, "cmd_to_geometry_Click")
+        End Using
+        RoarkTests.TypeSection(App.frm_section, "1", "", "", "20", "10", "", "", "1010")
+        Click(App.frm_section, "cmd_to_analysis_Click")
+        Dim c As frm_calc_forces = App.frm_calc_forces
+        c.lst_nodes.SetSelected(37, True)
+        c.cboSupport.SelectedIndex = 0                       ' pinned
+        Click(c, "cmdAnalyse_Click")
+        Assert.True(c.lbl_warn.Visible)
+        Assert.Equal("Select a second support node or fixed supports: on one pin the ring can turn.", c.lbl_warn.Text)
+        c.cboSupport.SelectedIndex = 1
+    End Sub
+
+    <Fact>
     Public Sub SavedSectionReopensWithTheSameDimensions()
         Dim file As String = IO.Path.GetTempFileName()
         Using f As New frm_section
