@@ -211,8 +211,8 @@ Partial Friend Class frmApiPunchWSD_2014
         Pa_t = Qu_t * Qf_ax * k / lf : Pa_c = Qu_c * Qf_ax * k / lf
         Ma_ip = Qu_ip * Qf_m * k * db / mf : Ma_op = Qu_op * Qf_m * k * db / mf
         If chkchordCan.Checked And v(3) > 0 And optJoint_2.Checked Then
-            ' X joint with a can shorter than 2.5 D (1.5 D for beta > 0.9): [r + (1 - r)(Tn/Tc)^2]
-            Dim r As Double = Math.Min(v(15) / (If(Beta > 0.9, 1.5, 2.5) * D), 1.0)
+            ' X joint with a can: r = Lc/(2.5 D), for beta > 0.9 (4 beta - 3) Lc/(1.5 D): [r + (1 - r)(Tn/Tc)^2]
+            Dim r As Double = Math.Min(If(Beta > 0.9, (4 * Beta - 3) * v(15) / (1.5 * D), v(15) / (2.5 * D)), 1.0)
             Pa_c *= r + (1 - r) * (v(1) / v(3)) ^ 2
         End If
         ' interaction 4.3-5

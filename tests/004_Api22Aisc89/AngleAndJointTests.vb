@@ -87,6 +87,21 @@ Public Class AngleAndJointTests
     End Sub
 
     <Fact>
+    Public Sub XJointCanAboveBeta09TakesTheReducedLengthRatio()
+        ' Chord 610 x 20 with a can Tc 30, Lc 600; brace 579.5: beta = 0.95, gamma = 610/60 = 10.17.
+        ' Qb = 0.3/(beta (1 - 0.833 beta)) = 1.5135, Qu = (2.8 + (12 + 0.1 gamma) beta) Qb = 22.953;
+        ' Pa = 22.953 x 345 x 30^2/1.6 = 4454.4 kN; r = (4 beta - 3) Lc/(1.5 D) = 0.5246,
+        ' r + (1 - r)(20/30)^2 = 0.7359: Pa = 3277.9 kN (3602.4 with r = Lc/(1.5 D))
+        Using f As frmApiPunchWSD_2014 = OpenJoint("90", {"0", "0", "0"}, {"-1000", "0", "0"})
+            f.txtInput_0.Text = "610" : f.txtInput_1.Text = "20" : f.txtInput_7.Text = "579.5"
+            f.txtInput_3.Text = "30" : f.txtInput_15.Text = "600"
+            f.chkchordCan.Checked = True
+            f.optJoint_2.Checked = True
+            Assert.Equal(3277.9, Val(f.lbl_cap_1.Text), 1)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BetaOutsideItsRangeGivesTheError()
         ' brace 150 on chord 914: beta = 0.164 < 0.2
         Using f As frmApiPunchWSD_2014 = OpenJoint("90", {"0", "0", "0"}, {"-500", "0", "0"})
