@@ -91,6 +91,9 @@ Partial Friend Class frmMain
         mS.rxx = Math.Sqrt(mS.Ixx / mS.Area)
         mS.ryy = Math.Sqrt(mS.Iyy / mS.Area)
 
+        ' The Fy read from the file stays in force until a grade is picked (set before the unit
+        ' buttons, whose handlers run the check and would put the grade's Fy in its place).
+        mIsUserFy = True
         ' Any units code other than "US" is treated as metric.
         If (mLoadUnits = "US") Then
             mS.Units = "inch"
@@ -103,8 +106,6 @@ Partial Friend Class frmMain
         End If
 
         Me.mS = mS.CopySection()
-        ' The Fy read from the file stays in force until a grade is picked.
-        mIsUserFy = True
 
         If Me.mS.Fabricated = True Then
             optManufacture_1.Checked = True
@@ -116,15 +117,17 @@ Partial Friend Class frmMain
         txtInput_0.Text = mOmega1x
         txtInput_1.Text = mOmega1y
         txtInput_2.Text = mOmega2
-        txtInput_3.Text = mLb
+        ' US lengths and moments are stored in inches and kip-in, and typed in feet and kip-ft.
+        Dim u As Double = If(mLoadUnits = "US", 12, 1)
+        txtInput_3.Text = mLb / u
         txtCol_Kx.Text = mLcol_Kx
-        txtInput_4.Text = mLcolx
+        txtInput_4.Text = mLcolx / u
         txtCol_Ky.Text = mLcol_Ky
-        txtInput_5.Text = mLcoly
-        txtInput_6.Text = mLcolz
+        txtInput_5.Text = mLcoly / u
+        txtInput_6.Text = mLcolz / u
         txtInput_7.Text = mCf
-        txtInput_8.Text = mMfx
-        txtInput_9.Text = mMfy
+        txtInput_8.Text = mMfx / u
+        txtInput_9.Text = mMfy / u
         txtInput_10.Text = mVf
 
         PassInputData()

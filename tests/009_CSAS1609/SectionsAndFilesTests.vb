@@ -98,15 +98,20 @@ Public Class SectionsAndFilesTests
     Public Sub SavedCaseReopensWithTheSameSectionInputsAndResults()
         Dim file As String = IO.Path.GetTempFileName()
         Dim f = MainForm("W 12x50 ", "350")
-        f.txtInput_4.Text = "4000" : f.txtInput_5.Text = "4000" : f.txtInput_7.Text = "800" : f.txtInput_8.Text = "150"
-        Dim ratio As String = f.lblCodeCheck_9.Text
+        f.optUnits_0.Checked = True                              'a US case: ksi, feet, kip, kip-ft
+        f.txt_Fy.Text = "50"
+        f.txtInput_3.Text = "12" : f.txtInput_4.Text = "13" : f.txtInput_5.Text = "13" : f.txtInput_7.Text = "180" : f.txtInput_8.Text = "60"
+        Dim ratio As String = f.lblCodeCheck_9.Text, mr As String = f.lbl_Mx_dat.Text, fy As String = f.lbl_Fy.Text
         CallPrivate(f, "SaveData", file)
         f = MainForm("W 14x90 ", "")
         f.GetType().GetProperty("m_MruList", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, New cMruList("CSA_S16_09_Tests", "frmMainMRU", f.mnuFileM, 5), Nothing)
         CallPrivate(f, "RestoreData", file)
         Assert.Equal("W 12x50", CType(Member(f, "mS"), cSectionProperties).UserDescription)
-        Assert.Equal("800", f.txtInput_7.Text)
-        Assert.Equal("350.0 MPa", f.lbl_Fy.Text)
+        Assert.Equal("180", f.txtInput_7.Text)
+        Assert.Equal("12", f.txtInput_3.Text)
+        Assert.Equal("60", f.txtInput_8.Text)
+        Assert.Equal(fy, f.lbl_Fy.Text)
+        Assert.Equal(mr, f.lbl_Mx_dat.Text)
         Assert.Equal(ratio, f.lblCodeCheck_9.Text)
         Assert.Contains(f.mnuFileM.DropDownItems.Cast(Of ToolStripItem), Function(m) CStr(m.Tag) = file)
         IO.File.Delete(file)
