@@ -23,6 +23,7 @@ Partial Friend Class frmMain
 
     ''' <summary>Reads the mass table and works out the totals; False (and lstErrors says why) when the table has errors.</summary>
     Private Function MassProperties() As Boolean
+        mResultsObject = Nothing
         mGravity = CSng(Val(txtGravity.Text))
         If mGravity <= 0 Then lstErrors.Items.Add("Gravitational acceleration must be greater than zero.")
         mcolMassObjects = New Collection

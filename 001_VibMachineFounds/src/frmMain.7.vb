@@ -50,6 +50,7 @@ Partial Friend Class frmMain
             Next
         End If
         If Not ok Then Return False
+        mResultsObject = Nothing
         mBaseLevel = BaseLevel()
         mcolSlabCoordinates = New Collection
         Dim a, sx, sy, ixx, iyy As Double

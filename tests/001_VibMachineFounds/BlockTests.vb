@@ -55,4 +55,17 @@ Public Class BlockTests
             Assert.Equal(3, PrintPages(f, 2))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub MassChangedAfterTheRunAsksForANewRun()
+        Using f = BlockOnSoil("0", "0")
+            CType(Member(f, "gridMass"), DataGridView).Rows(0).Cells(2).Value = "48"
+            Click(f, "cmdMassGenProps_Click")
+            Click(f, "mnuSlabWord_Click")
+            Assert.Contains("Run the analysis of the block on soil first.", CType(Member(f, "lstErrors"), ListBox).Items.Cast(Of String))
+            ' a new run reports the new mass: W/A = 48 x 9.81 / 16 = 29.43
+            Click(f, "cmdRunCP2012_Click")
+            Assert.Equal(29.43, CDbl(Member(f, "mResultsObject").SoilPressureStatic), 4)
+        End Using
+    End Sub
 End Class
