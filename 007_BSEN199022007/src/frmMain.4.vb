@@ -210,7 +210,7 @@ Partial Friend Class frmMain
 		txtInput_13.Text = Format(mkcLTB, "0.00")
 
 		''set default grade
-		mGrade = "S 275"
+		mGrade = "S275"
 		mLoadUnits = "UK"
 		'get some default user input values
 		mNsd = 0.0
@@ -225,6 +225,7 @@ Partial Friend Class frmMain
 		'load steel yield data
 		Dim cSteelyield1 As New cSteelYield
 		cSteelyield1.LoadListBoxEN10025(lstSteelGrade)
+		lstSteelGrade.SelectedItem = mGrade
 		mSteelThicknessCode = "EN"
 
 		Call LoadSectionFiles((Combo_sect))

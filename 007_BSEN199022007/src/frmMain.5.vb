@@ -296,7 +296,7 @@ Partial Friend Class frmMain
     End Sub
     ''' <summary>
     ''' Writes one value per line under a "BSEN_19902" marker line, in the order RestoreData
-    ''' expects. Only the values listed here are kept; mMvtsd, mkcLTB and mVyEd are not written.
+    ''' expects. Only the values listed here are kept; mkcLTB and mVyEd are not written.
     ''' </summary>
     Private Sub SaveData(ByVal fname As String)
         Dim iFile As Short
@@ -348,6 +348,7 @@ Partial Friend Class frmMain
         PrintLine(iFile, mSteelThicknessCode)
         PrintLine(iFile, mCmyBSEN19902)             'Cmy
         PrintLine(iFile, mCmzBSEN19902)             'Cmz
+        PrintLine(iFile, mMvtsd)                    'Mt
 
         FileClose(iFile)
 
@@ -431,6 +432,8 @@ Partial Friend Class frmMain
         mSteelThicknessCode = LineInput(sFile).Trim
         mCmyBSEN19902 = LineInput(sFile).Trim
         mCmzBSEN19902 = LineInput(sFile).Trim
+        ' Mt comes last; older files end before it.
+        If Not EOF(sFile) Then mMvtsd = LineInput(sFile).Trim
 
         FileClose(sFile)
 
@@ -463,8 +466,7 @@ Partial Friend Class frmMain
             optManufacture_0.Checked = True
         End If
 
-        ' txtInput_6 and txtInput_13 are not refilled and keep whatever they showed before the
-        ' load.
+        ' txtInput_13 is not refilled and keeps whatever it showed before the load.
         txtInput_0.Text = CStr(mCmLT)
         txtInput_1.Text = CStr(mCmy)
         txtInput_2.Text = CStr(mCmz)
@@ -478,6 +480,7 @@ Partial Friend Class frmMain
         txtInput_8.Text = CStr(mMysd)
         txtInput_9.Text = CStr(mMzsd)
         txtInput_10.Text = CStr(mVsd)
+        txtInput_6.Text = CStr(mMvtsd)
 
         txtCHSinput_0.Text = CStr(mCmyBSEN19902)
         txtCHSinput_1.Text = CStr(mCmzBSEN19902)

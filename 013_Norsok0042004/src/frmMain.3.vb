@@ -411,6 +411,7 @@ Partial Friend Class frmMain
         PrintLine(F, mSteelThicknesscode)
         PrintLine(F, mCmy_N)
         PrintLine(F, mCmz_N)
+        PrintLine(F, mMtsd)
 
         ' The file is closed before it is added to the MRU list, so the list only gains names of
         ' completed files.

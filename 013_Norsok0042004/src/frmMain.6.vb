@@ -338,6 +338,8 @@ Partial Friend Class frmMain
         mSteelThicknesscode = LineInput(hFile).Trim
         mCmy_N = LineInput(hFile).Trim
         mCmz_N = LineInput(hFile).Trim
+        ' Mt comes last; older files end before it.
+        If Not EOF(hFile) Then mMtsd = LineInput(hFile).Trim
         FileClose(hFile)
         m_MruList.Add(fname)
         Me.Text = mTitle & "   File: " & Path.GetFileName(fname)
@@ -374,6 +376,7 @@ Partial Friend Class frmMain
         txtInput_10.Text = mVsd
         txtCHSinput_0.Text = mCmy_N
         txtCHSinput_1.Text = mCmz_N
+        txtInput_6.Text = mMtsd
 
         PassInputData()
 

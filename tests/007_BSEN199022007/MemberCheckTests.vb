@@ -156,13 +156,17 @@ Public Class MemberCheckTests
         Dim f As frmMain = MainWithCHS(508, 12.5)
         f.GetType().GetProperty("m_MruList", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, New cMruList("BSEN_19902_test", "frmMainMRU", f.mnuFileM, 5), Nothing)
         Loads(f, "10000", "2000", "200", "0")
+        f.txtInput_6.Text = "50"                             'Mt: torsion ratio 0.05
         CallPrivate(f, "SaveData", fname)
         Click(f, "cmdReset_Click")
+        f.txtInput_6.Text = "200"
         Assert.NotEqual("0.61", f.lbl_res_9.Text)
         CallPrivate(f, "m_MruList_OpenFile", fname)
         Assert.Equal(2000, Val(f.txtInput_7.Text))
         Assert.Equal(10000, Val(f.txtInput_4.Text))
         Assert.Equal("0.61", f.lbl_res_9.Text)
+        Assert.Equal("0.05", f.lblVy_IR.Text)
+        f.txtInput_6.Text = ""
         File.Delete(fname)
     End Sub
 

@@ -56,8 +56,9 @@ Public Class FileAndPrintTests
         Dim fname As String = Path.Combine(Path.GetTempPath(), "member013_test.txt")
         Dim f As frmMain = UBCase()
         f.GetType().GetProperty("m_MruList", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, New cMruList("NORSOK_N004_test", "frmMainMRU", f.mnuFileM, 5), Nothing)
+        f.txtInput_6.Text = "6.9"
         CallPrivate(f, "SaveData", fname)
-        f.txtInput_7.Text = "100" : f.txtInput_4.Text = "2000"
+        f.txtInput_7.Text = "100" : f.txtInput_4.Text = "2000" : f.txtInput_6.Text = "0"
         Assert.NotEqual("0.78", f.lbl_res_20.Text)
         ' the recent-files entry opens it again
         CallPrivate(f, "m_MruList_OpenFile", fname)
@@ -65,6 +66,8 @@ Public Class FileAndPrintTests
         Assert.Equal(4000, Val(f.txtInput_4.Text))
         Assert.Equal("0.78", f.lbl_res_20.Text)
         Assert.Equal("0.85", f.lbl_res_25.Text)
+        Assert.Equal(6.9, CDbl(Member(f, "mMtsd")))                     'Mt, which the tubular check reads
+        f.txtInput_6.Text = ""
         File.Delete(fname)
         DeleteSetting("NORSOK_N004_test")
     End Sub
