@@ -82,6 +82,11 @@ Partial Friend Class frm_struct
 
     Public Sub ReadAnodeFile(ByVal fileName As String)
         Dim lines() As String = File.ReadAllLines(fileName)
+        ' An anode file begins with True or False (the round section option); any other file is refused before an input is touched.
+        If lines.Length = 0 OrElse Not Boolean.TryParse(lines(0), Nothing) Then
+            _lbl_general_13.Text = "This file is not an anode file."
+            Exit Sub
+        End If
         Dim c() As Control = InputControls()
         For i As Integer = 0 To Math.Min(lines.Length, c.Length) - 1
             If c(i) Is opt_a_1 Then
@@ -149,8 +154,10 @@ Partial Friend Class frm_struct
         _lbl_general_21.Text = "" : _lbl_general_22.Text = "" : _lbl_general_23.Text = "" : _lbl_general_13.Text = "" : gCalcDetails = ""
 
         If L <= 0 Or M <= 0 Or mH <= 0 Or mN < 1 Or mDc <= 0 Or tc <= 0 Or 2 * tc > mDc Or mFy <= 0 Or mWeld <= 0 Or mTdbl <= 0 Or mLdbl <= 0 Or mBdbl <= 0 Or mSF <= 0 Or mAcoef <= 0 _
+            Or Val(txt_DAFmin.Text) <= 0 Or Val(txt_hydro_0.Text) <= 0 Or Val(txt_hydro_1.Text) <= 0 Or Val(txt_hydro_2.Text) <= 0 Or Val(txt_hydro_5.Text) <= 0 _
+            Or Val(txt_hydro_6.Text) <= 0 Or Val(txt_hydro_7.Text) <= 0 Or Val(txt_hydro_8.Text) <= 0 Or Val(txt_hydro_9.Text) <= 0 _
             Or (opt_a_0.Checked And (B <= 0 Or Hgt <= 0)) Or (opt_a_1.Checked And Da <= 0) Then
-            _lbl_general_13.Text = "Every anode, core, weld, doubler and allowable input must be above zero (core t < D/2)."
+            _lbl_general_13.Text = "Every anode, core, weld, doubler, allowable, DAF, wave, Cd, Cm, density, life and SCF input must be above zero (core t < D/2)."
             Exit Sub
         End If
         txt_a_in_7.Text = Format(M * gAccn / 1000, "0.00")
@@ -205,10 +212,10 @@ Partial Friend Class frm_struct
             dTotal += w_damage(i)
             sb.AppendLine(String.Format("{0,3} {1,6} {2,6} {3,9} {4,9:0.000} {5,10:0.00} {6,10:0.00E+00} {7,11:0.0000}", i, w_H(i), w_T(i), w_occur(i), w_dF(i) / 1000, w_dS(i), w_N(i), w_damage(i)))
         Next
-        If numb_waves > 0 Then
+        If numb_waves > 0 And err = "" Then
             sb.AppendLine("Miner's sum D = " & Format(dTotal, "0.0000") & PassFail(dTotal))
             _lbl_general_23.Text = "Fatigue: damage " & Format(dTotal, "0.0000") & ", life " & Format(life / dTotal, "0") & " years" & PassFail(dTotal)
-        Else
+        ElseIf numb_waves = 0 Then
             _lbl_general_23.Text = "Fatigue: no waves entered"
         End If
         gCalcDetails = sb.ToString

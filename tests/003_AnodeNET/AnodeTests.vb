@@ -116,4 +116,38 @@ Public Class AnodeTests
         Assert.False(g.chk_anode.Checked)
         Assert.Equal({"2.5", "7", "3000"}, {g.fncCellContents(0, 0), g.fncCellContents(0, 1), g.fncCellContents(0, 2)})
     End Sub
+
+    <Fact>
+    Public Sub InputMistakesGiveNoPass()
+        ' An empty wave height or SCF stops at the input check, before the wave class, with no result.
+        Dim f As frm_struct = Form()
+        For Each t As TextBox In {f.txt_hydro_0, f.txt_hydro_9}
+            Dim keep As String = t.Text
+            t.Text = ""
+            Click(f, "mnu_calc_Click")
+            Assert.Contains("must be above zero", f._lbl_general_13.Text)
+            Assert.Equal("", f._lbl_general_21.Text & f._lbl_general_22.Text & f._lbl_general_23.Text)
+            t.Text = keep
+        Next
+        ' the second fatigue wave, 10 m 4 s, is rejected: H/gT² = 10 / (9.81 x 16) = 0.064 > 0.025; no fatigue verdict
+        f.grid_fatigue.Rows.Add("4", "8", "200000")
+        f.grid_fatigue.Rows.Add("10", "4", "1000")
+        Click(f, "mnu_calc_Click")
+        Assert.Equal("Fatigue wave 2: H/gT2 > 0.025, deep water breaking limit", f._lbl_general_13.Text)
+        Assert.Equal("", f._lbl_general_23.Text)
+        Assert.DoesNotContain("Miner", gCalcDetails)
+    End Sub
+
+    <Fact>
+    Public Sub WaveTableOpenedAsAnodeFileIsRefused()
+        Dim f As frm_struct = Form()
+        f.grid_fatigue.Rows.Add("2.5", "7", "3000")
+        Dim waves As String = Path.GetTempFileName()
+        f.SaveFatigueWaves(waves)
+        f.txt_a_in_3.Text = "612"
+        f.ReadAnodeFile(waves)
+        Assert.Equal("612", f.txt_a_in_3.Text)
+        Assert.True(f.opt_a_0.Checked)
+        Assert.Equal("This file is not an anode file.", f._lbl_general_13.Text)
+    End Sub
 End Class
