@@ -13,6 +13,7 @@ Friend Class cDuctilityCheckFABIG
     Private ReadOnly mRotLimit() As Double = {0, 2, 1.2, 0.6, 0}
 
     Public Fy, D, B, tf, tw, r As Double
+    Public IsChannel As Boolean          'a channel's flange outstand is B - tw - r
     Public Ductility As Double
     Public SupportRotation As Double     'degrees
     Public SectionClass As Integer
@@ -23,7 +24,7 @@ Friend Class cDuctilityCheckFABIG
 
     Public Sub Run()
         Dim eps As Double = Math.Sqrt(235 / Fy)
-        Dim cf As Double = (B - tw - 2 * r) / 2 / tf
+        Dim cf As Double = IIf(IsChannel, B - tw - r, (B - tw - 2 * r) / 2) / tf
         Dim cw As Double = (D - 2 * tf - 2 * r) / tw
         Dim classF As Integer = IIf(cf <= 9 * eps, 1, IIf(cf <= 10 * eps, 2, IIf(cf <= 14 * eps, 3, 4)))
         Dim classW As Integer = IIf(cw <= 72 * eps, 1, IIf(cw <= 83 * eps, 2, IIf(cw <= 124 * eps, 3, 4)))

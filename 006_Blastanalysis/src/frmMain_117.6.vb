@@ -338,6 +338,7 @@ Partial Public Class frmMain_117
             ReDim mLoadTimeHistory(2, 2)
             mLoadTimeHistory(1, 1) = 0 : mLoadTimeHistory(1, 2) = mForcingF
             mLoadTimeHistory(2, 1) = mForcingT : mLoadTimeHistory(2, 2) = mForcingF
+            PlotXY(picLoadHistory, New Double() {0, mForcingT}, New Double() {mForcingF / 1000, mForcingF / 1000}, "Forcing", "t (s)", "F (kN)")
             mLoadingDataApplied = False 'the blast table is replaced: it must be applied again
         ElseIf Not mLoadingDataApplied Then
             DisplayError(lblUserSDOFerror, "Apply the blast load history")

@@ -225,7 +225,7 @@ Partial Public Class frmMain_117
     Private Sub cmdRunDuctility_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdRunDuctility.Click
         mcDuctilityCheck = New cDuctilityCheckFABIG
         With mcDuctilityCheck
-            .Fy = mFy : .D = mDepth : .B = mBreadth : .tf = mTf : .tw = mtw : .r = mRadius
+            .Fy = mFy : .D = mDepth : .B = mBreadth : .tf = mTf : .tw = mtw : .r = mRadius : .IsChannel = (mS.Shape = "[")
             .Ductility = mMuMaximum
             .SupportRotation = SupportRotation()
             .Run()

@@ -26,6 +26,8 @@ Partial Public Class frmMain_117
 
     Private Sub PrintReport(ByVal preview As Boolean)
         mIsPrintPreview = preview
+        ' Mono's preview leaves its own controller on the document: printing goes back to the printer.
+        PrintDocument1.PrintController = New StandardPrintController
         If Not preview Then
             If dlgPrint.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             PrintDocument1.PrinterSettings = dlgPrint.PrinterSettings

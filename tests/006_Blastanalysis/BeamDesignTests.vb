@@ -45,6 +45,18 @@ Public Class BeamDesignTests
         Assert.Equal("Fail", f.lblPassFail_4.Text)
     End Sub
 
+    ' A channel's flange outstand is B - tw - r: PFC 200x90x30 (B 90, tw 7, tf 14, r 14) gives
+    ' c/tf = (90 - 7 - 14) / 14 = 4.93, at Fy 275 eps = 0.924, so 5.3 eps: class 1.
+    <Fact>
+    Public Sub ChannelFlangeOutstandIsBMinusTwMinusR()
+        Dim f = InputTests.NewForm()
+        f.lstSections.SelectedIndex = f.lstSections.FindString("PFC 200x90x30")
+        f.txtFy_0.Text = "275"
+        CallPrivate(f, "cmdApplySectionData_0_Click")
+        Click(f, "cmdRunDuctility_Click")
+        Assert.Equal("Flange c/tf = 4.93 (5.3 eps): class 1", f.lstCapacity.Items(0))
+    End Sub
+
     ' The limits 9/10/14 eps are EC3's, eps = sqrt(235 / fy): Fy 275 gives eps 0.924, so a flange
     ' c/tf = (200 - 10) / 2 / 11 = 8.64 lies between 9 eps = 8.32 and 10 eps = 9.24: class 2, mu <= 3.
     <Fact>

@@ -40,6 +40,18 @@ Public Class InputTests
         Assert.Equal("Mp = 485.1 kNm", f.lblSectProp_10.Text)
     End Sub
 
+    ' Choosing "British" reads Sect_UK.dat (009's name) from the program's folder, not a file dialog.
+    <Fact>
+    Public Sub BritishListsTheUkSections()
+        Dim f = NewForm()
+        Assert.True(IO.File.Exists("Sect_UK.dat"))
+        f.lstSections.Items.Clear()
+        f.cboSection.Text = "British"
+        Click(f, "cboSection_SelectedIndexChanged")
+        Assert.True(f.lstSections.FindString("UB 457x191x67") >= 0)
+        Assert.True(f.lstSections.FindString("PFC 200x90x30") >= 0)
+    End Sub
+
     ' Biggs, simply supported beam, uniform load and uniform mass, elastic range: KL 0.64, KM 0.50.
     <Fact>
     Public Sub LoadPatternSetsBiggsFactors()

@@ -40,4 +40,33 @@ Public Class PrintTests
             Assert.False(Page(f).HasMorePages)
         Next
     End Sub
+
+    ' Mono's preview leaves its own controller on PrintDocument1, which sends a later Print nowhere.
+    ' PrintReport must set the standard one (dlgPrint is taken away to stop it before its dialog).
+    <Fact>
+    Public Sub PrintAfterPreviewGoesToThePrinter()
+        Dim f = InputTests.NewForm()
+        f.PrintDocument1.PrintController = New PrintControllerWithStatusDialog(New System.Drawing.Printing.PreviewPrintController)
+        f.dlgPrint = Nothing
+        Assert.Throws(Of NullReferenceException)(Sub() CallPrivate(f, "PrintReport", False))
+        Assert.IsType(Of System.Drawing.Printing.StandardPrintController)(f.PrintDocument1.PrintController)
+    End Sub
+
+    ' User SDOF under a forcing pulse only (10 kN for 0.05 s, no blast table): the page draws the
+    ' pulse's own load picture.
+    <Fact>
+    Public Sub ForcingOnlyUserSdofPageDraws()
+        Dim f = InputTests.NewForm()
+        f.optLoad_11.Checked = True
+        f.optF_Useforce.Checked = True
+        f.txtForceF.Text = "10000" : f.txtForceT.Text = "0.05"
+        f.txtUserSDOF_0.Text = "100" : f.txtUserSDOF_1.Text = "1000000" : f.txtUserSDOF_2.Text = "0"
+        f.txtUserSDOF_3.Text = "1E9" : f.txtUserSDOF_4.Text = "1E9" : f.txtUserSDOF_5.Text = "0"
+        Click(f, "cmdUserSDOF_Click")
+        Assert.Equal("Period T = 0.06283 s", f.lblResultsGen_13.Text)
+        AnswerCalcSheetData(GetType(General1))
+        CallPrivate(f, "SetPrintJob", True, False, False, False, False)
+        Assert.False(Page(f).HasMorePages)
+        Assert.NotNull(f.picLoadHistory.Image)
+    End Sub
 End Class
