@@ -105,7 +105,6 @@ Partial Friend Class frmMain
     Private Sub cmdRunCP2012_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdRunCP2012.Click
         lstErrors.Items.Clear()
         lstWarnings.Items.Clear()
-        mResultsObject = Nothing
         If Not MassProperties() Then Exit Sub
         Dim ok As Boolean = ReadSlab()
         ok = ReadSoil(New TextBox() {txtSoilPropSlab_0, txtSoilPropSlab_1, txtSoilPropSlab_2, txtSoilPropSlab_3, txtSoilPropSlab_4}, _

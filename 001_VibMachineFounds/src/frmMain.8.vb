@@ -103,7 +103,6 @@ Partial Friend Class frmMain
     Private Sub cmdRunPiles_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdRunPiles.Click
         lstErrors.Items.Clear()
         lstWarnings.Items.Clear()
-        mResultsObject = Nothing
         If Not MassProperties() Then Exit Sub
         Dim hasError As Boolean
         CheckPilesGridData(hasError)
