@@ -712,7 +712,7 @@ namespace DNV_C205_VIV
         private string mchrGamma;
         private object mchrSqrt;
         private string mchrPi;
-        private string mchrChi;
+        private string mchrXi;
 
         private string mTitle;
         private string mCurrentInputDataFile;
@@ -755,7 +755,7 @@ namespace DNV_C205_VIV
             mchrGamma = "ɣ";
             mchrSqrt = char.ConvertFromUtf32(int.Parse("221A", System.Globalization.NumberStyles.HexNumber));
             mchrPi = "π";
-            mchrChi = "ξ";
+            mchrXi = "ξ";
         }
 
         [DebuggerNonUserCode()]
@@ -1611,27 +1611,26 @@ namespace DNV_C205_VIV
         {
             // row is index of dgvInput, 0-based
             cMemberVIV m;
-            long i = row;
             short j;
 
             m = new cMemberVIV();
-            m.ID = checked((int)i);
+            m.ID = row;
             j = 0;
-            m.Description = General1.DGV_GetCellContents(dgvInput, checked((int)i), j);
+            m.Description = General1.DGV_GetCellContents(dgvInput, row, j);
             j = 1;
-            m.Length = Conversion.Val(General1.DGV_GetCellContents(dgvInput, checked((int)i), j));
+            m.Length = Conversion.Val(General1.DGV_GetCellContents(dgvInput, row, j));
             j = 2;
             // Conversion.Val reads the leading numeric part of the text and yields 0 for blank or
             // non-numeric cells, so a bad entry becomes 0 rather than raising an error.
-            m.Diameter = Conversion.Val(General1.DGV_GetCellContents(dgvInput, checked((int)i), j));
+            m.Diameter = Conversion.Val(General1.DGV_GetCellContents(dgvInput, row, j));
             j = 3;
-            m.T_wall = Conversion.Val(General1.DGV_GetCellContents(dgvInput, checked((int)i), j));
+            m.T_wall = Conversion.Val(General1.DGV_GetCellContents(dgvInput, row, j));
             j = 4;
-            m.T_coating = Conversion.Val(General1.DGV_GetCellContents(dgvInput, checked((int)i), j));
+            m.T_coating = Conversion.Val(General1.DGV_GetCellContents(dgvInput, row, j));
             j = 5;
-            m.DensityCoat = Conversion.Val(General1.DGV_GetCellContents(dgvInput, checked((int)i), j));
+            m.DensityCoat = Conversion.Val(General1.DGV_GetCellContents(dgvInput, row, j));
             j = 6;
-            m.K_freq = Conversion.Val(General1.DGV_GetCellContents(dgvInput, checked((int)i), j));
+            m.K_freq = Conversion.Val(General1.DGV_GetCellContents(dgvInput, row, j));
 
             m.WindV = mWindV;
             m.Strouhal = mStrouhal;
@@ -1640,7 +1639,7 @@ namespace DNV_C205_VIV
             m.DensitySteel = mDenSteel;
             m.DampingRatio = mDampingRatio;
             m.CalculateResults();
-            DisplayLine(m, checked((int)i));
+            DisplayLine(m, row);
         }
 
         private void DisplayLine(cMemberVIV m, int r)
@@ -1648,11 +1647,10 @@ namespace DNV_C205_VIV
             // Display the outputs from the calc for each line
 
             bool InputOK = true;
-            cMemberVIV m2 = m;
 
             // Any zero or negative length, diameter, wall thickness or K blanks the result cells
             // with "-" instead of showing numbers from a meaningless calculation.
-            if (m2.Length <= 0 | m2.Diameter <= 0 | m2.T_wall <= 0 | m2.K_freq <= 0)
+            if (m.Length <= 0 | m.Diameter <= 0 | m.T_wall <= 0 | m.K_freq <= 0)
                 InputOK = false;
 
             // Result columns are reset to grey first so colours from a previous state of the row
@@ -1683,9 +1681,9 @@ namespace DNV_C205_VIV
                     dgvInput.Rows[r].Cells[10].Style.BackColor = Color.Yellow;
                 }
 
-                if (m2.S_9548_Bool)
+                if (m.S_9548_Bool)
                     dgvInput.Rows[r].Cells[13].Style.BackColor = Color.LightGreen;
-                else if (m2.U11_Ustar <= 1)
+                else if (m.U11_Ustar <= 1)
                     dgvInput.Rows[r].Cells[13].Style.BackColor = Color.Yellow;
                 else
                 {
@@ -1721,10 +1719,7 @@ namespace DNV_C205_VIV
             }
             catch (Exception exc)
             {
-                ProjectData.SetProjectError(exc);
-                Exception err = exc;
-                Interaction.MsgBox(err.ToString(), MsgBoxStyle.Information, "file Error");
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(exc.ToString(), MsgBoxStyle.Information, "file Error");
                 return;
             }
 
@@ -1743,7 +1738,7 @@ namespace DNV_C205_VIV
             FileSystem.PrintLine(fn, "*  m/s", "   ", "kg/m3", " m2/s", "kg/m3", "%");
             // The damping ratio is written as the stored fraction, not as the percentage shown in
             // the text box.
-            FileSystem.PrintLine(fn, mWindV, mStrouhal, mDenAir, mKinematicV, mDenSteel, (double)mDampingRatio);
+            FileSystem.PrintLine(fn, mWindV, mStrouhal, mDenAir, mKinematicV, mDenSteel, mDampingRatio);
             FileSystem.PrintLine(fn, "*");
             FileSystem.PrintLine(fn, "* Members: (2 lines per member)");
             FileSystem.PrintLine(fn, "* Description ");
@@ -1768,10 +1763,7 @@ namespace DNV_C205_VIV
             }
             catch (Exception exc)
             {
-                ProjectData.SetProjectError(exc);
-                Exception err = exc;
-                Interaction.MsgBox(err.ToString(), MsgBoxStyle.Critical, "File read error");
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(exc.ToString(), MsgBoxStyle.Critical, "File read error");
                 return;
             }
 
@@ -1996,7 +1988,7 @@ namespace DNV_C205_VIV
                     LineTop += x;
                     e.Graphics.DrawString("Strouhal number = " + Conversions.ToString(mStrouhal), Font_Courier, Brushes.Black, marginLeft, LineTop);
                     e.Graphics.DrawString("Steel density = " + Conversions.ToString(mDenSteel) + " (kg/m3)", Font_Courier, Brushes.Black, Col4, LineTop);
-                    e.Graphics.DrawString("Damping " + mchrChi + " = " + Conversions.ToString((double)mDampingRatio * 100) + " (%)", Font_Courier, Brushes.Black, Col9, LineTop);
+                    e.Graphics.DrawString("Damping " + mchrXi + " = " + Conversions.ToString(mDampingRatio * 100) + " (%)", Font_Courier, Brushes.Black, Col9, LineTop);
                     LineTop += x;
                     e.Graphics.DrawString("If 9.5.4.8 = 'F, but U<U*' then that check fails, but U* is greater than U so VIV will never occur.", Font_Courier, Brushes.Black, (float)marginLeft, LineTop);
                     LineTop += 2f * x;
@@ -2051,12 +2043,12 @@ namespace DNV_C205_VIV
             e.Graphics.DrawString("", Font_Courier, Brushes.Black, Col13, LineTop);
             LineTop += x;
 
-            int i2;
+            int i;
             int loopTo = mcolMembers.Count;
             // The VB Collection is 1-based, so the loop runs from start to Count inclusive.
-            for (i2 = start; i2 <= loopTo; i2++)
+            for (i = start; i <= loopTo; i++)
             {
-                cMemberVIV m = (cMemberVIV)mcolMembers[i2];
+                cMemberVIV m = (cMemberVIV)mcolMembers[i];
                 e.Graphics.DrawString(m.Description, Font_Courier, Brushes.Black, marginLeft, LineTop);
                 e.Graphics.DrawString(Conversions.ToString(m.Length), Font_Courier, Brushes.Black, Col3, LineTop);
                 e.Graphics.DrawString(Conversions.ToString(m.Diameter), Font_Courier, Brushes.Black, Col4, LineTop);
@@ -2081,7 +2073,7 @@ namespace DNV_C205_VIV
                 if (LineTop >= 0.9 * e.MarginBounds.Bottom)
                 {
                     e.HasMorePages = true;
-                    mPrintStartMember = checked(i2 + 1);
+                    mPrintStartMember = checked(i + 1);
                     return;
                 }
             }
@@ -2092,33 +2084,29 @@ namespace DNV_C205_VIV
 
         private void DisplayError(Label lbl, string txt)
         {
-            Label LBL = lbl;
             // The text "CLEAR" in any case hides the label instead of showing a message.
             if (Operators.CompareString(Strings.UCase(txt), "CLEAR", false) == 0)
-                LBL.Visible = false;
+                lbl.Visible = false;
             else
             {
-                LBL.BackColor = Color.Red;
-                LBL.ForeColor = Color.White;
-                LBL.Visible = true;
-                LBL.Text = txt;
+                lbl.BackColor = Color.Red;
+                lbl.ForeColor = Color.White;
+                lbl.Visible = true;
+                lbl.Text = txt;
             }
-            LBL = null;
         }
 
         private void DisplayWarning(Label lbl, string txt)
         {
-            Label LBL = lbl;
             if (Operators.CompareString(Strings.UCase(txt), "CLEAR", false) == 0)
-                LBL.Visible = false;
+                lbl.Visible = false;
             else
             {
-                LBL.BackColor = System.Drawing.Color.Yellow;
-                LBL.ForeColor = System.Drawing.Color.Black;
-                LBL.Visible = true;
-                LBL.Text = txt;
+                lbl.BackColor = System.Drawing.Color.Yellow;
+                lbl.ForeColor = System.Drawing.Color.Black;
+                lbl.Visible = true;
+                lbl.Text = txt;
             }
-            LBL = null;
         }
 
         private void m_MruList_OpenFile(string file_name)
@@ -2428,9 +2416,8 @@ namespace DNV_C205_VIV
 
         private DataGridViewCell GetStartingCell(DataGridView dgView)
         {
-            int iRow2;
+            int iRow;
             int iCol;
-            DataGridViewCell oCell;
 
             if (dgView.SelectedCells.Count == 0)
                 return null;
@@ -2439,28 +2426,26 @@ namespace DNV_C205_VIV
                 // Starts from the bottom-right corner and lowers both indices to the smallest
                 // selected row and column, giving the top-left of the selection even if it is not
                 // rectangular.
-                iRow2 = checked(dgView.Rows.Count - 1);
+                iRow = checked(dgView.Rows.Count - 1);
                 iCol = checked(dgView.Columns.Count - 1);
-                foreach (DataGridViewCell oCell_loopVariable in dgView.SelectedCells)
+                foreach (DataGridViewCell oCell in dgView.SelectedCells)
                 {
-                    oCell = oCell_loopVariable;
-                    if (oCell.RowIndex < iRow2)
-                        iRow2 = oCell.RowIndex;
+                    if (oCell.RowIndex < iRow)
+                        iRow = oCell.RowIndex;
                     if (oCell.ColumnIndex < iCol)
                         iCol = oCell.ColumnIndex;
                 }
-                return dgView[iCol, iRow2];
+                return dgView[iCol, iRow];
             }
         }
 
         private Dictionary<int, Dictionary<int, string>> ClipboardValues(string clipboardvalue)
         {
-            string strData = clipboardvalue;
             var copyValues = new Dictionary<int, Dictionary<int, string>>();
 
             // Clipboard text from the grid ends with a newline, so the split may produce a final
             // empty line counted as a row.
-            string[] aLines = strData.Split(new string[] { Environment.NewLine }, StringSplitOptions.None);
+            string[] aLines = clipboardvalue.Split(new string[] { Environment.NewLine }, StringSplitOptions.None);
 
             for (int i = 0, loopTo = checked(aLines.Length - 1); i <= loopTo; i++)
             {
