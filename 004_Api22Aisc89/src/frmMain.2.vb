@@ -226,7 +226,7 @@ Partial Friend Class frmMain
 
     Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim s As String, isOK As Boolean
-        Dim stat As cSteelYield
+        Dim sy As cSteelYield
         If IsInitializing Then Exit Sub
 
         isOK = True
@@ -293,8 +293,8 @@ Partial Friend Class frmMain
         mLoadUnits = "UK"
         mGrade = "43"
         lblGrade.Text = mGrade
-        stat = New cSteelYield
-        stat.LoadListBoxBS4360(lstSteelGrade)
+        sy = New cSteelYield
+        sy.LoadListBoxBS4360(lstSteelGrade)
 
         'NOW PICK UP THE LAST-USED SECTION AND DATA FILES FOR THE SHAPES COMBO  
         '   AND GET THE RIGHT LIST FOR 'SHAPE' SIDE: 

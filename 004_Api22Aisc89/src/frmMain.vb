@@ -261,11 +261,11 @@ Partial Friend Class frmMain
                             ' 645.16 is 25.4 squared and 416231.4256 is 25.4 to the fourth power,
                             ' so this converts mm² to in² and mm⁴ to in⁴. For example, 6452 mm² /
                             ' 645.16 gives about 10.0 in².
-                            .SectionArea = CDbl(mS.Area / 645.16)
-                            .SectionIxx = CDbl(mS.Ixx / 416231.4255999999)
+                            .SectionArea = mS.Area / 645.16
+                            .SectionIxx = mS.Ixx / 416231.4255999999
                         Case "m"
-                            .SectionArea = CDbl(mS.Area / 1568.16)
-                            .SectionIxx = CDbl(mS.Ixx / 2459125.7856000005)
+                            .SectionArea = mS.Area / 1568.16
+                            .SectionIxx = mS.Ixx / 2459125.7856000005
                     End Select
                 Case "UK"
                     .YoungsModulus = loUnits.YoungsModulus * 6895.0
@@ -273,16 +273,16 @@ Partial Friend Class frmMain
                         Case "inch"
                             ' 0.00064516 is 0.0254 squared and 4.1623e-7 is 0.0254 to the fourth
                             ' power, giving m² and m⁴ from inch units.
-                            .SectionArea = CDbl(mS.Area * 0.00064516)
+                            .SectionArea = mS.Area * 0.00064516
                             .SectionIxx = mS.Ixx * 4.162314255999999E-07
                         Case "mm"
                             ' 1 m² is 1e6 mm² and 1 m⁴ is 1e12 mm⁴. For example, 6452 mm² becomes
                             ' 0.006452 m².
-                            .SectionArea = CDbl(mS.Area / 1000000.0)
-                            .SectionIxx = CDbl(mS.Ixx / 1.0E+12)
+                            .SectionArea = mS.Area / 1000000.0
+                            .SectionIxx = mS.Ixx / 1.0E+12
                         Case "m"
-                            .SectionArea = CDbl(mS.Area)
-                            .SectionIxx = CDbl(mS.Ixx)
+                            .SectionArea = mS.Area
+                            .SectionIxx = mS.Ixx
                     End Select
             End Select
             .Show()
@@ -327,7 +327,6 @@ Partial Friend Class frmMain
         ' 1. Class variables are declare as 'm' & class varible type : mS as cSection shape
         ' 2. Class level properites from methodds are cPR following by the Method name
         '       public mProp_Fy
-        Dim loRun As cApiAiscWsdRun
         With Me
             ' This is skipped while the form is loading, so setters that call this method during
             ' start-up do not touch controls or mS before they are ready.
@@ -432,8 +431,7 @@ Partial Friend Class frmMain
                 'mDesignMethod is passed to the method Inputdata(..., mGrade)
                 'and is used to set the class designMethod property in the InputData method
                 mCrun = New cApiAiscWsdRun
-                loRun = mCrun
-                With loRun
+                With mCrun
                     'Writes this class variable RegisteredUser from APp path file in
                     'frmMain.Form_Load() to the public property RegisteredUser
                     .RegisteredUser = mRegisteredUser
