@@ -105,7 +105,7 @@ Friend Class frmApiPunchWSD_3_2000
 		Const VersionDate As String = "5 Oct 1997"
 		Const AboutMessage As String = ""
 
-		Dim mCallingForm As frmApiPunchWSD_2000
+		Dim callingForm As frmApiPunchWSD_2000
 
 		mAppName = AppName
 		mVersion = Version
@@ -114,18 +114,18 @@ Friend Class frmApiPunchWSD_3_2000
 
 		'** Start setting some more variables to use in calculation
 
-		mCallingForm = frmApiPunchWSD_2000
+		callingForm = frmApiPunchWSD_2000
 		' Degrees from the opening screen become radians, e.g. 90 becomes 1.5708.
-		mTheta = mPi / 180 * Val(mCallingForm.txtInput_13.Text)
-		mQfax = Val(mCallingForm.Lbl_q_3.Text)
-		mQuax = Val(mCallingForm.lblmQuax.Text) ' get from opening screen using Public var
-		mAllow_SF = Val(mCallingForm.txtInput_15.Text)
+		mTheta = mPi / 180 * Val(callingForm.txtInput_13.Text)
+		mQfax = Val(callingForm.Lbl_q_3.Text)
+		mQuax = Val(callingForm.lblmQuax.Text) ' get from opening screen using Public var
+		mAllow_SF = Val(callingForm.txtInput_15.Text)
 
 
 		' these have loaded opening form variables
-		mChordD = Val(mCallingForm.txtInput_0.Text)
-		mChordFy = Val(mCallingForm.txtInput_2.Text)
-		mChordFut = Val(mCallingForm.txtInput_3.Text)
+		mChordD = Val(callingForm.txtInput_0.Text)
+		mChordFy = Val(callingForm.txtInput_2.Text)
+		mChordFut = Val(callingForm.txtInput_3.Text)
 
 		' Example: Fy = 355 and Fu = 490 give 2/3 Fu = 326.67, so mChordFmin = 326.67. Equal
 		' values land in the Else branch with the same result.
@@ -137,10 +137,10 @@ Friend Class frmApiPunchWSD_3_2000
 
 		' Setting this text fires txt_Tchord_TextChanged and so re_calc_x, which is why theta, the
 		' Q factors, the stress factor and Fy are loaded above before this line.
-		txt_Tchord.Text = CStr(Val(mCallingForm.txtInput_1.Text))
-		lbl_D.Text = ("Chord diameter = " & Val(mCallingForm.txtInput_0.Text))
+		txt_Tchord.Text = CStr(Val(callingForm.txtInput_1.Text))
+		lbl_D.Text = ("Chord diameter = " & Val(callingForm.txtInput_0.Text))
 
-		mCallingForm = Nothing
+		callingForm = Nothing
 		re_calc_x()
 	End Sub
 
