@@ -286,9 +286,8 @@ Namespace AISC_360_16_10
                         qs = QsFlange(s.Bflange1 / s.Tflange1, rt)
                         qa = QaWall(Hweb(s), s.tweb, 1, 0.34, 1.49, ag)
                     Case "[]"
-                        Dim a As Double = ag
-                        qa = QaWall(s.Bflange1 - 3 * s.Tflange1, s.Tflange1, 2, 0.38, 1.4, a)
-                        qa = qa + QaWall(s.Depth - 3 * s.tweb, s.tweb, 2, 0.38, 1.4, a) - 1
+                        qa = QaWall(s.Bflange1 - 3 * s.Tflange1, s.Tflange1, 2, 0.38, 1.4, ag)
+                        qa = qa + QaWall(s.Depth - 3 * s.tweb, s.tweb, 2, 0.38, 1.4, ag) - 1
                     Case "O"
                         Dim dt As Double = s.Depth / s.tweb
                         If dt > 0.11 * E / Fy Then qa = 0.038 * E / (Fy * dt) + 2.0# / 3.0#

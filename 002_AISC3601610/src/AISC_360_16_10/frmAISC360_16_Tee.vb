@@ -349,7 +349,7 @@ Public Class frmAISC360_16_Tee
     Private Sub DisplayResults()
         ' Two digits before the point, for example 12.34E+06.
         Dim fmt As String = "00.00E+00"
-        Dim tot_compshear As Double
+        Dim tot_combined As Double
         Dim CheckDescription As String = ""
 
         Me.lblS0.Text = "Properties"
@@ -419,13 +419,13 @@ Public Class frmAISC360_16_Tee
             End If
             ' The combined axial and bending ratio ir1 + ir2 gets its own mark; shear ir10 is
             ' marked separately.
-            tot_compshear = mCC.ir1 + mCC.ir2
+            tot_combined = mCC.ir1 + mCC.ir2
 
             lblCodeCheck_5.Text = CheckDescription
             lblCodeCheck_6.Text = Format(mCC.ir1, "#0.00") & " +"
             lblCodeCheck_7.Text = Format(mCC.ir2, "#0.00") & " = "
-            lblCodeCheck_8.Text = Format(tot_compshear, "#0.00")
-            DisplayPassFail(lblPass_Fail_2, tot_compshear)
+            lblCodeCheck_8.Text = Format(tot_combined, "#0.00")
+            DisplayPassFail(lblPass_Fail_2, tot_combined)
 
         End If
     End Sub
@@ -1084,7 +1084,7 @@ Public Class frmAISC360_16_Tee
         Dim col2, col3, col4, col5 As Single
         Dim col6, col7, col8, col9, col10 As Single
         Dim CodeCheck As String = Nothing
-        Dim tot_compshear As Double
+        Dim tot_combined As Double
         Dim txt2 As String = Nothing
 
         tabstp = e.MarginBounds.Width / 10
@@ -1142,9 +1142,9 @@ Public Class frmAISC360_16_Tee
             y = y + lineheight
             e.Graphics.DrawString(txt2, myFont, System.Drawing.Brushes.Black, col1, y)
 
-            tot_compshear = .ir1 + .ir2
+            tot_combined = .ir1 + .ir2
             CodeCheck = Format(.ir1, "#0.00") & " + " & Format(.ir2, "#0.00") _
-                & " = " & Format(tot_compshear, "#0.00")
+                & " = " & Format(tot_combined, "#0.00")
             e.Graphics.DrawString(CodeCheck, myFont, System.Drawing.Brushes.Black, col5, y)
 
             y = y + lineheight * 2
@@ -1156,7 +1156,7 @@ Public Class frmAISC360_16_Tee
 
             ' The section passes only if both the combined ratio and the shear ratio are at most
             ' 1.
-            If tot_compshear <= 1.0# And mCC.ir10 <= 1 Then
+            If tot_combined <= 1.0# And mCC.ir10 <= 1 Then
                 e.Graphics.DrawString("Section O.K.    use  " & mS.UserDescription, FntBU, System.Drawing.Brushes.Black, col4, y)
             Else
                 e.Graphics.DrawString("Section fails", FntBU, System.Drawing.Brushes.Black, col4, y)
@@ -1217,30 +1217,30 @@ Public Class frmAISC360_16_Tee
         Input(1)
     End Sub
 
-    Private Sub txtIn_2_Enter() Handles txtIn_Lcx.Enter
+    Private Sub txtIn_Lcx_Enter() Handles txtIn_Lcx.Enter
         Got_focus_txt(txtIn_Lcx)
     End Sub
 
-    Private Sub txtIn_2_Leave() Handles txtIn_Lcx.Leave
+    Private Sub txtIn_Lcx_Leave() Handles txtIn_Lcx.Leave
         Lost_focus_txt(txtIn_Lcx)
     End Sub
-    Private Sub txtIn_2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIn_Lcx.KeyPress
+    Private Sub txtIn_Lcx_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIn_Lcx.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtIn_2_TextChanged() Handles txtIn_Lcx.TextChanged
+    Private Sub txtIn_Lcx_TextChanged() Handles txtIn_Lcx.TextChanged
         Input(2)
     End Sub
-    Private Sub txtIn_3_Enter() Handles txtIn_Lcy.Enter
+    Private Sub txtIn_Lcy_Enter() Handles txtIn_Lcy.Enter
         Got_focus_txt(txtIn_Lcy)
     End Sub
 
-    Private Sub txtIn_3_Leave() Handles txtIn_Lcy.Leave
+    Private Sub txtIn_Lcy_Leave() Handles txtIn_Lcy.Leave
         Lost_focus_txt(txtIn_Lcy)
     End Sub
-    Private Sub txtIn_3_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIn_Lcy.KeyPress
+    Private Sub txtIn_Lcy_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtIn_Lcy.KeyPress
         KeyPress_TAB(e)
     End Sub
-    Private Sub txtIn_3_TextChanged() Handles txtIn_Lcy.TextChanged
+    Private Sub txtIn_Lcy_TextChanged() Handles txtIn_Lcy.TextChanged
         Input(3)
     End Sub
     Private Sub txtIn_Lcz_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIn_Lcz.Enter

@@ -6,7 +6,7 @@ Namespace AISC_360_16_10
 Partial Public Class frmTorsionDev
     Inherits System.Windows.Forms.Form
     '===========================================================
-    Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTorsionDev_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim i As Short
         Dim Success As Boolean
         Dim strText As String
@@ -128,7 +128,7 @@ Partial Public Class frmTorsionDev
 
     End Sub
     '===========================================================
-    Private Sub frmMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmTorsionDev_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         'save choice of units to registry
         Dim idx As Short
         ' Any state other than optUnits_0 checked is saved as metric (1).
@@ -405,19 +405,19 @@ Partial Public Class frmTorsionDev
         InputTextChanged(0)
     End Sub
 
-    Private Sub txtInput_3_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Lb_LTB.GotFocus
+    Private Sub txt_Lb_LTB_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Lb_LTB.GotFocus
         General1.Got_focus_txt(txt_Lb_LTB)
     End Sub
 
-    Private Sub txtInput_3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Lb_LTB.KeyPress
+    Private Sub txt_Lb_LTB_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_Lb_LTB.KeyPress
         General1.KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtInput_3_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Lb_LTB.LostFocus
+    Private Sub txt_Lb_LTB_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Lb_LTB.LostFocus
         General1.Lost_focus_txt(txt_Lb_LTB)
     End Sub
 
-    Private Sub txtInput_3_TextChanged() Handles txt_Lb_LTB.TextChanged
+    Private Sub txt_Lb_LTB_TextChanged() Handles txt_Lb_LTB.TextChanged
         InputTextChanged(3)
     End Sub
 
@@ -477,11 +477,11 @@ Partial Public Class frmTorsionDev
     End Sub
     '*************************************
     Private Sub cmdShape_I_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShape_I.Click
-        Dim iSecordD As Integer
-        iSecordD = mSectPropsData.LoadSectionsComboBoxByShape("I", cboSections, mReverseOrder)
+        Dim iSectionsFound As Integer
+        iSectionsFound = mSectPropsData.LoadSectionsComboBoxByShape("I", cboSections, mReverseOrder)
         ' When no sections of this shape are found, mSelectedShape keeps its previous value, so
         ' the reverse button reloads the earlier shape.
-        If iSecordD = 0 Then
+        If iSectionsFound = 0 Then
             MsgBox("No I shape sections found.", MsgBoxStyle.Information, "Shape not found")
         Else
             mSelectedShape = "I"
@@ -489,9 +489,9 @@ Partial Public Class frmTorsionDev
     End Sub
 
     Private Sub cmdShape_C_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShape_C.Click
-        Dim iSecordD As Integer
-        iSecordD = mSectPropsData.LoadSectionsComboBoxByShape("[", cboSections, mReverseOrder)
-        If iSecordD = 0 Then
+        Dim iSectionsFound As Integer
+        iSectionsFound = mSectPropsData.LoadSectionsComboBoxByShape("[", cboSections, mReverseOrder)
+        If iSectionsFound = 0 Then
             MsgBox("No Channel shape sections found.", MsgBoxStyle.Information, "Shape not found")
         Else
             mSelectedShape = "["
@@ -500,12 +500,12 @@ Partial Public Class frmTorsionDev
 
     '*************************************
     Private Sub cmdShape_reverse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShape_reverse.Click
-        Dim iSecordD As Integer
+        Dim iSectionsFound As Integer
         ' Reloads the current shape filter in the opposite order. After a new section file this is
         ' "ALL".
         mReverseOrder = Not mReverseOrder
 
-        iSecordD = mSectPropsData.LoadSectionsComboBoxByShape(mSelectedShape, cboSections, mReverseOrder)
+        iSectionsFound = mSectPropsData.LoadSectionsComboBoxByShape(mSelectedShape, cboSections, mReverseOrder)
 
     End Sub
 
@@ -546,20 +546,20 @@ Partial Public Class frmTorsionDev
         InputTextChanged(1)
     End Sub
 
-    Private Sub txtZ_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaL.Enter
+    Private Sub txtAlphaL_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaL.Enter
         General1.Got_focus_txt(txtAlphaL)
         lbl_Fy_set.Enabled = True
     End Sub
 
-    Private Sub txtZ_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaL.Leave
+    Private Sub txtAlphaL_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlphaL.Leave
         General1.Lost_focus_txt(txtAlphaL)
     End Sub
 
-    Private Sub txtZ_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAlphaL.KeyPress
+    Private Sub txtAlphaL_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAlphaL.KeyPress
         General1.KeyPress_TAB(eventArgs)
     End Sub
 
-    Private Sub txtZ_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAlphaL.TextChanged
+    Private Sub txtAlphaL_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAlphaL.TextChanged
         InputTextChanged(2)
     End Sub
 

@@ -155,7 +155,7 @@ Partial Public Class frmTorsionDev
         Select Case index
             Case 0 : mCb = Val(txtInput_0.Text)
             Case 1 : mTorque = Val(txtTorque.Text)
-            Case 2 : mZtorque = Val(txtAlphaL.Text)
+            Case 2 : mAlphaL = Val(txtAlphaL.Text)
             Case 3 : mLb = Val(txt_Lb_LTB.Text)
             Case 4 : mSpanTorsion = Val(txtSpan.Text)
         End Select

@@ -228,7 +228,7 @@ Partial Class frmTorsionDev
     Private mLoadCase As Integer
     Private mLoadCaseDesc As String
     Private mTorque As Double
-    Private mZtorque As Double
+    Private mAlphaL As Double
 
     ''' <summary>
     ''' Declared without New, so both collections are Nothing until assigned. The array has no
