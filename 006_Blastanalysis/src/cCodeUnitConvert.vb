@@ -61,109 +61,109 @@ Friend Class cCodeUnitConvert
   ''' </summary>
   Public ReadOnly Property inch_mm() As Single
     Get
-      inch_mm = CSng(inchTOmm)
+      inch_mm = inchTOmm
     End Get
   End Property
 
   Public ReadOnly Property mm_inch() As Single
     Get
-      mm_inch = CSng(mmTOinch)
+      mm_inch = mmTOinch
     End Get
   End Property
 
   Public ReadOnly Property inch_metre() As Single
     Get
-      inch_metre = CSng(inchTOmetre)
+      inch_metre = inchTOmetre
     End Get
   End Property
 
   Public ReadOnly Property metre_inch() As Single
     Get
-      metre_inch = CSng(metreTOinch)
+      metre_inch = metreTOinch
     End Get
   End Property
 
   Public ReadOnly Property foot_metre() As Single
     Get
-      foot_metre = CSng(footTOmetre)
+      foot_metre = footTOmetre
     End Get
   End Property
 
   Public ReadOnly Property metre_foot() As Single
     Get
-      metre_foot = CSng(metreTOfoot)
+      metre_foot = metreTOfoot
     End Get
   End Property
 
   Public ReadOnly Property foot_inch() As Single
     Get
-      foot_inch = CSng(footTOinch)
+      foot_inch = footTOinch
     End Get
   End Property
 
   Public ReadOnly Property inch_foot() As Single
     Get
-      inch_foot = CSng(inchTOfoot)
+      inch_foot = inchTOfoot
     End Get
   End Property
 
   Public ReadOnly Property inch2_mm2() As Single
     Get
-      inch2_mm2 = CSng(inch2TOmm2)
+      inch2_mm2 = inch2TOmm2
     End Get
   End Property
 
   Public ReadOnly Property mm2_inch2() As Single
     Get
-      mm2_inch2 = CSng(mm2TOinch2)
+      mm2_inch2 = mm2TOinch2
     End Get
   End Property
 
   Public ReadOnly Property kip_kN() As Single
     Get
-      kip_kN = CSng(kipTOkn)
+      kip_kN = kipTOkn
     End Get
   End Property
 
   Public ReadOnly Property kN_kip() As Single
     Get
-      kN_kip = CSng(knTOkip)
+      kN_kip = knTOkip
     End Get
   End Property
 
   Public ReadOnly Property ksi_MPa() As Single
     Get
-      ksi_MPa = CSng(ksiTOmpa)
+      ksi_MPa = ksiTOmpa
     End Get
   End Property
 
   Public ReadOnly Property MPa_ksi() As Single
     Get
-      MPa_ksi = CSng(mpaTOksi)
+      MPa_ksi = mpaTOksi
     End Get
   End Property
 
   Public ReadOnly Property kipin_kNm() As Single
     Get
-      kipin_kNm = CSng(kipinTOknm)
+      kipin_kNm = kipinTOknm
     End Get
   End Property
 
   Public ReadOnly Property kNm_kipin() As Single
     Get
-      kNm_kipin = CSng(knmTOkipin)
+      kNm_kipin = knmTOkipin
     End Get
   End Property
 
   Public ReadOnly Property kipft_kNm() As Single
     Get
-      kipft_kNm = CSng(kipftTOknm)
+      kipft_kNm = kipftTOknm
     End Get
   End Property
 
   Public ReadOnly Property kNm_kipft() As Single
     Get
-      kNm_kipft = CSng(knmTOkipft)
+      kNm_kipft = knmTOkipft
     End Get
   End Property
 

@@ -9,7 +9,7 @@ Friend Class cPlot1X_nY
     'WriteOnly Property BorderX As Double: The clear area at both sides of the plot expressed as fraction of Width
     'WriteOnly Property BorderY As Double: The clear area at bottom and top of the plot expressed as fraction of Height
     'WriteOnly Property LabelX As String: WriteOnly Property LabelY As String: WriteOnly Property PlotTitle As String
-    'Sub Yarray(ByRef mYarray() As Double) (You can call this with multiple different Yarrays)
+    'Sub Yarray(ByRef yValues() As Double) (You can call this with multiple different Yarrays)
     'WriteOnly Property PlotTheOrigin As Boolean: Makes the plot start with Xmin at Cartesian coords 0,0 (or Xmax if Xmax < origin)
     'Sub DrawTheGraph(): Does as the name says
 
@@ -358,7 +358,7 @@ Friend Class cPlot1X_nY
         End Set
     End Property
 
-    Public Sub Yarray(ByRef mYarray() As Double)
+    Public Sub Yarray(ByRef yValues() As Double)
         Static en As Short
         Dim en2 As Short
         'Data for the ordinate
@@ -384,7 +384,7 @@ Friend Class cPlot1X_nY
             End If
             ' Values are copied, so later changes to the caller's array do not affect the plot.
             For en2 = LBound(mXarray) To UBound(mXarray)
-                mYPlotArray(en2, en) = mYarray(en2)
+                mYPlotArray(en2, en) = yValues(en2)
             Next
         End If
     End Sub
@@ -614,8 +614,8 @@ Friend Class cPlot1X_nY
         Dim TextFont As Font = New Font("Arial", mFontSizeX, FontStyle.Regular)
         Dim blackBrush As New SolidBrush(Color.Black)
         Dim redBrush As New SolidBrush(Color.Red)
-        Dim mGrayBrush As New SolidBrush(Color.DarkGray)
-        Dim mLightGrayPen As Pen = New Pen(Color.LightGray, 2)
+        Dim grayBrush As New SolidBrush(Color.DarkGray)
+        Dim lightGrayPen As Pen = New Pen(Color.LightGray, 2)
         Dim XaxisPen As Pen = New Pen(Color.Black, 2)
         Dim lidx As Single, lidxZ As Single
         Dim textHeight As Single = TextFont.GetHeight
@@ -723,49 +723,49 @@ Friend Class cPlot1X_nY
     End Sub
     ' Draw the graph's labels
     Private Sub PlotLabels()
-        Dim mTitleFont As Font, mXaxisFont As Font, mYaxisFont As Font
+        Dim titleFont As Font, xAxisFont As Font, yAxisFont As Font
         Dim textSize As SizeF
         Dim textLeft As Single, textTop As Single
 
         With mPlotObject
             'Title
             If mFontBoldTitle Then
-                mTitleFont = New Font(mFontTitle, mFontSizeTitle, FontStyle.Bold)
+                titleFont = New Font(mFontTitle, mFontSizeTitle, FontStyle.Bold)
             Else
-                mTitleFont = New Font(mFontTitle, mFontSizeTitle, FontStyle.Regular)
+                titleFont = New Font(mFontTitle, mFontSizeTitle, FontStyle.Regular)
             End If
             If Len(mLabelTitle) > 0 Then
                 ' Sizes are rounded to whole pixels by ToSize.
-                textSize = mPlotObject.MeasureString(mLabelTitle, mTitleFont).ToSize()
+                textSize = mPlotObject.MeasureString(mLabelTitle, titleFont).ToSize()
             End If
             ' This centres the text on the surface width (see mXright). The title sits one text
             ' height below the top edge of the surface.
             textLeft = CSng(((-mXleft) + mXright - textSize.Width) / 2)
             textTop = CSng(-mYtop + textSize.Height)
-            .DrawString(mLabelTitle, mTitleFont, Brushes.Black, textLeft, textTop)
+            .DrawString(mLabelTitle, titleFont, Brushes.Black, textLeft, textTop)
             'X
             If mFontBoldX Then
-                mXaxisFont = New Font(mFontX, mFontSizeX, FontStyle.Bold)
+                xAxisFont = New Font(mFontX, mFontSizeX, FontStyle.Bold)
             Else
-                mXaxisFont = New Font(mFontX, mFontSizeX, FontStyle.Regular)
+                xAxisFont = New Font(mFontX, mFontSizeX, FontStyle.Regular)
             End If
             If Len(mLabelX) > 0 Then
-                textSize = mPlotObject.MeasureString(mLabelX, mXaxisFont).ToSize()
+                textSize = mPlotObject.MeasureString(mLabelX, xAxisFont).ToSize()
             End If
             If mPlotVertY Then
                 textLeft = CSng(((-mXleft) + mXright - textSize.Width) / 2)
                 ' The X caption sits 1.5 text heights above the bottom edge of the surface.
                 textTop = CSng(mYbottom - (1.5 * textSize.Height))
-                .DrawString(mLabelX, mXaxisFont, Brushes.Black, textLeft, textTop)
+                .DrawString(mLabelX, xAxisFont, Brushes.Black, textLeft, textTop)
             End If
             'Y
             If mFontBoldY Then
-                mYaxisFont = New Font(mFontY, mFontSizeY, FontStyle.Bold)
+                yAxisFont = New Font(mFontY, mFontSizeY, FontStyle.Bold)
             Else
-                mYaxisFont = New Font(mFontY, mFontSizeY, FontStyle.Regular)
+                yAxisFont = New Font(mFontY, mFontSizeY, FontStyle.Regular)
             End If
             If Len(mLabelY) > 0 Then
-                textSize = mPlotObject.MeasureString(mLabelY, mYaxisFont).ToSize()
+                textSize = mPlotObject.MeasureString(mLabelY, yAxisFont).ToSize()
             End If
             If mPlotVertY Then
                 ' After RotateTransform(-90), a point (u, v) lands at translated (v, -u). Drawing
@@ -775,7 +775,7 @@ Friend Class cPlot1X_nY
                 textLeft = CSng(((-mYtop) + mYbottom + textSize.Width) / 2)
                 textTop = CSng((-mXleft) + (textSize.Height / 3))
                 .RotateTransform(-90)
-                .DrawString(mLabelY, mYaxisFont, Brushes.Black, -textLeft, textTop)
+                .DrawString(mLabelY, yAxisFont, Brushes.Black, -textLeft, textTop)
                 ' This undoes the rotation so that later drawing on the Graphics uses the
                 ' unrotated axes again.
                 .RotateTransform(90)

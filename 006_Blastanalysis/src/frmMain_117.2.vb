@@ -252,28 +252,28 @@ l7:
         ' Cases run in groups of three per support type (pin-pin, pin-fix, fix-fix), each as UDL,
         ' central, then third point. Cases 9 and 10 are the free-fix cantilever.
         Select Case Index
-            Case 0
+            Case PP_UDL
                 mKlElastic = 0.64
                 mKlPlastic = 0.5
                 optMass_0.Checked = True
                 optMass_0_CheckedChanged()
                 mBeamLoading = MASS_UDL
                 mBeamSupports = "pin-pin"
-            Case 1
+            Case PP_CENTRE
                 mKlElastic = 1
                 mKlPlastic = 1
                 optMass_1.Checked = True
                 optMass_1_CheckedChanged()
                 mBeamLoading = MASS_CENTRAL
                 mBeamSupports = "pin-pin"
-            Case 2
+            Case PP_THIRD
                 mKlElastic = 0.87
                 mKlPlastic = 1
                 optMass_2.Checked = True
                 optMass_2_CheckedChanged()
                 mBeamLoading = MASS_THIRD
                 mBeamSupports = "pin-pin"
-            Case 3
+            Case PF_UDL
                 mKlElastic = 0.58
                 mKlElastoPlastic = 0.64
                 mKlPlastic = 0.5
@@ -281,7 +281,7 @@ l7:
                 optMass_0_CheckedChanged()
                 mBeamLoading = MASS_UDL
                 mBeamSupports = "pin-fix"
-            Case 4
+            Case PF_CENTRE
                 mKlElastic = 1
                 mKlElastoPlastic = 1
                 mKlPlastic = 1
@@ -289,7 +289,7 @@ l7:
                 optMass_1_CheckedChanged()
                 mBeamLoading = MASS_CENTRAL
                 mBeamSupports = "pin-fix"
-            Case 5
+            Case PF_THIRD
                 mKlElastic = 0.81
                 mKlElastoPlastic = 0.87
                 mKlPlastic = 1
@@ -297,7 +297,7 @@ l7:
                 optMass_2_CheckedChanged()
                 mBeamLoading = MASS_THIRD
                 mBeamSupports = "pin-fix"
-            Case 6
+            Case FF_UDL
                 mKlElastic = 0.53
                 mKlElastoPlastic = 0.64
                 mKlPlastic = 0.5
@@ -305,7 +305,7 @@ l7:
                 optMass_0_CheckedChanged()
                 mBeamLoading = MASS_UDL
                 mBeamSupports = "fix-fix"
-            Case 7
+            Case FF_CENTRE
                 mKlElastic = 1
                 mKlPlastic = 1
                 optMass_1.Enabled = True
@@ -313,7 +313,7 @@ l7:
                 optMass_1_CheckedChanged()
                 mBeamLoading = MASS_CENTRAL
                 mBeamSupports = "fix-fix"
-            Case 8
+            Case FF_THIRD
                 mKlElastic = 0.8
                 mKlElastoPlastic = 0.87
                 mKlPlastic = 1
@@ -321,7 +321,7 @@ l7:
                 optMass_2_CheckedChanged()
                 mBeamLoading = MASS_THIRD
                 mBeamSupports = "fix-fix"
-            Case 9
+            Case CA_END
                 mKlElastic = 1
                 mKlElastoPlastic = 1
                 mKlPlastic = 1
@@ -333,7 +333,7 @@ l7:
                 optMass_3_CheckedChanged()
                 mBeamLoading = MASS_END
                 mBeamSupports = "free-fix"
-            Case 10
+            Case CA_UDL
                 mKlElastic = 0.4
                 mKlElastoPlastic = 0.5
                 mKlPlastic = 0.5
@@ -360,47 +360,47 @@ l7:
             Case 0 'udl
                 mBeamMass = MASS_UDL
                 Select Case mLoading
-                    Case 0
+                    Case PP_UDL
                         mKmElastic = 0.5
                         mKmElastoPlastic = 0.33 '(0.33)
                         mKmPlastic = 0.33
-                    Case 1
+                    Case PP_CENTRE
                         mKmElastic = 0.49
                         mKmElastoPlastic = 0.33
                         mKmPlastic = 0.33
-                    Case 2
+                    Case PP_THIRD
                         mKmElastic = 0.52
                         mKmElastoPlastic = 0.56
                         mKmPlastic = 0.56
-                    Case 3
+                    Case PF_UDL
                         mKmElastic = 0.45
                         mKmElastoPlastic = 0.5
                         mKmPlastic = 0.33
-                    Case 4
+                    Case PF_CENTRE
                         mKmElastic = 0.43
                         mKmElastoPlastic = 0.49
                         mKmPlastic = 0.33
-                    Case 5
+                    Case PF_THIRD
                         mKmElastic = 0.45
                         mKmElastoPlastic = 0.52
                         mKmPlastic = 0.56
-                    Case 6
+                    Case FF_UDL
                         mKmElastic = 0.41
                         mKmElastoPlastic = 0.5
                         mKmPlastic = 0.33
-                    Case 7
+                    Case FF_CENTRE
                         mKmElastic = 0.37
                         mKmElastoPlastic = 0.33
                         mKmPlastic = 0.33
-                    Case 8
+                    Case FF_THIRD
                         mKmElastic = 0.41
                         mKmElastoPlastic = 0.52
                         mKmPlastic = 0.56
-                    Case 9
+                    Case CA_END
                         mKmElastic = 0.24
                         mKmElastoPlastic = 0.33
                         mKmPlastic = 0.33
-                    Case 10
+                    Case CA_UDL
                         mKmElastic = 0.26
                         mKmElastoPlastic = 0.33
                         mKmPlastic = 0.33
@@ -413,39 +413,39 @@ l7:
             Case 1 'centre load
                 mBeamMass = MASS_CENTRAL
                 Select Case mLoading
-                    Case 0
+                    Case PP_UDL
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 1
+                    Case PP_CENTRE
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 2
+                    Case PP_THIRD
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 3
+                    Case PF_UDL
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 4
+                    Case PF_CENTRE
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 5
+                    Case PF_THIRD
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 6
+                    Case FF_UDL
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 7
+                    Case FF_CENTRE
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 8
+                    Case FF_THIRD
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
@@ -456,39 +456,39 @@ l7:
             Case 2 'third point load
                 mBeamMass = MASS_THIRD
                 Select Case mLoading
-                    Case 0
+                    Case PP_UDL
                         mKmElastic = 0.76
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 1
+                    Case PP_CENTRE
                         mKmElastic = 0.76
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 2
+                    Case PP_THIRD
                         mKmElastic = 0.76
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 3
+                    Case PF_UDL
                         mKmElastic = 0.67
                         mKmElastoPlastic = 0.76
                         mKmPlastic = 1
-                    Case 4
+                    Case PF_CENTRE
                         mKmElastic = 0.67
                         mKmElastoPlastic = 0.76
                         mKmPlastic = 1
-                    Case 5
+                    Case PF_THIRD
                         mKmElastic = 0.67
                         mKmElastoPlastic = 0.76
                         mKmPlastic = 1
-                    Case 6
+                    Case FF_UDL
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 7
+                    Case FF_CENTRE
                         mKmElastic = 1
                         mKmElastoPlastic = 1
                         mKmPlastic = 1
-                    Case 8
+                    Case FF_THIRD
                         mKmElastic = 0.64
                         mKmElastoPlastic = 0.76
                         mKmPlastic = 1

@@ -13,7 +13,7 @@ Partial Public Class frmMain_117
     ''' The first mResponse row for the next page of the result table. It is only meaningful while
     ''' PageCount &gt; 0.
     ''' </summary>
-    Private cb As Integer
+    Private mNextTableRow As Integer
 
     Public WithEvents picLoadHistory As System.Windows.Forms.PictureBox
     Public WithEvents picResults_0 As System.Windows.Forms.PictureBox
@@ -201,7 +201,7 @@ Partial Public Class frmMain_117
                 'Add page break
                 .typetext(vbCrLf)
                 ' Type 7 is a Word page break, so the charts start on a new page.
-                .InsertBreak(Type:=7)
+                .InsertBreak(Type:=wdPageBreak)
 
                 ' The user's clipboard contents are replaced by each chart image.
                 My.Computer.Clipboard.Clear()
@@ -292,9 +292,9 @@ Partial Public Class frmMain_117
         Else
             General1.PrintCalcSheetContinuationHeaderNET(e, False)
             y = 180.0#
-            ' A continuation page resumes at the row saved in cb by the previous page and repeats
+            ' A continuation page resumes at the row saved in mNextTableRow by the previous page and repeats
             ' the column headings.
-            iStart = cb
+            iStart = mNextTableRow
         End If
 
         e.Graphics.DrawString("Beam check", FontBold, Brushes.Black, x0, y)
@@ -325,18 +325,18 @@ Partial Public Class frmMain_117
         ' at row 1.
         For i = iStart To UBound(mResponse, 1)
             'The trick is printing it with the same dp as watched 
-            e.Graphics.DrawString(Format(mResponse(i, 1), "0.0000"), Font, Brushes.Black, x0, y)
+            e.Graphics.DrawString(Format(mResponse(i, RA_T), "0.0000"), Font, Brushes.Black, x0, y)
             ' Forces are divided by 1000 to match the kN headings. "0.000E-00" shows the exponent
             ' sign only when it is negative.
-            e.Graphics.DrawString(Format(mResponse(i, 2) / 1000, sFormatE), Font, Brushes.Black, x1, y)
-            e.Graphics.DrawString(Format(mResponse(i, 3), sFormatE), Font, Brushes.Black, x2, y)
-            e.Graphics.DrawString(Format(mResponse(i, 4), sFormatE), Font, Brushes.Black, x3, y)
-            e.Graphics.DrawString(Format(mResponse(i, 5), sFormatE), Font, Brushes.Black, x4, y)
-            e.Graphics.DrawString(Format(mResponse(i, 6), sFormatE), Font, Brushes.Black, x5, y)
-            e.Graphics.DrawString(Format(mResponse(i, 7) / 1000, sFormatE), Font, Brushes.Black, x6, y)
+            e.Graphics.DrawString(Format(mResponse(i, RA_FT) / 1000, sFormatE), Font, Brushes.Black, x1, y)
+            e.Graphics.DrawString(Format(mResponse(i, RA_XA), sFormatE), Font, Brushes.Black, x2, y)
+            e.Graphics.DrawString(Format(mResponse(i, RA_XV), sFormatE), Font, Brushes.Black, x3, y)
+            e.Graphics.DrawString(Format(mResponse(i, RA_XD), sFormatE), Font, Brushes.Black, x4, y)
+            e.Graphics.DrawString(Format(mResponse(i, RA_XP), sFormatE), Font, Brushes.Black, x5, y)
+            e.Graphics.DrawString(Format(mResponse(i, RA_FS) / 1000, sFormatE), Font, Brushes.Black, x6, y)
             ' Column 8 is not printed. The reaction columns come from indices 9 and 10.
-            e.Graphics.DrawString(Format(mResponse(i, 9) / 1000, sFormatE), Font, Brushes.Black, x7, y)
-            e.Graphics.DrawString(Format(mResponse(i, 10) / 1000, sFormatE), Font, Brushes.Black, x8, y)
+            e.Graphics.DrawString(Format(mResponse(i, RA_RN1) / 1000, sFormatE), Font, Brushes.Black, x7, y)
+            e.Graphics.DrawString(Format(mResponse(i, RA_RN2) / 1000, sFormatE), Font, Brushes.Black, x8, y)
 
             y = y + LineHeight
             'Check if enough room for another line
@@ -344,9 +344,9 @@ Partial Public Class frmMain_117
                 ' This makes the print document raise another page event. The caller must pass the
                 ' incremented PageCount back so the continuation branch runs.
                 e.HasMorePages = True
-                ' Row i is already printed, so the next page resumes at i + 1. cb is the only
+                ' Row i is already printed, so the next page resumes at i + 1. mNextTableRow is the only
                 ' state carried between pages.
-                cb = i + 1
+                mNextTableRow = i + 1
                 PageCount = PageCount + 1
                 Exit Sub
             End If

@@ -207,10 +207,9 @@ Partial Public Class frmMain_117
     End Sub
 
     ''' <summary>
-    ''' The method name differs from the box it serves. The Handles clause, not the name, ties it to
-    ''' txtCodeCheckIn_10, so the name can change as long as the clause stays.
+    ''' The Handles clause, not the name, ties it to txtCodeCheckIn_10.
     ''' </summary>
-    Private Sub txtCodeCheckIn1_10_Enter() Handles txtCodeCheckIn_10.Enter
+    Private Sub txtCodeCheckIn_10_Enter() Handles txtCodeCheckIn_10.Enter
         General1.Got_focus_txt(txtCodeCheckIn_10)
     End Sub
     Private Sub txtCodeCheckIn_10_Leave() Handles txtCodeCheckIn_10.Leave
@@ -219,7 +218,7 @@ Partial Public Class frmMain_117
     Private Sub txtCodeCheckIn_10_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtCodeCheckIn_10.KeyPress
         General1.KeyPress_TAB(e)
     End Sub
-    Private Sub txtCodeCheckIn1_11_Enter() Handles txtCodeCheckIn_11.Enter
+    Private Sub txtCodeCheckIn_11_Enter() Handles txtCodeCheckIn_11.Enter
         General1.Got_focus_txt(txtCodeCheckIn_11)
     End Sub
     Private Sub txtCodeCheckIn_11_Leave() Handles txtCodeCheckIn_11.Leave
@@ -229,7 +228,7 @@ Partial Public Class frmMain_117
         General1.KeyPress_TAB(e)
     End Sub
 
-    Private Sub txtCodeCheckIn1_12_Enter() Handles txtCodeCheckIn_12.Enter
+    Private Sub txtCodeCheckIn_12_Enter() Handles txtCodeCheckIn_12.Enter
         General1.Got_focus_txt(txtCodeCheckIn_12)
     End Sub
     Private Sub txtCodeCheckIn_12_Leave() Handles txtCodeCheckIn_12.Leave

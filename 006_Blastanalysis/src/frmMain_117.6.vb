@@ -91,7 +91,7 @@ Partial Public Class frmMain_117
         Dim j, c As Integer
         ReDim mResponse(n, RA_RN2)
         For j = 0 To n
-            For c = 1 To 7
+            For c = RA_T To RA_FS
                 mResponse(j, c) = r(j, c)
             Next
         Next
@@ -247,7 +247,7 @@ Partial Public Class frmMain_117
     End Sub
 
     Private Sub FillgrdSDOF()
-        Dim cols() As Integer = {1, 2, 3, 4, 5, 6, 7, 9, 10}
+        Dim cols() As Integer = {RA_T, RA_FT, RA_XA, RA_XV, RA_XD, RA_XP, RA_FS, RA_RN1, RA_RN2}
         Dim kN() As Boolean = {False, True, False, False, False, False, True, True, True}
         grdSDOF.Rows.Clear()
         For j As Integer = 0 To UBound(mResponse, 1)

@@ -21,7 +21,7 @@ Partial Public Class frmMain_117
         mPrintDuctility = duct
         mPrintScreenImage = Nothing
         mPageCount = 0
-        cb = 0
+        mNextTableRow = 0
     End Sub
 
     Private Sub PrintReport(ByVal preview As Boolean)
@@ -44,7 +44,7 @@ Partial Public Class frmMain_117
     Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PrintDocument1.BeginPrint
         'a preview prints the pages again: start each run at the first row
         mPageCount = 0
-        cb = 0
+        mNextTableRow = 0
     End Sub
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
@@ -149,9 +149,9 @@ Partial Public Class frmMain_117
     Private Function ResultTableText() As String
         Dim sb As New System.Text.StringBuilder("t (s)" & vbTab & "F(t) (kN)" & vbTab & "Accel" & vbTab & "Vel." & vbTab & "Disp. (m)" & vbTab & "Plast. (m)" & vbTab & "Spring F (kN)" & vbTab & "React 1 (kN)" & vbTab & "React 2 (kN)" & vbCrLf)
         For i As Integer = 0 To UBound(mResponse, 1)
-            sb.Append(Format(mResponse(i, 1), "0.0000"))
-            For Each c As Integer In {2, 3, 4, 5, 6, 7, 9, 10}
-                sb.Append(vbTab & Format(mResponse(i, c) / IIf(c = 2 Or c >= 7, 1000, 1), "0.000E-00"))
+            sb.Append(Format(mResponse(i, RA_T), "0.0000"))
+            For Each c As Integer In {RA_FT, RA_XA, RA_XV, RA_XD, RA_XP, RA_FS, RA_RN1, RA_RN2}
+                sb.Append(vbTab & Format(mResponse(i, c) / IIf(c = RA_FT Or c >= RA_FS, 1000, 1), "0.000E-00"))
             Next
             sb.Append(vbCrLf)
         Next
