@@ -378,18 +378,18 @@ Public Class cBulbFlatProperties
 
     End Sub
     Private Function Be2_DNV_C201() As Double
-        Dim k_odd, lamda_p As Double
+        Dim Cxs, lamda_p As Double
         lamda_p = 0.525 * mBF_cc / mPlateThickness * Math.Sqrt(mPlate_Fy / mE_Young)
 
-        ' Below 0.673 the plate is fully effective, so k_odd = 1 and the whole spacing counts.
+        ' Below 0.673 the plate is fully effective, so Cxs = 1 and the whole spacing counts.
         If lamda_p <= 0.673 Then
-            k_odd = 1.0
+            Cxs = 1.0
         Else
-            k_odd = (lamda_p - 0.22) / lamda_p ^ 2
+            Cxs = (lamda_p - 0.22) / lamda_p ^ 2
         End If
 
 
-        Return k_odd * mBF_cc
+        Return Cxs * mBF_cc
 
     End Function
     Private Function Be2_1993_1_5_elastic() As Double
@@ -472,7 +472,7 @@ Public Class cBulbFlatProperties
         ' Piece distances are measured from the bulb-side base of the flat. The plate occupies
         ' mDepth to mDepth + PlateThickness.
         theta = 0.20943951023931953 ' 12 degrees
-        Dim flangeA1 As Double = (hw - R + R * Math.Tan(theta))
+        Dim hflange As Double = (hw - R + R * Math.Tan(theta))
         'effective plate width transformed to the bulb flat yield strength
         b = mPlate2Beff * mPlate_Fy / mBF_Fy
         'distances for Ixx and depth of plastic neutral axis
@@ -482,9 +482,9 @@ Public Class cBulbFlatProperties
         circle_dep = R
         'areas with bounding distances
         Aw = mDepth * tw
-        ' This is a triangle with height flangeA1 and base (bwflange - 2R) along the depth. Its
+        ' This is a triangle with height hflange and base (bwflange - 2R) along the depth. Its
         ' centroid sits one third of that base beyond 2R, matching bflange_dep.
-        Af = 1 / 2 * flangeA1 * (bwflange - 2 * R)
+        Af = 1 / 2 * hflange * (bwflange - 2 * R)
         bf1 = (hw - R) * 2 * R
         Aquarter_circle = Math.PI / 2 * R ^ 2
         Dim Apc As Double = b * mPlateThickness

@@ -195,12 +195,12 @@ Public Class frmBulbFlat
         'Stresses are amx at the inner and outer surfaces of each element
         'Check all. The combined AL is reduced by the rat hole.
 
-        Dim webarew As Double
+        Dim webArea As Double
 
         ' The shear depth is the depth less the bulb width and the rat hole loss. mRatHole is used
         ' nowhere else, so the section properties ignore it. If the depth falls to zero or below,
         ' the shear stress and shear ratio become infinite or negative.
-        webarew = mS.Thickness * (mS.Depth - mS.BulbWidth - mRatHole)
+        webArea = mS.Thickness * (mS.Depth - mS.BulbWidth - mRatHole)
         ' The smallest modulus gives the largest bending stress magnitude. mIRmax is therefore the
         ' governing bending ratio.
         mWel_MIN = Math.Min(Math.Min(mS.ElasticModulus_Bottom, mS.ElasticModulus_usPlate), mS.ElasticModulus_Top)
@@ -210,7 +210,7 @@ Public Class frmBulbFlat
         mfb2 = mMomentX * 1000000.0# / mS.ElasticModulus_usPlate
         mfb3 = mMomentX * 1000000.0# / mS.ElasticModulus_Top
         ' kN times 1000 gives N. For example, 100 kN over 2000 mm^2 is 50 MPa.
-        mfvshear = mVshear * 1000.0# / webarew
+        mfvshear = mVshear * 1000.0# / webArea
         AddCalcDetails("Section stresses (MPa)")
         AddCalcDetails("fb3 (top of plate)= " & mfb3.ToString("0.0"))
         AddCalcDetails("fb2 (u/s plate)= " & mfb2.ToString("0.0"))
@@ -228,7 +228,7 @@ Public Class frmBulbFlat
         mIR3 = Math.Abs(mMomentX * 1000000.0# / (mFy_plate * mS.ElasticModulus_Top / mGammaM0))
 
         'shear ratios
-        mIRv = mVshear * 1000.0# / (webarew * mFy_BF / (Math.Sqrt(3.0#) * mGammaM0))
+        mIRv = mVshear * 1000.0# / (webArea * mFy_BF / (Math.Sqrt(3.0#) * mGammaM0))
         ' A zero or positive moment puts the bulb in tension, and mIR_LTB is set to 0.
         If mMomentX < 0.0# Then  'ie -ve bending - bulb is in compression
             fy_eff = DNV_7_5_LTB()
@@ -618,7 +618,7 @@ Public Class frmBulbFlat
         Dim bb As Single
         Dim SS As Single
         Dim bbC As Single
-        Dim bud As SizeF
+        Dim charSize As SizeF
         Dim Dim1 As Single = 0.0# : Dim Dim2 As Single = 0
         Dim ScaledBulbRadius As Single, ScaledPX_h As Single
         Dim ScaledPX_y As Single, ScaledPX_t As Single, ScaledPX_WB As Single
@@ -725,7 +725,7 @@ Public Class frmBulbFlat
         gr.FillEllipse(SolidBrushSlot, x, y, w, h)
 
         'now do the CL's
-        bud = gr.MeasureString("X", myFont)
+        charSize = gr.MeasureString("X", myFont)
         x = -wid / 10.0#
         w = -x
         ' The neutral axis is measured up from the base. The base is the bulb edge at +Dim1/2,
@@ -733,7 +733,7 @@ Public Class frmBulbFlat
         y = Dim1 / 2 - (mS.ElasticNAoffsetFromBase * ScaleEffective)
         h = y
         gr.DrawLine(LineCL, x, y, w, h)
-        x = x - bud.Width
+        x = x - charSize.Width
         y = Dim1 / 2 - (mS.ElasticNAoffsetFromBase * ScaleEffective) - FontHgt / 2
         gr.DrawString("y", myFont, SolidBrush, x, y)
         gr.DrawString("y", myFont, SolidBrush, w, y)
