@@ -726,28 +726,28 @@ Friend Class cBSEN19902run
         buf = LineInput(IFile)
         ' Val gives 0 for a line with no number, so a short or damaged file loads zeros instead of
         ' raising an error.
-        mS.Depth = CDbl(Val(buf))
+        mS.Depth = Val(buf)
         buf = LineInput(IFile)
-        mS.Bflange = CDbl(Val(buf))
+        mS.Bflange = Val(buf)
         buf = LineInput(IFile)
-        mS.Tflange = CDbl(Val(buf))
+        mS.Tflange = Val(buf)
         buf = LineInput(IFile)
-        mS.tweb = CDbl(Val(buf))
+        mS.tweb = Val(buf)
 
         buf = LineInput(IFile)
-        mS.Area = CDbl(Val(buf))
+        mS.Area = Val(buf)
         buf = LineInput(IFile)
-        mS.Imajor = CDbl(Val(buf))
+        mS.Imajor = Val(buf)
         buf = LineInput(IFile)
-        mS.Iminor = CDbl(Val(buf))
+        mS.Iminor = Val(buf)
         buf = LineInput(IFile)
-        mS.Sxx = CDbl(Val(buf))
+        mS.Sxx = Val(buf)
         buf = LineInput(IFile)
-        mS.Syy = CDbl(Val(buf))
+        mS.Syy = Val(buf)
         buf = LineInput(IFile)
-        mS.Jtorsion = CDbl(Val(buf))
+        mS.Jtorsion = Val(buf)
         buf = LineInput(IFile)
-        mS.Iwarping = CDbl(Val(buf))
+        mS.Iwarping = Val(buf)
 
 
         '--------------------
@@ -767,7 +767,7 @@ Friend Class cBSEN19902run
                     ' The value starts at character 10, just after a nine-character label such as
                     ' "Fy     = ". Val stops at the first character it cannot read and gives 0 for
                     ' a line with no number.
-                    mFy = CDbl(Val(Mid(buf, 10, 20)))
+                    mFy = Val(Mid(buf, 10, 20))
                 End If
             End If
 
@@ -1287,7 +1287,7 @@ Friend Class cBSEN19902run
     ''' section, stresses, results and footer at the cursor.
     ''' </summary>
     Public Sub PrintOutputWord()
-        Dim success As Boolean
+        Dim cancelled As Boolean
         ' The Word object is late bound, which needs Option Strict Off. CreateObject raises an
         ' error when Word is not installed.
         mobjWord = CreateObject("Word.application")
@@ -1301,11 +1301,11 @@ Friend Class cBSEN19902run
         mobjDoc = mobjWord.Documents.Add(My.Application.Info.DirectoryPath & "\toolkit.dot")
 
         ' print appropriate header
-        Call PrintCalcSheetHeaderMSWord(mobjWord, frmMain.RegisteredUser, success, mFooter1, mFooter2, mFooter3, "")
+        Call PrintCalcSheetHeaderMSWord(mobjWord, frmMain.RegisteredUser, cancelled, mFooter1, mFooter2, mFooter3, "")
 
-        ' When the header routine sets success, the document is closed and nothing more is typed.
-        ' The sheet body is typed only when success is False.
-        If success Then
+        ' When the header routine sets cancelled, the document is closed and nothing more is typed.
+        ' The sheet body is typed only when cancelled is False.
+        If cancelled Then
             mobjDoc.Close()
             Exit Sub
         Else   ' print data and code check

@@ -81,7 +81,7 @@ Partial Public Class frmJointPunch1
 
 #Region "Sheet setup"
     Private Sub Recalculate_All()
-        Dim useLoads As Boolean
+        Dim haveError As Boolean
         ' The working is cleared on every recalculation so it does not pile up.
         mCalcDetails = ""
         AddCalcDetails("BS EN ISO 19902:2007 Section 14")
@@ -108,11 +108,11 @@ Partial Public Class frmJointPunch1
             mChordT = mChordTnom
         End If
 
-        CheckInputData(useLoads)
+        CheckInputData(haveError)
 
         ' When the flag comes back True, the error label is left as it is and the results are not
         ' recalculated.
-        If useLoads = True Then Exit Sub
+        If haveError = True Then Exit Sub
         Me.lblerror.BackColor = SystemColors.Control
         Me.lblerror.Text = ""
         Me.lblerror.Visible = False

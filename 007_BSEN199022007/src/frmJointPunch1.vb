@@ -114,15 +114,15 @@ Partial Public Class frmJointPunch1
     End Sub
     Private Sub CalcChordRepresentativeStrength()
         'Calculate the representative strength of the chord
-        Dim lChordA, lChordZel
+        Dim lChordA, lChordZpl
         lChordA = PI / 4 * ((mChordD) ^ 2 - (mChordD - 2 * mChordT) ^ 2)
 
         ' Plastic modulus of a tube. For example, D = 1000 and T = 50 give (1e9 - 7.29e8)/6 ≈
         ' 45.2e6.
-        lChordZel = (mChordD ^ 3 - (mChordD - 2 * mChordT) ^ 3) / 6
+        lChordZpl = (mChordD ^ 3 - (mChordD - 2 * mChordT) ^ 3) / 6
 
         mPy = lChordA * mChordFy / 1000
-        mMp_ipb = lChordZel * mChordFy / 1000000
+        mMp_ipb = lChordZpl * mChordFy / 1000000
         ' A circular chord has the same modulus in both planes, so the out-of-plane capacity
         ' equals the in-plane capacity.
         mMp_opb = mMp_ipb
@@ -134,7 +134,7 @@ Partial Public Class frmJointPunch1
         End If
         Call AddCalcDetails("Chord Fy = " & mChordFy)
         Call AddCalcDetails("Chord area = " & Format(lChordA, "#,0.0") & "  Py = " & Format(mPy, "0.0"))
-        Call AddCalcDetails("Chord plastic mod = " & Format(lChordZel, "#,0.0") & "   Mp = " & Format(mMp_ipb, "0.0"))
+        Call AddCalcDetails("Chord plastic mod = " & Format(lChordZpl, "#,0.0") & "   Mp = " & Format(mMp_ipb, "0.0"))
         Call AddCalcDetails(vbCrLf)
     End Sub
     Public Sub Calc_member_stresses_nu()

@@ -45,14 +45,14 @@ Partial Friend Class frmMain
             ' Only the magnitude is kept, rounded to two decimals: -12.346 is shown as 12.35.
             ' Unlike the gamma setters, this does not re-run the check; call RunCodeCheck
             ' afterwards.
-            Me.txtInput_8.Text = Math.Abs(CDbl(Format(CDbl(value), "#0.00")))
+            Me.txtInput_8.Text = Math.Abs(CDbl(Format(value, "#0.00")))
         End Set
     End Property
     Public WriteOnly Property MomentMinor() As Double
         Set(value As Double)
             ' Same as MomentMajor: sign dropped and rounded to two decimals, with no re-run of the
             ' check.
-            Me.txtInput_9.Text = Math.Abs(CDbl(Format(CDbl(value), "#0.00")))
+            Me.txtInput_9.Text = Math.Abs(CDbl(Format(value, "#0.00")))
         End Set
     End Property
     Public WriteOnly Property GammaRt() As Double

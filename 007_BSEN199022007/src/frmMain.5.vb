@@ -363,7 +363,7 @@ Partial Friend Class frmMain
 
         Dim sLine As String
 
-        Dim mType As String
+        Dim sMessage As String
 
         s = New cSectionProperties
 
@@ -375,8 +375,8 @@ Partial Friend Class frmMain
         ' The first line only has to contain "BSEN_19902" somewhere. If it doesn't, the file is
         ' closed before any field or the current section has been changed.
         If InStr(sLine, "BSEN_19902") <= 0 Then
-            mType = "This file is not compatible with BS EN 19902." & vbCrLf
-            MsgBox(mType, MsgBoxStyle.Critical, "WRONG DATA")
+            sMessage = "This file is not compatible with BS EN 19902." & vbCrLf
+            MsgBox(sMessage, MsgBoxStyle.Critical, "WRONG DATA")
             FileClose(sFile)
             Exit Sub
         End If
@@ -512,13 +512,13 @@ Partial Friend Class frmMain
 
     End Sub
     Private Sub mnuWebTransverse_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuWebTransverse.Click
-        Dim mType As String
+        Dim sMessage As String
 
         ' Shape "O" is a circular hollow section, which has no web to check.
         If mS.Shape = "O" Then
-            mType = "Current section is CHS." & vbCrLf
-            mType = mType & "Web check is not applicable." & vbCrLf
-            MsgBox(mType, MsgBoxStyle.Critical, "ERROR")
+            sMessage = "Current section is CHS." & vbCrLf
+            sMessage = sMessage & "Web check is not applicable." & vbCrLf
+            MsgBox(sMessage, MsgBoxStyle.Critical, "ERROR")
             Exit Sub
         End If
 

@@ -69,7 +69,7 @@ Friend Class frmPlotSection
         g.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
         Dim wi, hi As Long
         Dim rect_centroid, rect_circle As Rectangle
-        Dim txt_brush, rflat_brush, brush_plot1, brush_plot2 As SolidBrush
+        Dim section_brush, rflat_brush, brush_plot1, brush_plot2 As SolidBrush
         Dim szd As SizeF
 
         '***********************************************************************************************************************
@@ -79,7 +79,7 @@ Friend Class frmPlotSection
         wi = wid
         hi = hgt
 
-        Dim depth_plot, btmflange_plot, tflange1_plot, tpflange_plot, tflange2_plot, web_plot As Double
+        Dim depth_plot, bflange1_plot, tflange1_plot, bflange2_plot, tflange2_plot, web_plot As Double
         Dim r_plot, xbar_plot, ybar_plot As Double
         Dim font_plot As Font
         Dim font_brush As SolidBrush
@@ -116,7 +116,7 @@ Friend Class frmPlotSection
 
         font_plot = New Font("Arial", 9.5F, FontStyle.Regular)
         font_brush = New SolidBrush(Color.Red)
-        txt_brush = New SolidBrush(Color.Gray)
+        section_brush = New SolidBrush(Color.Gray)
         rflat_brush = New SolidBrush(Color.Red)
         brush_plot1 = New SolidBrush(Color.Green)
         brush_plot2 = New SolidBrush(Color.White)
@@ -172,9 +172,9 @@ Friend Class frmPlotSection
         depth_plot = s_plot_per * ms.Depth 'Depth of section 
         ' Bflange1 and Tflange1 belong to the flange drawn along the top edge, since negative y is
         ' up on screen. Bflange2 and Tflange2 belong to the bottom one.
-        btmflange_plot = s_plot_per * ms.Bflange1
+        bflange1_plot = s_plot_per * ms.Bflange1
         tflange1_plot = s_plot_per * ms.Tflange1
-        tpflange_plot = s_plot_per * ms.Bflange2
+        bflange2_plot = s_plot_per * ms.Bflange2
         tflange2_plot = s_plot_per * ms.Tflange2
         web_plot = s_plot_per * ms.tweb
         r_plot = s_plot_per * ms.radius
@@ -192,7 +192,7 @@ Friend Class frmPlotSection
                     wx = web_plot
                     hy = depth_plot
 
-                    g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                    g.FillRectangle(section_brush, x1, y1, wx, hy)
 
                 Else
 
@@ -207,7 +207,7 @@ Friend Class frmPlotSection
                         wx = web_plot
                         hy = depth_plot
 
-                        g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                        g.FillRectangle(section_brush, x1, y1, wx, hy)
                     End If
 
                 End If
@@ -215,19 +215,19 @@ Friend Class frmPlotSection
                 '**************       draw bf
 
                 If ms.Shape = "I" Then
-                    x1 = 0 + Xregion - btmflange_plot / 2
+                    x1 = 0 + Xregion - bflange1_plot / 2
                     y1 = 0 + Yregion - depth_plot / 2
-                    wx = btmflange_plot
+                    wx = bflange1_plot
                     hy = tflange1_plot
 
-                    g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                    g.FillRectangle(section_brush, x1, y1, wx, hy)
 
-                    x1 = 0 + Xregion - tpflange_plot / 2
+                    x1 = 0 + Xregion - bflange2_plot / 2
                     y1 = 0 + Yregion + depth_plot / 2 - tflange2_plot
-                    wx = tpflange_plot
+                    wx = bflange2_plot
                     hy = tflange2_plot
 
-                    g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                    g.FillRectangle(section_brush, x1, y1, wx, hy)
 
 
                 Else
@@ -240,17 +240,17 @@ Friend Class frmPlotSection
                         Case Else
                             x1 = 0 + Xregion - web_plot / 2
                             y1 = 0 + Yregion - depth_plot / 2
-                            wx = btmflange_plot
+                            wx = bflange1_plot
                             hy = tflange1_plot
 
-                            g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                            g.FillRectangle(section_brush, x1, y1, wx, hy)
 
                             x1 = 0 + Xregion - web_plot / 2
                             y1 = 0 + Yregion + depth_plot / 2 - tflange2_plot
-                            wx = tpflange_plot
+                            wx = bflange2_plot
                             hy = tflange2_plot
 
-                            g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                            g.FillRectangle(section_brush, x1, y1, wx, hy)
 
                     End Select
 
@@ -274,41 +274,41 @@ Friend Class frmPlotSection
                         rect_circle.X = 0 + Xregion + web_plot / 2
                         rect_circle.Y = 0 + Yregion - depth_plot / 2 + tflange1_plot
 
-                        DrawRadius(g, rect_circle, "TR", txt_brush)
+                        DrawRadius(g, rect_circle, "TR", section_brush)
 
                         rect_circle.X = 0 + Xregion - web_plot / 2 - rect_circle.Width
-                        DrawRadius(g, rect_circle, "TL", txt_brush)
+                        DrawRadius(g, rect_circle, "TL", section_brush)
 
                         rect_circle.X = 0 + Xregion + web_plot / 2
                         rect_circle.Y = 0 + Yregion + depth_plot / 2 - tflange2_plot - rect_circle.Height
-                        DrawRadius(g, rect_circle, "BR", txt_brush)
+                        DrawRadius(g, rect_circle, "BR", section_brush)
 
                         rect_circle.X = 0 + Xregion - web_plot / 2 - rect_circle.Width
-                        DrawRadius(g, rect_circle, "BL", txt_brush)
+                        DrawRadius(g, rect_circle, "BL", section_brush)
                     Else
                         Select Case ms.Descriptor
                             Case "UPN", "TFC", "MC", "C_"
                                 ' draw trapezium flanges
 
-                                Dim hgt_2 As Double = (btmflange_plot - web_plot) * Math.Sin(8 * (Math.PI / 180))
+                                Dim hgt_2 As Double = (bflange1_plot - web_plot) * Math.Sin(8 * (Math.PI / 180))
                                 ' hgt_2 is the rise of the flange's inner face across the outstand
                                 ' at an 8° slope, taken as a sine. An outstand of 80 pixels gives
                                 ' 80 × 0.139 ≈ 11.1. The toe is 0.6 of Tflange1 thick and the root
                                 ' is half Tflange1 plus hgt_2. Both flanges use Tflange1.
-                                Dim tw_2 As Double = tflange1_plot * 0.6
+                                Dim tf_toe As Double = tflange1_plot * 0.6
 
                                 ' Point takes Integer coordinates, so the corners are rounded. The
                                 ' list runs round the outline: the back and both outer toe corners
                                 ' first, then the inner face from the bottom toe to the top toe.
                                 Dim corners As New List(Of Point)
-                                corners.Add(New Point(btmflange_plot - web_plot / 2, -depth_plot / 2))
+                                corners.Add(New Point(bflange1_plot - web_plot / 2, -depth_plot / 2))
                                 corners.Add(New Point(-web_plot / 2, -depth_plot / 2))
                                 corners.Add(New Point(-web_plot / 2, depth_plot / 2))
-                                corners.Add(New Point(btmflange_plot - web_plot / 2, depth_plot / 2))
-                                corners.Add(New Point(btmflange_plot - web_plot / 2, depth_plot / 2 - tw_2))
+                                corners.Add(New Point(bflange1_plot - web_plot / 2, depth_plot / 2))
+                                corners.Add(New Point(bflange1_plot - web_plot / 2, depth_plot / 2 - tf_toe))
                                 corners.Add(New Point(web_plot / 2, depth_plot / 2 - tflange1_plot / 2 - hgt_2))
                                 corners.Add(New Point(web_plot / 2, -depth_plot / 2 + tflange1_plot / 2 + hgt_2))
-                                corners.Add(New Point(btmflange_plot - web_plot / 2, -depth_plot / 2 + tw_2))
+                                corners.Add(New Point(bflange1_plot - web_plot / 2, -depth_plot / 2 + tf_toe))
 
                                 g.FillPolygon(Brushes.DarkGray, corners.ToArray())
 
@@ -320,11 +320,11 @@ Friend Class frmPlotSection
 
                                 rect_circle.X = 0 + Xregion + web_plot / 2
                                 rect_circle.Y = 0 + Yregion - depth_plot / 2 + tflange1_plot
-                                DrawRadius(g, rect_circle, "TR", txt_brush)
+                                DrawRadius(g, rect_circle, "TR", section_brush)
 
                                 rect_circle.X = 0 + Xregion + web_plot / 2
                                 rect_circle.Y = 0 + Yregion + depth_plot / 2 - tflange2_plot - rect_circle.Height
-                                DrawRadius(g, rect_circle, "BR", txt_brush)
+                                DrawRadius(g, rect_circle, "BR", section_brush)
 
                         End Select
 
@@ -340,31 +340,31 @@ Friend Class frmPlotSection
                 If ms.Fabricated = True Then
 
                     '********************* draw webs
-                    x1 = 0 + Xregion - btmflange_plot / 2
+                    x1 = 0 + Xregion - bflange1_plot / 2
                     y1 = 0 + Yregion - depth_plot / 2
                     wx = web_plot
                     hy = depth_plot
 
-                    g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                    g.FillRectangle(section_brush, x1, y1, wx, hy)
 
-                    x1 = 0 + Xregion + btmflange_plot / 2 - web_plot
+                    x1 = 0 + Xregion + bflange1_plot / 2 - web_plot
                     g.DrawRectangle(pen_web_outline, x1, y1, wx, hy)
-                    g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                    g.FillRectangle(section_brush, x1, y1, wx, hy)
 
                     '********************* draw bf
-                    x1 = 0 + Xregion - btmflange_plot / 2
+                    x1 = 0 + Xregion - bflange1_plot / 2
                     y1 = 0 + Yregion - depth_plot / 2
-                    wx = btmflange_plot
+                    wx = bflange1_plot
                     hy = tflange1_plot
 
-                    g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                    g.FillRectangle(section_brush, x1, y1, wx, hy)
 
-                    x1 = 0 + Xregion - btmflange_plot / 2
+                    x1 = 0 + Xregion - bflange1_plot / 2
                     y1 = 0 + Yregion + depth_plot / 2 - tflange1_plot
-                    wx = btmflange_plot
+                    wx = bflange1_plot
                     hy = tflange1_plot
 
-                    g.FillRectangle(txt_brush, x1, y1, wx, hy)
+                    g.FillRectangle(section_brush, x1, y1, wx, hy)
                 Else
 
                     ' cold formed box section, corner radius taken from the wall thickness
@@ -396,10 +396,10 @@ Friend Class frmPlotSection
                         ' Corners go top right, bottom right, bottom left, top left. The path
                         ' joins each arc to the next with a straight side, and CloseFigure adds
                         ' the last side.
-                        gp.AddArc(CInt(btmflange_plot / 2 - web_plot / 2) - arc_size, 0 - CInt(depth_plot / 2 - web_plot / 2), arc_size, arc_size, 270, 90)
-                        gp.AddArc(CInt(btmflange_plot / 2 - web_plot / 2) - arc_size, CInt(depth_plot / 2 - web_plot / 2 - arc_size), arc_size, arc_size, 0, 90)
-                        gp.AddArc(0 - CInt(btmflange_plot / 2 - web_plot / 2), CInt(depth_plot / 2 - web_plot / 2) - arc_size, arc_size, arc_size, 90, 90)
-                        gp.AddArc(0 - CInt(btmflange_plot / 2 - web_plot / 2), 0 - CInt(depth_plot / 2 - web_plot / 2), arc_size, arc_size, 180, 90)
+                        gp.AddArc(CInt(bflange1_plot / 2 - web_plot / 2) - arc_size, 0 - CInt(depth_plot / 2 - web_plot / 2), arc_size, arc_size, 270, 90)
+                        gp.AddArc(CInt(bflange1_plot / 2 - web_plot / 2) - arc_size, CInt(depth_plot / 2 - web_plot / 2 - arc_size), arc_size, arc_size, 0, 90)
+                        gp.AddArc(0 - CInt(bflange1_plot / 2 - web_plot / 2), CInt(depth_plot / 2 - web_plot / 2) - arc_size, arc_size, arc_size, 90, 90)
+                        gp.AddArc(0 - CInt(bflange1_plot / 2 - web_plot / 2), 0 - CInt(depth_plot / 2 - web_plot / 2), arc_size, arc_size, 180, 90)
                         gp.CloseFigure()
                         g.DrawPath(pen_box, gp)
 
@@ -420,7 +420,7 @@ Friend Class frmPlotSection
                     wx = depth_plot
                     hy = depth_plot
                     ' draw outer circle
-                    g.FillEllipse(txt_brush, x1, y1, wx, hy)
+                    g.FillEllipse(section_brush, x1, y1, wx, hy)
 
                     ' The inner circle is painted white over the filled outer circle to leave the
                     ' wall, so it must be drawn second.
@@ -464,7 +464,7 @@ Friend Class frmPlotSection
                         ' depth_plot 270 and xbar_plot 135 the horizontal axis lies on y = 0.
                         x1 = 0 + Xregion - web_plot / 2 + ybar_plot
                     Else
-                        x1 = 0 + Xregion - tpflange_plot / 2 + ybar_plot
+                        x1 = 0 + Xregion - bflange2_plot / 2 + ybar_plot
                     End If
                     y1 = 0 + Yregion + depth_plot / 2 - xbar_plot
                     x2 = x1 + 30
@@ -509,9 +509,9 @@ Friend Class frmPlotSection
                 If ms.Shape = "[" Then
                     x1 = 0 + Xregion - web_plot / 2
                 Else
-                    x1 = 0 + Xregion - btmflange_plot / 2
+                    x1 = 0 + Xregion - bflange1_plot / 2
                 End If
-                x2 = x1 + btmflange_plot
+                x2 = x1 + bflange1_plot
                 ' The dimension line sits 10 pixels above the top face with 2-pixel end ticks. The
                 ' label is then lifted above it by its own height plus 2.
                 y1 = 0 + Yregion - depth_plot / 2 - 10
@@ -520,7 +520,7 @@ Friend Class frmPlotSection
                 g.DrawLine(pen_dim, x2, y1 + 2, x2, y1 - 2)
                 szd = g.MeasureString(ms.Bflange1.ToString("0.00"), font_plot, szd)
                 If ms.Shape = "[" Then
-                    x1 = 0 + Xregion + (btmflange_plot - szd.Width) / 2
+                    x1 = 0 + Xregion + (bflange1_plot - szd.Width) / 2
                 Else
                     x1 = Xregion - szd.Width / 2
                 End If
@@ -531,9 +531,9 @@ Friend Class frmPlotSection
                 If ms.Shape = "[" Then
                     ' Thickness dimensions stand 10 pixels beyond the flange tip, with the label
                     ' centred on the flange thickness.
-                    x1 = 0 + Xregion + btmflange_plot + 10
+                    x1 = 0 + Xregion + bflange1_plot + 10
                 Else
-                    x1 = 0 + Xregion + btmflange_plot / 2 + 10
+                    x1 = 0 + Xregion + bflange1_plot / 2 + 10
                 End If
                 x2 = x1
                 y1 = 0 + Yregion - depth_plot / 2
@@ -550,16 +550,16 @@ Friend Class frmPlotSection
                 If ms.Shape = "[" Then
                     x1 = 0 + Xregion - web_plot / 2
                 Else
-                    x1 = 0 + Xregion - tpflange_plot / 2
+                    x1 = 0 + Xregion - bflange2_plot / 2
                 End If
-                x2 = x1 + tpflange_plot
+                x2 = x1 + bflange2_plot
                 y1 = 0 + Yregion + depth_plot / 2 + 10
                 g.DrawLine(pen_dim, x1 - 2, y1, x2 + 2, y1)
                 g.DrawLine(pen_dim, x1, y1 + 2, x1, y1 - 2)
                 g.DrawLine(pen_dim, x2, y1 + 2, x2, y1 - 2)
                 szd = g.MeasureString(ms.Bflange2.ToString("0.00"), font_plot, szd)
                 If ms.Shape = "[" Then
-                    x1 = 0 + Xregion + (tpflange_plot - szd.Width) / 2
+                    x1 = 0 + Xregion + (bflange2_plot - szd.Width) / 2
                 Else
                     x1 = Xregion - szd.Width / 2
                 End If
@@ -569,9 +569,9 @@ Friend Class frmPlotSection
 
                 ' thickness of flange 2
                 If ms.Shape = "[" Then
-                    x1 = 0 + Xregion + tpflange_plot + 10
+                    x1 = 0 + Xregion + bflange2_plot + 10
                 Else
-                    x1 = 0 + Xregion + tpflange_plot / 2 + 10
+                    x1 = 0 + Xregion + bflange2_plot / 2 + 10
                 End If
                 x2 = x1
                 y1 = 0 + Yregion + depth_plot / 2
@@ -589,8 +589,8 @@ Friend Class frmPlotSection
                     ' For a box the arrows point at the two faces of the right-hand web. Otherwise
                     ' they point at the two faces of the single web. Either way they sit a quarter
                     ' depth below the centre.
-                    x1 = 0 + Xregion + btmflange_plot / 2 - web_plot - 20
-                    x2 = 0 + Xregion + btmflange_plot / 2 - web_plot
+                    x1 = 0 + Xregion + bflange1_plot / 2 - web_plot - 20
+                    x2 = 0 + Xregion + bflange1_plot / 2 - web_plot
                 Else
                     x1 = 0 + Xregion - web_plot / 2 - 20
                     x2 = 0 + Xregion - web_plot / 2
@@ -599,8 +599,8 @@ Friend Class frmPlotSection
                 y2 = y1
                 g.DrawLine(pen_arrow, x1, y1, x2, y2)
                 If ms.Shape = "[]" Then
-                    x1 = 0 + Xregion + btmflange_plot / 2 + 20
-                    x2 = 0 + Xregion + btmflange_plot / 2
+                    x1 = 0 + Xregion + bflange1_plot / 2 + 20
+                    x2 = 0 + Xregion + bflange1_plot / 2
                 Else
                     x1 = 0 + Xregion + web_plot / 2 + 20
                     x2 = 0 + Xregion + web_plot / 2
@@ -631,7 +631,7 @@ Friend Class frmPlotSection
                 End If
 
                 ' x-bar
-                x1 = 0 + Xregion - tpflange_plot / 2 - 10
+                x1 = 0 + Xregion - bflange2_plot / 2 - 10
                 ' The x-bar dimension stands 10 pixels left of the Bflange2 edge and runs from the
                 ' bottom face up to the axis.
                 x2 = x1
@@ -644,7 +644,7 @@ Friend Class frmPlotSection
                 g.DrawString(Format(ms.xbar, "0.00"), font_plot, Brushes.Black, x1 - szd.Width - 10, (y1 + y2) / 2 - szd.Height / 2)
 
                 ' depth
-                x1 = 0 + Xregion - Math.Max(btmflange_plot, tpflange_plot) / 2 - 10 - szd.Width - 20
+                x1 = 0 + Xregion - Math.Max(bflange1_plot, bflange2_plot) / 2 - 10 - szd.Width - 20
                 x2 = x1
                 y1 = 0 + Yregion - depth_plot / 2
                 y2 = 0 + Yregion + depth_plot / 2
