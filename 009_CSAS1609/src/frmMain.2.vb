@@ -215,7 +215,6 @@ Partial Friend Class frmMain
 
     Private Sub lstSections_SelectedIndexChanged() Handles lstSections.SelectedIndexChanged
 
-        Dim exc As Exception
         If IsInitialising Then Exit Sub
         If lstSections.SelectedItem = "" Then Exit Sub
 
@@ -226,8 +225,7 @@ Partial Friend Class frmMain
             ' with it.
             mS = modSectionPropertiesData.SectionByID(Trim(lstSections.SelectedItem.ToString))
         Catch ex As Exception
-            exc = ex
-            MsgBox(exc.ToString, MsgBoxStyle.Exclamation)
+            MsgBox(ex.ToString, MsgBoxStyle.Exclamation)
         End Try
 
         PassInputData()
@@ -319,7 +317,7 @@ Partial Friend Class frmMain
         mIsUserFy = True
         ' Any edit, including clearing the box, makes Fy user-defined and detaches it from the
         ' grade list. Val stops at the first non-numeric character.
-        mFy = CDbl(Val(txt_Fy.Text))
+        mFy = Val(txt_Fy.Text)
         PassInputData()
 
     End Sub
@@ -351,7 +349,7 @@ Partial Friend Class frmMain
     Private Sub txtCol_Kx_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCol_Kx.TextChanged
         ' Unlike the other handlers, this one has no IsInitialising check and also runs while the
         ' form is being set up.
-        mLcol_Kx = CDbl(Val(txtCol_Kx.Text))
+        mLcol_Kx = Val(txtCol_Kx.Text)
         PassInputData()
     End Sub
 
@@ -360,7 +358,7 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub txtCol_Ky_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCol_Ky.TextChanged
-        mLcol_Ky = CDbl(Val(txtCol_Ky.Text))
+        mLcol_Ky = Val(txtCol_Ky.Text)
         PassInputData()
     End Sub
 
@@ -381,56 +379,56 @@ Partial Friend Class frmMain
 
         Select Case Index
             Case 0
-                mOmega1x = CSng(CDbl(Val(txtInput_0.Text)))
+                mOmega1x = CSng(Val(txtInput_0.Text))
             Case 1
-                mOmega1y = CSng(CDbl(Val(txtInput_1.Text)))
+                mOmega1y = CSng(Val(txtInput_1.Text))
             Case 2
-                mOmega2 = CSng(CDbl(Val(txtInput_2.Text)))
+                mOmega2 = CSng(Val(txtInput_2.Text))
             Case 3
                 If Me.mLoadUnits = "US" Then
                     ' US lengths are typed in feet and stored in inches, e.g. 10 ft gives 120.
                     ' Metric lengths are stored as typed. Val reads "." as the decimal point
                     ' whatever the culture, and blank gives 0.
-                    Me.mLb = CDbl(Val(txtInput_3.Text) * 12)
+                    Me.mLb = Val(txtInput_3.Text) * 12
                 Else
-                    Me.mLb = CDbl(Val(txtInput_3.Text))
+                    Me.mLb = Val(txtInput_3.Text)
                 End If
             Case 4
                 If Me.mLoadUnits = "US" Then
-                    Me.mLcolx = CDbl(Val(txtInput_4.Text) * 12)
+                    Me.mLcolx = Val(txtInput_4.Text) * 12
                 Else
-                    Me.mLcolx = CDbl(Val(txtInput_4.Text))
+                    Me.mLcolx = Val(txtInput_4.Text)
                 End If
             Case 5
                 If Me.mLoadUnits = "US" Then
-                    Me.mLcoly = CDbl(Val(txtInput_5.Text) * 12)
+                    Me.mLcoly = Val(txtInput_5.Text) * 12
                 Else
-                    Me.mLcoly = CDbl(Val(txtInput_5.Text))
+                    Me.mLcoly = Val(txtInput_5.Text)
                 End If
             Case 6
                 If Me.mLoadUnits = "US" Then
-                    Me.mLcolz = CDbl(Val(txtInput_6.Text) * 12)
+                    Me.mLcolz = Val(txtInput_6.Text) * 12
                 Else
-                    Me.mLcolz = CDbl(Val(txtInput_6.Text))
+                    Me.mLcolz = Val(txtInput_6.Text)
                 End If
             Case 7
-                Me.mCf = CDbl(Val(txtInput_7.Text))
+                Me.mCf = Val(txtInput_7.Text)
             Case 8
                 If Me.mLoadUnits = "US" Then
                     ' US moments are typed in kip-ft and stored in kip-in, e.g. 50 kip-ft gives
                     ' 600. Cf and Vf are never scaled.
-                    Me.mMfx = CDbl(Val(txtInput_8.Text) * 12)
+                    Me.mMfx = Val(txtInput_8.Text) * 12
                 Else
-                    Me.mMfx = CDbl(Val(txtInput_8.Text))
+                    Me.mMfx = Val(txtInput_8.Text)
                 End If
             Case 9
                 If Me.mLoadUnits = "US" Then
-                    Me.mMfy = CDbl(Val(txtInput_9.Text) * 12)
+                    Me.mMfy = Val(txtInput_9.Text) * 12
                 Else
-                    Me.mMfy = CDbl(Val(txtInput_9.Text))
+                    Me.mMfy = Val(txtInput_9.Text)
                 End If
             Case 10
-                Me.mVf = CDbl(Val(txtInput_10.Text))
+                Me.mVf = Val(txtInput_10.Text)
         End Select
 
         PassInputData()
@@ -438,7 +436,7 @@ Partial Friend Class frmMain
     End Sub
 
     Public Function RestoreInputData(ByVal fname As String) As Boolean
-        Dim lp, lr, lrin, area As Double
+        Dim flangeWidth, flangeThickness, depth, webThickness As Double
         Dim fr As String
         Dim i As Short
         Dim fnum As Short
@@ -491,24 +489,23 @@ Partial Friend Class frmMain
         End Select
 
         fr = LineInput(fnum)
-        lrin = Val(fr)
+        depth = Val(fr)
         fr = LineInput(fnum)
-        lp = Val(fr)
+        flangeWidth = Val(fr)
         fr = LineInput(fnum)
-        lr = Val(fr)
+        flangeThickness = Val(fr)
         fr = LineInput(fnum)
-        area = Val(fr)
+        webThickness = Val(fr)
 
         ' For "[]" a zero flange thickness takes the fourth value, so flange and web thickness
         ' match.
         If mS.Shape = "[]" Then
-            If lr = 0 Then lr = area
+            If flangeThickness = 0 Then flangeThickness = webThickness
         End If
 
-        ' The four values fill SetDimensionsByShape's argument slots in order: lrin is the depth,
-        ' lp both flange widths, lr both flange thicknesses, and the fourth value the web
-        ' thickness.
-        mS.SetDimensionsByShape(mS.Shape, lrin, lp, lr, lp, lr, area)
+        ' The four values fill SetDimensionsByShape's argument slots in order: the depth, both
+        ' flange widths, both flange thicknesses, and the fourth value the web thickness.
+        mS.SetDimensionsByShape(mS.Shape, depth, flangeWidth, flangeThickness, flangeWidth, flangeThickness, webThickness)
 
         'mS.Area
         fr = LineInput(fnum)

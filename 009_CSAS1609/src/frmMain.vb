@@ -197,7 +197,7 @@ Partial Friend Class frmMain
 
     Private Sub frmMain_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
-        Dim SectCodeFile As Short
+        Dim SteelCodeIdx As Short
         Dim uc As New SecurityCheck
         Dim fName As String
         Dim isDemo As Boolean = False
@@ -268,17 +268,17 @@ Partial Friend Class frmMain
         txtInput_0.Text = Format(mOmega1x, "0.00")
         txtInput_1.Text = Format(mOmega1y, "0.00")
         txtInput_2.Text = Format(mOmega2, "0.00")
-        txtCol_Kx.Text = Format(CDbl(mLcol_Kx), "0.00")
-        txtCol_Ky.Text = Format(CDbl(mLcol_Ky), "0.00")
+        txtCol_Kx.Text = Format(mLcol_Kx, "0.00")
+        txtCol_Ky.Text = Format(mLcol_Ky, "0.00")
 
         Dim Ysteel As New cSteelYield
         Ysteel.LoadListBoxSteelCodes(lstSteel, False)
 
-        SectCodeFile = Val(GetSetting("CSA_S16_09", "SteelCode", "idx", "0"))
+        SteelCodeIdx = Val(GetSetting("CSA_S16_09", "SteelCode", "idx", "0"))
         ' Val gives 0 for an empty or non-numeric stored value, and a negative index is clamped to
         ' 0.
-        If SectCodeFile < 0 Then SectCodeFile = 0
-        lstSteel.SelectedIndex = SectCodeFile
+        If SteelCodeIdx < 0 Then SteelCodeIdx = 0
+        lstSteel.SelectedIndex = SteelCodeIdx
 
         lstSteelGrade.SelectedIndex = 0
 
@@ -286,7 +286,7 @@ Partial Friend Class frmMain
 
         'See what section database file name is saved in the registry
 
-        fName = CStr(GetSetting("CSA_S16_09", "Sectionfile", "datafile", "American"))
+        fName = GetSetting("CSA_S16_09", "Sectionfile", "datafile", "American")
         If fName = "Your data file" Then
             fName = "American"
         End If
@@ -318,7 +318,7 @@ Partial Friend Class frmMain
         SaveSetting("CSA_S16_09", "SteelCode", "idx", CStr(lstSteel.SelectedIndex))
 
         'Save data file name
-        SaveSetting("CSA_S16_09", "Sectionfile", "datafile", CStr(Combo_sect.Text))
+        SaveSetting("CSA_S16_09", "Sectionfile", "datafile", Combo_sect.Text)
 
     End Sub
 

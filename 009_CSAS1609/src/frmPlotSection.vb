@@ -105,24 +105,24 @@ Friend Class frmPlotSection
 
         Select Case ms.Shape
             Case "I", "[", "[]"
-                Dim element_thk As Single
+                Dim element_width As Single
 
                 ' A zero Depth gives an infinite Double scale rather than an exception. A shape
                 ' other than I, [, [] or O leaves theplot at 0, so it draws nothing but axes and
                 ' the ID.
                 plotting_scale = facx * dh / ms.Depth
-                ' Despite its name, this is the widest of the two flanges and the web. Taking the
+                ' This is the widest of the two flanges and the web. Taking the
                 ' smaller of the depth-based and width-based scales keeps both directions inside
                 ' 65% of the bitmap. For dw = 500, dh = 400, Depth = 200 and Bflange1 = 300: 1.3
                 ' against 1.083, so 1.083 px per unit.
-                element_thk = Math.Max(Math.Max(ms.Bflange1, ms.Bflange2), ms.tweb)
+                element_width = Math.Max(Math.Max(ms.Bflange1, ms.Bflange2), ms.tweb)
 
-                If element_thk > 0 Then
-                    Dim plotting_scale_thk As Double = facx * dw / element_thk
-                    If plotting_scale < plotting_scale_thk Then
+                If element_width > 0 Then
+                    Dim plotting_scale_width As Double = facx * dw / element_width
+                    If plotting_scale < plotting_scale_width Then
                         theplot = plotting_scale
                     Else
-                        theplot = plotting_scale_thk
+                        theplot = plotting_scale_width
                     End If
                 Else
                     theplot = plotting_scale
@@ -377,9 +377,9 @@ Friend Class frmPlotSection
                 If ms.Shape = "[" Then
                     xsh = CType(xoffset + (b1 - sz.Width) / 2, Single)
                 Else
-                    xsh = CType(xoffset - sz.Width / 2, Single)
+                    xsh = xoffset - sz.Width / 2
                 End If
-                ysh = CType(ysh - 2 - sz.Height, Single)
+                ysh = ysh - 2 - sz.Height
                 grPlot.DrawString(ms.Bflange1.ToString("0.00"), myfont, Brushes.Black, xsh, ysh)
 
                 'print top flange thickness
@@ -396,7 +396,7 @@ Friend Class frmPlotSection
                 grPlot.DrawLine(pen_xbar, xb - 2, yb, xb + 2, yb)
                 sz = grPlot.MeasureString(ms.Tflange1.ToString("0.00"), myfont, sz)
                 xsh += 5
-                ysh = CType((ysh + yb) / 2 - sz.Height / 2, Single)
+                ysh = (ysh + yb) / 2 - sz.Height / 2
                 grPlot.DrawString(ms.Tflange1.ToString("0.00"), myfont, Brushes.Black, xsh, ysh)
 
                 'Print the bottom flange width.
@@ -416,9 +416,9 @@ Friend Class frmPlotSection
                 If ms.Shape = "[" Then
                     xsh = CType(xoffset + (b2 - sz.Width) / 2, Single)
                 Else
-                    xsh = CType(xoffset - sz.Width / 2, Single)
+                    xsh = xoffset - sz.Width / 2
                 End If
-                ysh = CType(ysh + 2, Single)
+                ysh = ysh + 2
                 grPlot.DrawString(ms.Bflange2.ToString("0.00"), myfont, Brushes.Black, xsh, ysh)
 
                 'print bottom flange thickness
@@ -435,7 +435,7 @@ Friend Class frmPlotSection
                 grPlot.DrawLine(pen_xbar, xb - 2, yb, xb + 2, yb)
                 sz = grPlot.MeasureString(ms.Tflange2.ToString("0.00"), myfont, sz)
                 xsh += 5
-                ysh = CType((ysh + yb) / 2 - sz.Height / 2, Single)
+                ysh = (ysh + yb) / 2 - sz.Height / 2
                 grPlot.DrawString(ms.Tflange2.ToString("0.00"), myfont, Brushes.Black, xsh, ysh)
 
                 'print the web thickness
@@ -450,7 +450,7 @@ Friend Class frmPlotSection
                     xb = CType(xoffset - tw / 2, Single)
                 End If
                 yb = CType(yoffset + td / 4, Single)
-                ysh = CType(yb, Single)
+                ysh = yb
                 grPlot.DrawLine(pen_ybar, xsh, yb, xb, ysh)
                 If ms.Shape = "[]" Then
                     xsh = CType(xoffset + b1 / 2 + 20, Single)
@@ -462,7 +462,7 @@ Friend Class frmPlotSection
 
                 grPlot.DrawLine(pen_ybar, xsh, yb, xb, ysh)
                 sz = grPlot.MeasureString(ms.tweb.ToString("0.00"), myfont, sz)
-                grPlot.DrawString(Format(ms.tweb, "0.00"), myfont, Brushes.Black, CType(xsh + 5, Single), CType(yb - sz.Height / 2, Single))
+                grPlot.DrawString(Format(ms.tweb, "0.00"), myfont, Brushes.Black, xsh + 5, yb - sz.Height / 2)
 
                 'print the distance to the shear center and the shear center location.
                 'Print the shear center point and distance to the web
@@ -472,15 +472,15 @@ Friend Class frmPlotSection
                     xsh = CType(xoffset - tw / 2 - 20, Single)
                     xb = CType(xoffset - tw / 2, Single)
                     yb = CType(yoffset - td / 4, Single)
-                    ysh = CType(yb, Single)
+                    ysh = yb
                     grPlot.DrawLine(pen_ybar, xsh, yb, xb, ysh)
 
                     'drawing the rsc_y distance
 
                     xsh = CType(xoffset - tw / 2 + point4coord1, Single)
-                    xb = CType(xsh + 20, Single)
+                    xb = xsh + 20
                     yb = CType(yoffset - td / 4, Single)
-                    ysh = CType(yb, Single)
+                    ysh = yb
                     grPlot.DrawLine(pen_ybar, xb, yb, xsh, ysh)
 
                     grPlot.DrawLine(pen_xbar, xsh, ysh - 2, xsh, ysh + 12)
@@ -488,7 +488,7 @@ Friend Class frmPlotSection
                     yb = CType(yoffset - td / 4, Single)
                     sz = grPlot.MeasureString(ms.rsc_y.ToString("0.00"), myfont, sz)
 
-                    grPlot.DrawString(Format(ms.rsc_y, "0.00"), myfont, Brushes.Black, CType(xsh - sz.Width - 10, Single), CType(yb, Single))
+                    grPlot.DrawString(Format(ms.rsc_y, "0.00"), myfont, Brushes.Black, xsh - sz.Width - 10, yb)
 
 
                 End If

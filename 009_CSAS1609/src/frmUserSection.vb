@@ -315,15 +315,15 @@ Public Class frmUserSection
     'Draw rectangular solid bodies to represent the selected section
     Private Function DrawSectionBMP(ByVal wid As Integer, ByVal hgt As Integer) As Bitmap
         Dim depth As Single = CSng(Val(txtIn_1.Text))
-        Dim tweb As Single = CSng(Val(txtIn_2.Text))
-        Dim Bflange As Single = CSng(Val(txtIn_3.Text))
-        Dim Tflange As Single = CSng(Val(txtIn_4.Text))
+        Dim Bflange As Single = CSng(Val(txtIn_2.Text))
+        Dim Tflange As Single = CSng(Val(txtIn_3.Text))
+        Dim tweb As Single = CSng(Val(txtIn_4.Text))
         Select Case mSectionShape
             Case "I", "[", "[]"
             Case "O"
                 ' For a pipe, box 2 is the wall thickness, so it replaces the box 4 value and TWQ
                 ' becomes the scaled wall.
-                Tflange = CSng(Val(txtIn_2.Text))
+                tweb = CSng(Val(txtIn_2.Text))
         End Select
         Dim BMP1 As Bitmap
         Dim g As Graphics
@@ -379,8 +379,8 @@ Public Class frmUserSection
                 ' depth of 0 gives an infinite factor rather than an error, because this is
                 ' floating-point division.
                 scalefac = CSng(scale * hgt / depth)
-                dum1 = tweb
-                If Tflange >= dum1 Then dum1 = Tflange
+                dum1 = Bflange
+                If tweb >= dum1 Then dum1 = tweb
                 ' When boxes 2 and 4 are both 0, the height-based factor is used alone.
                 If dum1 > 0 Then                      'Avoids overflow !!
                     depthq = CSng(scale * wid / dum1)
@@ -400,9 +400,9 @@ Public Class frmUserSection
 
         'Set basic dims to scale
         mY = scalefac * depth
-        mX = scalefac * tweb
-        TFQ = scalefac * Bflange
-        TWQ = scalefac * Tflange
+        mX = scalefac * Bflange
+        TFQ = scalefac * Tflange
+        TWQ = scalefac * tweb
 
         Select Case mSectionShape
             Case "I", "["
@@ -468,7 +468,7 @@ Public Class frmUserSection
                 Dim penBlack1 = New Pen(Color.Black, 1.0F)
                 ' Same test as CheckInputData, applied to the unscaled box values, so the preview
                 ' flags the same pipes that Apply rejects.
-                If depth > 2 * Tflange Then
+                If depth > 2 * tweb Then
 
                     x = -1 * mY / 2                                 'x-position of top left corner
                     y = -1 * mY / 2                                 'y-position of top left corner
