@@ -372,7 +372,7 @@ Partial Friend Class frmMain
         '-------------------------------------------------------------------
         ' 1 Flange (parallel) (table 6.7)
         '-------------------------------------------------------------------
-        Dim k3, k6, k4, k5, k7, k8, k9 As Double
+        Dim cx0, cx1, cx2, cy0, cy1, cy2, cy_end As Double
         Dim e As Double = 2.718282
 
         Dim wheelFactor As Double 'reduce stress if Xw < 1.5b
@@ -381,25 +381,25 @@ Partial Friend Class frmMain
         ' its web.
         Dim mu As Double = 2 * mWheelDistance / (mS.Bflange - mS.tweb)
         If mIsFlangeParallel Then
-            k3 = 0.05 - 0.58 * mu + 0.148 * e ^ (3.015 * mu)
-            k6 = 2.23 - 1.49 * mu + 1.39 * e ^ (-18.33 * mu)
-            k4 = 0.73 - 1.58 * mu + 2.91 * e ^ (-6 * mu)
-            k5 = -2.11 + 1.977 * mu + 0.0076 * e ^ (6.53 * mu)
-            k7 = 10.108 - 7.408 * mu - 10.108 * e ^ (-1.364 * mu)
-            k8 = 0
+            cx0 = 0.05 - 0.58 * mu + 0.148 * e ^ (3.015 * mu)
+            cx1 = 2.23 - 1.49 * mu + 1.39 * e ^ (-18.33 * mu)
+            cx2 = 0.73 - 1.58 * mu + 2.91 * e ^ (-6 * mu)
+            cy0 = -2.11 + 1.977 * mu + 0.0076 * e ^ (6.53 * mu)
+            cy1 = 10.108 - 7.408 * mu - 10.108 * e ^ (-1.364 * mu)
+            cy2 = 0
             'tapered flange (5.9) note 8.
         Else
 
-            k3 = -0.981 - 1.479 * mu + 1.12 * e ^ (1.322 * mu)
-            k6 = 1.81 - 1.15 * mu + 1.06 * e ^ (-7.7 * mu)
-            k4 = 1.99 - 2.81 * mu + 0.84 * e ^ (-4.69 * mu)
-            k5 = -1.096 + 1.095 * mu + 0.192 * e ^ (-6 * mu)
-            k7 = 3.965 - 4.835 * mu - 3.965 * e ^ (-2.675 * mu)
-            k8 = 0
+            cx0 = -0.981 - 1.479 * mu + 1.12 * e ^ (1.322 * mu)
+            cx1 = 1.81 - 1.15 * mu + 1.06 * e ^ (-7.7 * mu)
+            cx2 = 1.99 - 2.81 * mu + 0.84 * e ^ (-4.69 * mu)
+            cy0 = -1.096 + 1.095 * mu + 0.192 * e ^ (-6 * mu)
+            cy1 = 3.965 - 4.835 * mu - 3.965 * e ^ (-2.675 * mu)
+            cy2 = 0
         End If
 
-        ' k9 does not depend on whether the flange is parallel or tapered.
-        k9 = 5.6 - 3.225 * mu - 2.8 * mu ^ 3
+        ' cy_end does not depend on whether the flange is parallel or tapered.
+        cy_end = 5.6 - 3.225 * mu - 2.8 * mu ^ 3
 
         ' Apply superposition of adjacent wheel effects
         ' 5.8 (3)(i)
@@ -423,30 +423,30 @@ Partial Friend Class frmMain
         ' The array is indexed rows 0 to 3 and columns 1 to 2, so it must be allocated to at least
         ' (3, 2) before this runs. Column 1 holds the x coefficients and column 2 the y
         ' coefficients.
-        mStressFactors(0, 1) = wheelFactor * k3 'cx0
-        mStressFactors(1, 1) = wheelFactor * k6 'cx1
-        mStressFactors(2, 1) = wheelFactor * k4 'cx2
-        mStressFactors(3, 1) = k9 'cx_hat
+        mStressFactors(0, 1) = wheelFactor * cx0 'cx0
+        mStressFactors(1, 1) = wheelFactor * cx1 'cx1
+        mStressFactors(2, 1) = wheelFactor * cx2 'cx2
+        mStressFactors(3, 1) = cy_end 'cx_hat
 
-        mStressFactors(0, 2) = wheelFactor * k5 'cy0
-        mStressFactors(1, 2) = wheelFactor * k7 'cy1
-        mStressFactors(2, 2) = wheelFactor * k8 'cy2
-        mStressFactors(3, 2) = k9 'cy_hat
+        mStressFactors(0, 2) = wheelFactor * cy0 'cy0
+        mStressFactors(1, 2) = wheelFactor * cy1 'cy1
+        mStressFactors(2, 2) = wheelFactor * cy2 'cy2
+        mStressFactors(3, 2) = cy_end 'cy_hat
 
         ' The factor lies between 1 and 2 whenever Xw/b is between 0 and 1.5.
         mK_superimposed = wheelFactor
 
         'sigma_y.ed.end.ser (5.8 (6)
 
-        mf_oxEdser = Math.Max(k6, k4) * wheelFactor * mFzWheel_ser / mS.Tflange ^ 2
+        mf_oxEdser = Math.Max(cx1, cx2) * wheelFactor * mFzWheel_ser / mS.Tflange ^ 2
         ' These use the unfactored wheel load because the text below says they feed the 7.5
         ' checks. With loads in N and tf in mm the result is in N/mm2. For example, 15000 N with
         ' tf = 10 mm gives 150 * k * c.
-        mf_oyEdser = wheelFactor * k5 * mFzWheel_ser / mS.Tflange ^ 2
+        mf_oyEdser = wheelFactor * cy0 * mFzWheel_ser / mS.Tflange ^ 2
 
-        ' Here k9 is multiplied by wheelFactor, while the cx_hat and cy_hat entries stored above
+        ' Here cy_end is multiplied by wheelFactor, while the cx_hat and cy_hat entries stored above
         ' are not.
-        mf_oyendEdser = wheelFactor * k9 * mFzWheel_ser / mS.Tflange ^ 2
+        mf_oyendEdser = wheelFactor * cy_end * mFzWheel_ser / mS.Tflange ^ 2
 
         'Display
         AddCalcDetails("5.8 Local bending stresses in bottom flange.")
@@ -459,8 +459,8 @@ Partial Friend Class frmMain
 
         AddCalcDetails("ratio " & mchrMu & " (5.7) = " & Format(mu, "0.000"))
 
-        AddCalcDetails("k*cx0 = " & Format(wheelFactor * k3, "0.000") & "   k*cx1 = " & Format(wheelFactor * k6, "0.000") & "   k*cx2 = " & Format(wheelFactor * k4, "0.000"))
-        AddCalcDetails("k*cy0 = " & Format(wheelFactor * k5, "0.000") & "   k*cy1 = " & Format(wheelFactor * k7, "0.000") & "   k*cy2 = " & Format(wheelFactor * k8, "0.000"))
+        AddCalcDetails("k*cx0 = " & Format(wheelFactor * cx0, "0.000") & "   k*cx1 = " & Format(wheelFactor * cx1, "0.000") & "   k*cx2 = " & Format(wheelFactor * cx2, "0.000"))
+        AddCalcDetails("k*cy0 = " & Format(wheelFactor * cy0, "0.000") & "   k*cy1 = " & Format(wheelFactor * cy1, "0.000") & "   k*cy2 = " & Format(wheelFactor * cy2, "0.000"))
 
 
         AddCalcDetails("Get superimposed stresses using service level Fz loads.  Fz.Sd (kN) = " & (mFzWheel_ser / 1000).ToString("0.00"))

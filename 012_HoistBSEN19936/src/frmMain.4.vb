@@ -15,10 +15,10 @@ Partial Friend Class frmMain
         ' At 0. sigma_x0 = My/Wy + local stress from wheel loads
         ' At 1. sigma_x1 = My/Wy + minor moment stress + local stress from wheel loads
 
-        Dim mseosQmidspan1, mseosQmidspan2 As Double 'major moments at mid span1
-        Dim mseosHmidspan1, mseosHmidspan2 As Double 'minor moments at mid span1
-        Dim beamxstress_mid0, beamxstress_mid1, beamxstress_end2 As Double
-        Dim beamystress_mid1, beamystress_end2 As Double
+        Dim momentQmidspan1, momentQmidspan2 As Double 'major moments at mid span1
+        Dim momentHmidspan1, momentHmidspan2 As Double 'minor moments at mid span1
+        Dim beamxstress_mid0, beamxmoment_mid1, beamxmoment_end2 As Double
+        Dim beamymoment_mid1, beamymoment_end2 As Double
         ' beam minor moment stresses
         Dim devstress_minor_end1, devstress_minor_mid1, devstress_minor_mid2 As Double
         Dim f_ox_Ed_1_ser, f_ox_Ed_2_ser As Double 'selfweight moments in span 1 and span 2
@@ -30,30 +30,30 @@ Partial Friend Class frmMain
 
         ' calculate stress from span1
         ' mid span, point 1
-        mseosQmidspan1 = mFzTotal_ser / 2 * (mSpan1 - mWheelCentres) / 2
-        mseosHmidspan1 = mFyTotal_ser / 2 * (mSpan1 - mWheelCentres) / 2
+        momentQmidspan1 = mFzTotal_ser / 2 * (mSpan1 - mWheelCentres) / 2
+        momentHmidspan1 = mFyTotal_ser / 2 * (mSpan1 - mWheelCentres) / 2
         ' second load, 1 wheel set at mid span
         If (mWheelCentres > mSpan1 / 2) Then
-            mseosQmidspan2 = 1 / 2 * mFzTotal_ser * mSpan1 / 4
-            mseosHmidspan2 = 1 / 2 * mFyTotal_ser * mSpan1 / 4
+            momentQmidspan2 = 1 / 2 * mFzTotal_ser * mSpan1 / 4
+            momentHmidspan2 = 1 / 2 * mFyTotal_ser * mSpan1 / 4
         Else
             q1 = mFzTotal_ser * (mSpan1 / 2 - mWheelCentres) / mSpan1
             q2 = mFyTotal_ser * (mSpan1 / 2 - mWheelCentres) / mSpan1
-            mseosQmidspan2 = q1 * mSpan1 / 2
-            mseosHmidspan2 = q2 * mSpan1 / 2
+            momentQmidspan2 = q1 * mSpan1 / 2
+            momentHmidspan2 = q2 * mSpan1 / 2
         End If
-        ' These hold moments in N·mm despite their names. Only later division by Zmajor or Zminor
+        ' These hold moments in N·mm. Only later division by Zmajor or Zminor
         ' makes stresses. The larger of the two trolley positions governs.
-        beamxstress_mid1 = Math.Max(mseosQmidspan1, mseosQmidspan2)
-        beamystress_mid1 = Math.Max(mseosHmidspan1, mseosHmidspan2)
+        beamxmoment_mid1 = Math.Max(momentQmidspan1, momentQmidspan2)
+        beamymoment_mid1 = Math.Max(momentHmidspan1, momentHmidspan2)
 
         ' check end moment, point 2
         If (mSpan2 > mWheelCentres) Then
-            beamxstress_end2 = mFzTotal_ser * (mSpan2 - mWheelCentres / 2)
-            beamystress_end2 = mFyTotal_ser * (mSpan2 - mWheelCentres / 2)
+            beamxmoment_end2 = mFzTotal_ser * (mSpan2 - mWheelCentres / 2)
+            beamymoment_end2 = mFyTotal_ser * (mSpan2 - mWheelCentres / 2)
         Else
-            beamxstress_end2 = mFzTotal_ser / 2 * mSpan2
-            beamystress_end2 = mFyTotal_ser / 2 * mSpan2
+            beamxmoment_end2 = mFzTotal_ser / 2 * mSpan2
+            beamymoment_end2 = mFyTotal_ser / 2 * mSpan2
         End If
 
         ' selfweight moment at mid span1
@@ -62,15 +62,15 @@ Partial Friend Class frmMain
         f_ox_Ed_2_ser = mBeamSW_N * mSpan2 ^ 2 / 2 ' bending at span 2.
 
         ' major moment stress at mid span1
-        beamxstress_mid0 = (beamxstress_mid1 + f_ox_Ed_1_ser) / mS.Zmajor
+        beamxstress_mid0 = (beamxmoment_mid1 + f_ox_Ed_1_ser) / mS.Zmajor
 
         ' minor moment stresses at points 0, 1 and 2
         devstress_minor_end1 = 0
         ' Minor moment is taken by the bottom flange alone, which is half of Zminor, hence the
         ' factor 2. The stress falls linearly from the flange tip to zero at the web line.
         ' Example: B=300, n=50 scales it by (150-50)/150=0.667.
-        devstress_minor_mid1 = 2 * beamystress_mid1 / mS.Zminor * (0.5 * mS.Bflange - mWheelDistance) / (0.5 * mS.Bflange)
-        devstress_minor_mid2 = 2 * beamystress_mid1 / mS.Zminor
+        devstress_minor_mid1 = 2 * beamymoment_mid1 / mS.Zminor * (0.5 * mS.Bflange - mWheelDistance) / (0.5 * mS.Bflange)
+        devstress_minor_mid2 = 2 * beamymoment_mid1 / mS.Zminor
 
         ' local stresses from wheel loads
         s1 = (mStressFactors(0, 1)) * mFzWheel_ser / mS.Tflange ^ 2
@@ -101,7 +101,7 @@ Partial Friend Class frmMain
         mEquivStress1 = Math.Max(Math.Max(equiv1_ser, equiv2_ser), equiv3_ser)
 
         'check moment at R2, for cantilevers.
-        mf_xEd2_ser = (beamxstress_end2 + f_ox_Ed_2_ser) / mS.Zmajor + (2 * beamystress_end2 / mS.Zminor)
+        mf_xEd2_ser = (beamxmoment_end2 + f_ox_Ed_2_ser) / mS.Zmajor + (2 * beamymoment_end2 / mS.Zminor)
         mf_yEd2_ser = 0
         mEquivStress2 = Math.Sqrt(Math.Pow(mf_xEd2_ser, 2) + Math.Pow(mf_yEd2_ser, 2) - (mf_xEd2_ser * mf_yEd2_ser))
         mIR_7_5_2 = mEquivStress2 / mFy
@@ -123,7 +123,7 @@ Partial Friend Class frmMain
         AddCalcDetails(" Check for load mid of span1 or one wheel set at mid span1 and at end of for cantilevers.")
         AddCalcDetails(" Span 1 load gives wheel load effects, check for beam moments (only) at R2 for cantilevers.")
         AddCalcDetails(" My.Ed.ser includes the beam selfweight. ")
-        AddCalcDetails("For trolley at span1 centre My.Ed.ser= " & ((mseosQmidspan1 + f_ox_Ed_1_ser) / 1000000).ToString("0.00") & " One wheel set, My.ED.ser = " & ((mseosQmidspan2 + f_ox_Ed_1_ser) / 1000000).ToString("0.00"))
+        AddCalcDetails("For trolley at span1 centre My.Ed.ser= " & ((momentQmidspan1 + f_ox_Ed_1_ser) / 1000000).ToString("0.00") & " One wheel set, My.ED.ser = " & ((momentQmidspan2 + f_ox_Ed_1_ser) / 1000000).ToString("0.00"))
         AddCalcDetails(" Check the bottom of the flange, where x0 stress is +ve and y0 stress is -ve.")
         AddCalcDetails(" Span 1.  (refer to fig 5.6) ")
         AddCalcDetails(" At 0. " & mchrSigma & "_x.Ed.ser0 = My.Ed.ser/elastic modulus (major)  + " & mchrSigma & "_ox.Ed.se0")
@@ -139,7 +139,7 @@ Partial Friend Class frmMain
         If mIsCantilever Then
             AddCalcDetails(" Span 2. Check major and minor moments at R2.")
             AddCalcDetails(" " & mchrSigma & "_x.Ed2.ser = My.Ed.ser/elastic modulus (major) + Mz.Ed.ser/elastic modulus (minor)")
-            AddCalcDetails(" " & mchrSigma & "_x.Ed2.ser= " & Format((beamxstress_end2 + f_ox_Ed_2_ser) / mS.Zmajor, "0.00") & " + " & Format(2 * beamystress_mid1 / mS.Zminor, "0.0"))
+            AddCalcDetails(" " & mchrSigma & "_x.Ed2.ser= " & Format((beamxmoment_end2 + f_ox_Ed_2_ser) / mS.Zmajor, "0.00") & " + " & Format(2 * beamymoment_mid1 / mS.Zminor, "0.0"))
             AddCalcDetails(" " & mchrSigma & "_y.Ed.ser= 0")
             AddCalcDetails(" (7.2d) = " & Format(mEquivStress2, "0.00"))
             AddCalcDetails(" IR = (7.2d) / ( fy / " & mchrGamma & "M.ser) = " & Format(mIR_7_5_2, "0.00"))
@@ -156,56 +156,56 @@ Partial Friend Class frmMain
     ''' </summary>
     Private Sub GetFlangeLocalResistance()
         'table 6.2
-        Dim mb, mleff_mid, mleff_end, mleffmaxend, mleffmaxmid, m12, msl_mid, msl_end As Double
+        Dim mm, mleff_mid, mleff_end, mleffmaxend, mleffmaxmid, mn, mxw, mxe As Double
         Dim Moment_Ed_mid, MomentStress_Ed_mid As Double
 
         AddCalcDetails("6.7 Resistance of bottom flanges to wheel loads") ' resistance of beam bottom flange to wheel loads
 
-        msl_mid = mWheelCentres
-        msl_end = mEndDistanceXe
-        m12 = mWheelDistance
+        mxw = mWheelCentres
+        mxe = mEndDistanceXe
+        mn = mWheelDistance
 
         'resistance of half unstiffened flange  (table 6.2)
-        mb = 0.5 * (mS.Bflange - mS.tweb) - 0.8 * mS.radius - m12
-        AddCalcDetails("m= " & Format(mb, "0.00") & "  n= " & CStr(m12) & "  xw= " & CStr(msl_mid) & "  xe= " & CStr(msl_end))
+        mm = 0.5 * (mS.Bflange - mS.tweb) - 0.8 * mS.radius - mn
+        AddCalcDetails("m= " & Format(mm, "0.00") & "  n= " & CStr(mn) & "  xw= " & CStr(mxw) & "  xe= " & CStr(mxe))
         AddCalcDetails("tf= " & Format(mS.Tflange, "0.00"))
 
-        ' m12 = distance between web and wheel
-        ' m = distance between wheel and edge of flange
+        ' mn = n, distance between wheel and edge of flange
+        ' mm = m, distance between web and wheel
 
         ' wheel remote from the beam end
-        If (msl_mid >= 4 * Sqrt(2) * (mb + m12)) Then
-            mleff_mid = 4 * Sqrt(2) * (mb + m12)
+        If (mxw >= 4 * Sqrt(2) * (mm + mn)) Then
+            mleff_mid = 4 * Sqrt(2) * (mm + mn)
         Else
-            mleff_mid = 2 * Sqrt(2) * (mb + m12) + 0.5 * msl_mid
+            mleff_mid = 2 * Sqrt(2) * (mm + mn) + 0.5 * mxw
         End If
         AddCalcDetails("Wheel remote (tbl 6.2 (b)) l_eff= " & Format(mleff_mid, "0.00"))
 
         ' The end case is only checked when xe ≤ 2√2(m+n). Otherwise the end IR is set to zero so
         ' it cannot govern.
-        If (msl_end <= (Sqrt(2) * 2 * (mb + m12))) Then
+        If (mxe <= (Sqrt(2) * 2 * (mm + mn))) Then
             ' beam end footprint checked
             mFlangeEndCheckNotRequired = False
             If mHaveEndSupport Then
                 ' plate edge is supported (d)
-                mleffmaxend = 2 * Sqrt(2) * (mb + m12) + mEndDistanceXe + (2 * (mb + m12) ^ 2 / mEndDistanceXe)
-                If (msl_mid >= mleffmaxend) Then
+                mleffmaxend = 2 * Sqrt(2) * (mm + mn) + mEndDistanceXe + (2 * (mm + mn) ^ 2 / mEndDistanceXe)
+                If (mxw >= mleffmaxend) Then
                     mleff_end = mleffmaxend
                 Else
-                    mleff_end = Sqrt(2) * (mb + m12) + (mEndDistanceXe + msl_mid) / 2 + (mb + m12) ^ 2 / mEndDistanceXe
+                    mleff_end = Sqrt(2) * (mm + mn) + (mEndDistanceXe + mxw) / 2 + (mm + mn) ^ 2 / mEndDistanceXe
                 End If
                 AddCalcDetails("End supported (tbl 6.2 (d)) l_eff= " & Format(mleff_end, "0.00"))
             Else
                 ' plate edge is unsupported (c)
-                mleff_end = 2 * (mb + m12) * (mEndDistanceXe / mb + Sqrt(1 + (mEndDistanceXe / mb) ^ 2))
-                mleffmaxend = 2 * Sqrt(2) * (mb + m12) + mEndDistanceXe
-                If (msl_mid >= mleffmaxend) Then
-                    mleffmaxmid = Sqrt(2) * (mb + m12) + mEndDistanceXe
+                mleff_end = 2 * (mm + mn) * (mEndDistanceXe / mm + Sqrt(1 + (mEndDistanceXe / mm) ^ 2))
+                mleffmaxend = 2 * Sqrt(2) * (mm + mn) + mEndDistanceXe
+                If (mxw >= mleffmaxend) Then
+                    mleffmaxmid = Sqrt(2) * (mm + mn) + mEndDistanceXe
                     If (mleff_end > mleffmaxmid) Then
                         mleff_end = mleffmaxmid
                     End If
                 Else
-                    mleffmaxmid = Sqrt(2) * (mb + m12) + ((msl_mid + mEndDistanceXe) / 2)
+                    mleffmaxmid = Sqrt(2) * (mm + mn) + ((mxw + mEndDistanceXe) / 2)
                     If (mleff_end > mleffmaxmid) Then
                         mleff_end = mleffmaxmid
                     End If
@@ -224,7 +224,7 @@ Partial Friend Class frmMain
 
         ' Dividing by Sqrt(1) leaves fy unchanged, so the partial factor is 1. Example:
         ' l_eff=482.8, tf=20, fy=355, m=80 with no moment stress gives 214,242 N = 214.2 kN.
-        mFfRd_span = mleff_mid * mS.Tflange ^ 2 * mFy / Sqrt(1) / (4 * mb) * (1 - (MomentStress_Ed_mid / (mFy / Sqrt(1))) ^ 2)
+        mFfRd_span = mleff_mid * mS.Tflange ^ 2 * mFy / Sqrt(1) / (4 * mm) * (1 - (MomentStress_Ed_mid / (mFy / Sqrt(1))) ^ 2)
         ' k raises the wheel load for neighbouring wheels closer than 1.5B.
         mIRflangeSpan = Abs((mK_superimposed * mFzWheel) / mFfRd_span)
 
@@ -239,7 +239,7 @@ Partial Friend Class frmMain
             AddCalcDetails("Xe > 2 * sqr(2) * (m+n). Check not required")
             mIRflangeEnd = 0
         Else
-            mFfRd_end = mleff_end * mS.Tflange ^ 2 * mFy / Sqrt(1) / (4 * mb) * (1 - MomentStress_Ed_mid / (mFy / Sqrt(1)))
+            mFfRd_end = mleff_end * mS.Tflange ^ 2 * mFy / Sqrt(1) / (4 * mm) * (1 - MomentStress_Ed_mid / (mFy / Sqrt(1)))
             mIRflangeEnd = Abs((mK_superimposed * mFzWheel) / mFfRd_end)
             AddCalcDetails("Load at beam end")
             AddCalcDetails("f_f.Ed from Myy (MPa) = " & Format(MomentStress_Ed_mid, "0.00"))
@@ -298,8 +298,8 @@ Partial Friend Class frmMain
             .Section = mS
             .Rolled = mIsRolled
             .Welded = Not mIsRolled
-            .GammaM0 = 1.0
-            .GammaM1 = 1.0
+            .GammaM0 = mGammaM0
+            .GammaM1 = mGammaM1
             ' Imperfection factors for buckling curves a to d.
             .aLT_a = 0.21
             .aLT_b = 0.34

@@ -74,14 +74,14 @@ Partial Friend Class frmMain
 		End If
 
 		'Deflections
-		mDeflection1 = WTotal * (mSpan1 ^ 3) / (48 * 205000 * mS.Imajor)
+		mDeflection1 = WTotal * (mSpan1 ^ 3) / (48 * mE_Young * mS.Imajor)
 		c2 = WTotal * (mSpan2 - (mWheelCentres / 2))
 		' Rotation at bearing 2 from the tip moment, M * span1 / (3EI). Multiplying by span2 below
 		' turns it into tip drop.
-		M2tip = c2 * mSpan1 / (3 * 205000 * mS.Imajor)
+		M2tip = c2 * mSpan1 / (3 * mE_Young * mS.Imajor)
 		c1 = M2tip * mSpan2
 		' Adds the cantilever's own bending term to the rotation drop.
-		mDeflection2 = c1 + (WTotal * (mSpan2 - (mWheelCentres / 2)) ^ 3 / (3 * 205000 * mS.Imajor))
+		mDeflection2 = c1 + (WTotal * (mSpan2 - (mWheelCentres / 2)) ^ 3 / (3 * mE_Young * mS.Imajor))
 
 		'Write to details file
         AddCalcDetails("Beam reactions  ULS (kN)")

@@ -11,7 +11,7 @@ Partial Friend Class frmMain
         Dim mstrPrintLine As String
         Dim PrintRectangle As Rectangle
         Dim mmargin As SizeF
-        Dim my_local, mz_local As Double
+        Dim IR_span1, IR_span2 As Double
         'calc text tabs
         Dim leftMargin As Integer 'initial left margin
         Dim Col1_tab, Col2_tab, Col3_tab, Col4_tab, Col5_tab, Col6_tab As Single
@@ -256,16 +256,16 @@ Partial Friend Class frmMain
         CurrentYPoint = CurrentYPoint + 2 * TextHeight
         ' These locals hold the span 1 and span 2 (A.1) interaction sums, not moments. For
         ' example, 0.45 + 0.30 = 0.75.
-        my_local = mIR_LTB_Myy1 + mIR_LTB_Mzz1
-        mz_local = mIR_LTB_Myy2 + mIR_LTB_Mzz2
+        IR_span1 = mIR_LTB_Myy1 + mIR_LTB_Mzz1
+        IR_span2 = mIR_LTB_Myy2 + mIR_LTB_Mzz2
         mstrPrintLine = " Span 1. (A.1)   " & Format(mIR_LTB_Myy1, "0.00") & " + " & Format(mIR_LTB_Mzz1, "0.00") & " = " _
-        & Format(my_local, "0.00")
+        & Format(IR_span1, "0.00")
         e.Graphics.DrawString(mstrPrintLine, TextFontTitle, Brushes.Black, leftMargin, CurrentYPoint)
         CurrentYPoint = CurrentYPoint + TextHeight
         If mIsCantilever Then
 
             mstrPrintLine = " Span 2. (A.1)   " & Format(mIR_LTB_Myy2, "0.00") & " + " & Format(mIR_LTB_Mzz2, "0.00") & " = " _
-            & Format(mz_local, "0.00")
+            & Format(IR_span2, "0.00")
             e.Graphics.DrawString(mstrPrintLine, TextFontTitle, Brushes.Black, leftMargin, CurrentYPoint)
         End If
 
@@ -274,14 +274,14 @@ Partial Friend Class frmMain
         ' pass test. This overwrites the field, so mIR_7_5_2 stays equal to mIR_7_5_1 after
         ' printing.
         If mIsSimple Then
-            mz_local = my_local
+            IR_span2 = IR_span1
             mIR_7_5_2 = mIR_7_5_1
         End If
 
         ' All seven ratios must be at or below 1 for OK. The end ratio is tested even when the end
         ' check is not required, so it must then hold a value no greater than 1, or the sheet
         ' reports FAILS. A NaN ratio compares False and also gives FAILS.
-        If mIRflangeSpan <= 1 And mIRflangeEnd <= 1 And my_local <= 1 And mz_local <= 1 And mIR_7_5_1 <= 1 And mIR_7_5_2 <= 1 And mIR_7_5_shear <= 1 Then
+        If mIRflangeSpan <= 1 And mIRflangeEnd <= 1 And IR_span1 <= 1 And IR_span2 <= 1 And mIR_7_5_1 <= 1 And mIR_7_5_2 <= 1 And mIR_7_5_shear <= 1 Then
             e.Graphics.DrawString(" Section  " & mS.UserDescription & "    OK", TextFontUnderline, Brushes.Black, Col3_tab, CurrentYPoint)
         Else
             e.Graphics.DrawString(" Section FAILS", TextFontTitle, Brushes.Black, Col3_tab, CurrentYPoint)
@@ -303,7 +303,7 @@ Partial Friend Class frmMain
     ''' with hgt 40 gives 0.07, so 0.027 is used.
     ''' </summary>
     Private Function DrawBeamBMP(ByVal wid As Double, ByVal hgt As Double) As Bitmap
-        Dim mu_c As Double, wheel_rad As Single
+        Dim myScale As Double, wheel_rad As Single
         Dim myGr As Graphics
         Dim myBM As New Bitmap(CInt(wid), CInt(hgt), Imaging.PixelFormat.Format32bppPArgb)
         'clear the bitmap
@@ -324,17 +324,17 @@ Partial Friend Class frmMain
             xscale = 0.9 * wid / (mSpan1 + mSpan2 + 2 * mEndDistanceXe)
         End If
         zscale = 0.7 * hgt / mS.Depth
-        mu_c = Math.Min(xscale, zscale)
+        myScale = Math.Min(xscale, zscale)
 
         ' This is rounded to a whole number and used below as the full width of each wheel circle.
-        wheel_rad = CShort(mu_c * mS.Depth / 3)
+        wheel_rad = CShort(myScale * mS.Depth / 3)
 
         'draw beam
         Dim myLeft As Single = CSng(0.05 * wid)
-        Dim myBottom As Single = CSng(-mu_c * mS.Depth / 2)
+        Dim myBottom As Single = CSng(-myScale * mS.Depth / 2)
         ' The beam outline always runs from 5% to 95% of the bitmap width, whatever the scale.
         Dim myRight As Single = CSng(wid - 0.05 * wid)
-        Dim myTop As Single = CSng(mu_c * mS.Depth / 2)
+        Dim myTop As Single = CSng(myScale * mS.Depth / 2)
 
         myRect.X = CInt(myLeft)
         myRect.Y = CInt(myBottom)
@@ -346,8 +346,8 @@ Partial Friend Class frmMain
         myGr.DrawRectangle(Pens.Black, myRect)
 
         ' A second outline is drawn inset 2 px at top and bottom.
-        myRect.Y = CInt(myRect.Y + 2)
-        myRect.Height = CInt(myRect.Height - 4)
+        myRect.Y = myRect.Y + 2
+        myRect.Height = myRect.Height - 4
 
         myGr.DrawRectangle(Pens.Black, myRect)
 
@@ -357,8 +357,8 @@ Partial Friend Class frmMain
         ' The supports are 3 by 9 bars sitting just above the beam's upper edge. The first is at
         ' Xe from the left end and the second is a further span 1 along. No support is drawn at
         ' the cantilever tip.
-        myLeft = CSng(0.05 * wid + mu_c * mEndDistanceXe - boxwidth / 2)
-        myBottom = CSng(-mu_c * mS.Depth / 2 - 3 * boxwidth)
+        myLeft = CSng(0.05 * wid + myScale * mEndDistanceXe - boxwidth / 2)
+        myBottom = CSng(-myScale * mS.Depth / 2 - 3 * boxwidth)
 
         myRect.X = CInt(myLeft)
         myRect.Y = CInt(myBottom)
@@ -367,14 +367,14 @@ Partial Friend Class frmMain
 
         myGr.FillRectangle(Brushes.Black, myRect)
 
-        myRect.X = CInt(myRect.X + mu_c * mSpan1 - boxwidth / 2)
+        myRect.X = CInt(myRect.X + myScale * mSpan1 - boxwidth / 2)
         myGr.FillRectangle(Brushes.Black, myRect)
 
 
         'draw wheels
-        myLeft = CSng(0.05 * wid + mu_c * mEndDistanceXe)
+        myLeft = CSng(0.05 * wid + myScale * mEndDistanceXe)
         ' The wheels are placed just inside the lower edge of the beam.
-        myBottom = CSng(mu_c * mS.Depth / 2 - wheel_rad / 2 - boxwidth)
+        myBottom = CSng(myScale * mS.Depth / 2 - wheel_rad / 2 - boxwidth)
 
         myRect.X = CInt(myLeft - wheel_rad / 2)
         myRect.Y = CInt(myBottom - wheel_rad / 2)
@@ -384,34 +384,34 @@ Partial Friend Class frmMain
         myGr.DrawEllipse(myPen, myRect)
 
         'second wheel
-        myLeft = CSng(myLeft + mu_c * mWheelCentres)
+        myLeft = CSng(myLeft + myScale * mWheelCentres)
         myRect.X = CInt(myLeft - wheel_rad / 2)
         myGr.DrawEllipse(myPen, myRect)
 
         'third wheel
         myLeft = CSng(wid - 0.05 * wid)
         ' The other pair is measured inward from the right end, Xe from the 95% mark.
-        myLeft = CSng(myLeft - mu_c * mEndDistanceXe)
+        myLeft = CSng(myLeft - myScale * mEndDistanceXe)
         myRect.X = CInt(myLeft - wheel_rad / 2)
         myGr.DrawEllipse(myPen, myRect)
 
         'fourth wheel
-        myLeft = CSng(myLeft - mu_c * mWheelCentres)
+        myLeft = CSng(myLeft - myScale * mWheelCentres)
         myRect.X = CInt(myLeft - wheel_rad / 2)
         myGr.DrawEllipse(myPen, myRect)
 
         'draw axles
-        myLeft = CSng(0.05 * wid + mu_c * mEndDistanceXe)
+        myLeft = CSng(0.05 * wid + myScale * mEndDistanceXe)
         myBottom = myBottom
-        myRight = CSng(myLeft + mu_c * mWheelCentres)
+        myRight = CSng(myLeft + myScale * mWheelCentres)
         myTop = myBottom
 
         myGr.DrawLine(myPen, myLeft, myBottom, myRight, myTop)
 
 
         myLeft = CSng(wid - 0.05 * wid)
-        myLeft = CSng(myLeft - mu_c * mEndDistanceXe)
-        myRight = CSng(myLeft - mu_c * mWheelCentres)
+        myLeft = CSng(myLeft - myScale * mEndDistanceXe)
+        myRight = CSng(myLeft - myScale * mWheelCentres)
 
 
         myGr.DrawLine(myPen, myLeft, myBottom, myRight, myTop)
@@ -509,17 +509,16 @@ Partial Friend Class frmMain
     End Sub
 #Region "Calculation Detail Routines"
     Private Sub DisplayError(ByRef lbl As Label, ByRef txt As String)
-        Dim mylabel As Label = lbl
         ' The match is case-insensitive, so a message that is just "clear" hides the label instead
         ' of showing it.
         If UCase(txt) = "CLEAR" Then
-            With mylabel
+            With lbl
                 .BackColor = System.Drawing.SystemColors.Control
                 .Visible = False
             End With
 
         Else
-            With mylabel
+            With lbl
                 .BorderStyle = BorderStyle.None
                 .BackColor = Color.Red
                 .ForeColor = Color.White
@@ -530,17 +529,15 @@ Partial Friend Class frmMain
             End With
 
         End If
-        mylabel = Nothing
     End Sub
     Private Sub DisplayWarning(ByRef lbl As Label, ByRef txt As String)
-        Dim mylabel As Label = lbl
         If UCase(txt) = "CLEAR" Then
-            With mylabel
+            With lbl
                 .BackColor = System.Drawing.SystemColors.Control
                 .Visible = False
             End With
         Else
-            With mylabel
+            With lbl
                 .BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
                 .BackColor = ColorTranslator.FromOle(&H80FFFF) ' RGB(255, 255, 128) '
                 .ForeColor = Color.Black
@@ -550,7 +547,6 @@ Partial Friend Class frmMain
 
             End With
         End If
-        mylabel = Nothing
     End Sub
 #End Region
 
@@ -563,21 +559,19 @@ Partial Friend Class frmMain
     ''' Messages accumulate in the list until a "CLEAR" call empties it.
     ''' </summary>
     Private Sub DisplayListError(ByRef lst As ListBox, ByRef txt As String)
-        Dim mylist As ListBox = lst
         If UCase(txt) = "CLEAR" Then
-            With mylist
+            With lst
                 .BackColor = System.Drawing.SystemColors.Control
                 .Visible = False
                 .Items.Clear()
             End With
         Else
-            With mylist
+            With lst
                 .BackColor = Color.White
                 .ForeColor = Color.Black
                 .Visible = True
                 .Items.Add(txt)
             End With
         End If
-        mylist = Nothing
     End Sub
 End Class

@@ -79,20 +79,20 @@ Partial Friend Class frmMain
     Private Sub RestoreData(ByVal fname As String)
         Dim s As String
 
-        Dim barBS As Short
+        Dim hFile As Short
         Dim st1 As String
         Dim sec As New cSectionProperties()
 
         '--- Check to see if this is BS_EN_1993_6 file:
-        barBS = FreeFile()
-        FileOpen(barBS, fname, OpenMode.Input)
-        st1 = LineInput(barBS)
+        hFile = FreeFile()
+        FileOpen(hFile, fname, OpenMode.Input)
+        st1 = LineInput(hFile)
         ' The marker may appear anywhere in the first line, not only at its start.
         If InStr(st1, "BSEN_1993_6") <= 0 Then
 
             s = "This file is not compatible with BS EN 1993-6." & vbCrLf
             MsgBox(s, MsgBoxStyle.Critical, "WRONG FORMAT")
-            FileClose(barBS)
+            FileClose(hFile)
 
             ' The current design is left untouched and the file is not added to the recent list.
             Return
@@ -100,54 +100,54 @@ Partial Friend Class frmMain
         End If
 
         With sec
-            .UserDescription = LineInput(barBS).Trim
-            .ID = LineInput(barBS).Trim
-            .Shape = LineInput(barBS).Trim
-            .Depth = LineInput(barBS).Trim
-            .Bflange1 = LineInput(barBS).Trim
-            .Bflange2 = LineInput(barBS).Trim
-            .Tflange1 = LineInput(barBS).Trim
-            .Tflange2 = LineInput(barBS).Trim
-            .tweb = LineInput(barBS).Trim
+            .UserDescription = LineInput(hFile).Trim
+            .ID = LineInput(hFile).Trim
+            .Shape = LineInput(hFile).Trim
+            .Depth = LineInput(hFile).Trim
+            .Bflange1 = LineInput(hFile).Trim
+            .Bflange2 = LineInput(hFile).Trim
+            .Tflange1 = LineInput(hFile).Trim
+            .Tflange2 = LineInput(hFile).Trim
+            .tweb = LineInput(hFile).Trim
 
             ' The stored Area onwards are assigned after this call, so the saved figures replace
             ' anything it sets for those members.
             sec.SetDimensionsByShape(sec.Shape, sec.Depth, sec.Bflange1, sec.Tflange1, sec.Bflange2, sec.Tflange2, sec.tweb)
 
-            .Area = LineInput(barBS).Trim
-            .Ixx = LineInput(barBS).Trim
-            .Iyy = LineInput(barBS).Trim
-            .Zmajor = LineInput(barBS).Trim()
-            .Zminor = LineInput(barBS).Trim()
-            .Smajor = LineInput(barBS).Trim
-            .Sminor = LineInput(barBS).Trim
-            .Jtorsion = LineInput(barBS).Trim
-            .Iwarping = LineInput(barBS).Trim()
-            .WebStiffenerCentres = LineInput(barBS).Trim()
-            .rsc_y = LineInput(barBS).Trim()
+            .Area = LineInput(hFile).Trim
+            .Ixx = LineInput(hFile).Trim
+            .Iyy = LineInput(hFile).Trim
+            .Zmajor = LineInput(hFile).Trim()
+            .Zminor = LineInput(hFile).Trim()
+            .Smajor = LineInput(hFile).Trim
+            .Sminor = LineInput(hFile).Trim
+            .Jtorsion = LineInput(hFile).Trim
+            .Iwarping = LineInput(hFile).Trim()
+            .WebStiffenerCentres = LineInput(hFile).Trim()
+            .rsc_y = LineInput(hFile).Trim()
         End With
-        mTrolleyWeight = LineInput(barBS).Trim()
-        mSWL = LineInput(barBS).Trim()
-        mHoistVelocity = LineInput(barBS).Trim()
+        mTrolleyWeight = LineInput(hFile).Trim()
+        mSWL = LineInput(hFile).Trim()
+        mHoistVelocity = LineInput(hFile).Trim()
         ' The text goes through Double first, so a number written with a decimal part still
         ' converts; CShort then rounds it to a whole class.
-        mHoistClass = CShort(CDbl(LineInput(barBS).Trim()))
-        mIsSimple = LineInput(barBS).Trim()
-        mIsCantilever = LineInput(barBS).Trim()
-        mSpan1 = LineInput(barBS).Trim()
-        mSpan2 = LineInput(barBS).Trim()
-        mSpan1_K_LTB = LineInput(barBS).Trim()
-        mSpan2_K_LTB = LineInput(barBS).Trim()
-        mFy = LineInput(barBS).Trim()
-        mWheelCentres = LineInput(barBS).Trim()
-        mEndDistanceXe = LineInput(barBS).Trim()
-        mHaveEndSupport = LineInput(barBS).Trim()
-        mWheelDistance = LineInput(barBS).Trim()
-        mIsFlangeParallel = LineInput(barBS).Trim()
-        mIsRolled = LineInput(barBS).Trim()
-        If Not EOF(barBS) Then sec.radius = LineInput(barBS).Trim()
+        mHoistClass = CShort(CDbl(LineInput(hFile).Trim()))
+        mIsSimple = LineInput(hFile).Trim()
+        mIsCantilever = LineInput(hFile).Trim()
+        mSpan1 = LineInput(hFile).Trim()
+        mSpan2 = LineInput(hFile).Trim()
+        mSpan1_K_LTB = LineInput(hFile).Trim()
+        mSpan2_K_LTB = LineInput(hFile).Trim()
+        mFy = LineInput(hFile).Trim()
+        mWheelCentres = LineInput(hFile).Trim()
+        mEndDistanceXe = LineInput(hFile).Trim()
+        mHaveEndSupport = LineInput(hFile).Trim()
+        mWheelDistance = LineInput(hFile).Trim()
+        mIsFlangeParallel = LineInput(hFile).Trim()
+        mIsRolled = LineInput(hFile).Trim()
+        If Not EOF(hFile) Then sec.radius = LineInput(hFile).Trim()
 
-        FileClose(barBS)
+        FileClose(hFile)
 
         ' Only files that passed the format check and were read to the end reach the recent-files
         ' list.
