@@ -595,7 +595,7 @@ Public Module ROARK1
         Dim FF As Integer = FreeFile()
         FileOpen(FF, fname, OpenMode.Output)
         With gcRing
-            PrintLine(FF, CStr(.StiffenerShape))
+            PrintLine(FF, .StiffenerShape)
             PrintLine(FF, CStr(.OuterFlangeWidth))
             PrintLine(FF, CStr(.OuterFlangeThickness))
             PrintLine(FF, CStr(.WebHeight))

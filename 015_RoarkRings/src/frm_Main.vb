@@ -355,7 +355,7 @@ cancel_line:
     End Sub
 
     Private Sub frm_Main_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
-        Dim RegistryName As String
+        Dim StartDirectory As String
 
         Me.Text = "Roark rings to 6th edition"
 
@@ -371,13 +371,13 @@ cancel_line:
         ' Initialise the common dialog.
 
         ' Set the start directory, usually the app EXE path.
-        RegistryName = Application.StartupPath
+        StartDirectory = Application.StartupPath
         ' When started from a folder ending in "\bin", the dialogs open in its parent; the 4
         ' characters removed are "\bin".
-        If RegistryName.EndsWith("\bin") Then RegistryName = RegistryName.Substring(0, RegistryName.Length - 4)
+        If StartDirectory.EndsWith("\bin") Then StartDirectory = StartDirectory.Substring(0, StartDirectory.Length - 4)
 
-        dlgOpen.InitialDirectory = RegistryName
-        dlgSave.InitialDirectory = RegistryName
+        dlgOpen.InitialDirectory = StartDirectory
+        dlgSave.InitialDirectory = StartDirectory
 
         ' Initialize mru list object
         m_MruList = New cMruList("Roark_MRU", "frmMain", Me.mnuFileM, 5)
@@ -407,7 +407,7 @@ cancel_line:
     ''' </summary>
     Private Sub frm_Main_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
 
-        Dim ReEntry_Sub As Boolean
+        Dim stacked As Boolean
         Dim height1, height2, height3 As Integer
         Dim width1, width2, top_offset As Integer
         Dim limiting_dimension As Integer
@@ -439,12 +439,12 @@ cancel_line:
             width1 = width1 / 2 - 10
 
             If width2 < height1 Then
-                ReEntry_Sub = True
+                stacked = True
             Else
-                ReEntry_Sub = False
+                stacked = False
             End If
 
-            If ReEntry_Sub Then
+            If stacked Then
                 Pic_sel_case.Height = height2
                 Pic_sel_case.Width = height2
                 lbl_Sel_Case.Width = height2

@@ -241,11 +241,11 @@ Public Class frm_section
             Case "15" : Call Pic_sec_15_Click(Pic_sec_15, New System.EventArgs())
         End Select
         '
-        r_out = LineInput(F1)
+        w_out = LineInput(F1)
         ' With Option Strict Off the line text is compared as a number. A zero or negative value
         ' leaves the box empty after the reset. For txt_sect6, which reset_screen does not clear,
         ' the previous radius stays.
-        If r_out > 0# Then txt_sect0.Text = r_out
+        If w_out > 0# Then txt_sect0.Text = w_out
         t_out = LineInput(F1)
         If t_out > 0# Then txt_sect1.Text = t_out
         h_web = LineInput(F1)
@@ -256,8 +256,8 @@ Public Class frm_section
         If t_in > 0# Then txt_sect4.Text = t_in
         w_in = LineInput(F1)
         If w_in > 0# Then txt_sect5.Text = w_in
-        w_out = LineInput(F1)
-        If w_out > 0# Then txt_sect6.Text = w_out
+        r_out = LineInput(F1)
+        If r_out > 0# Then txt_sect6.Text = r_out
 
         '
         ReDim list(0)
