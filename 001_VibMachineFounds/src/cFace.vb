@@ -8,19 +8,19 @@ Friend Class cFace
     Public Type_F_E As String
     Public Colour As System.Drawing.Color
     ''' <summary>Depth of the face's mid node in the turned view; faces are painted from the smallest up.</summary>
-    Public Zmin As Double
+    Public MidZ As Double
     Public MidX As Double
     Public MidY As Double
 
     ''' <summary>The mid node of the face is the mean of its turned corner coordinates.</summary>
     Public Sub CalculateMidNodes()
         Dim n As cNode
-        MidX = 0 : MidY = 0 : Zmin = 0
+        MidX = 0 : MidY = 0 : MidZ = 0
         For Each n In NodeCollection
-            MidX += n.px : MidY += n.py : Zmin += n.pz
+            MidX += n.px : MidY += n.py : MidZ += n.pz
         Next
         If NodeCollection.Count > 0 Then
-            MidX /= NodeCollection.Count : MidY /= NodeCollection.Count : Zmin /= NodeCollection.Count
+            MidX /= NodeCollection.Count : MidY /= NodeCollection.Count : MidZ /= NodeCollection.Count
         End If
     End Sub
 End Class

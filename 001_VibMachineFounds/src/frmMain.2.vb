@@ -56,14 +56,14 @@ Partial Friend Class frmMain
             CheckPilesGridData(lHasData)
             If lHasData = False Then
                 ReadPilesGrid()
-                For Each pcNode As cPileObject In mcolPileObjects
+                For Each lcPile As cPileObject In mcolPileObjects
                     Dim lNode As New cNode
                     With lNode
                         ' The pile Description is converted to a number here, so a non-numeric
                         ' description throws. A description of 5 becomes node ID 3005.
-                        .ID = CShort(pcNode.Description) + 3000
-                        .X = pcNode.XCoordinate
-                        .Y = pcNode.YCoordinate
+                        .ID = CShort(lcPile.Description) + 3000
+                        .X = lcPile.XCoordinate
+                        .Y = lcPile.YCoordinate
                         .z = 0
                         .px = .X
                         .py = .Y
@@ -167,7 +167,7 @@ Partial Friend Class frmMain
 
         Dim lPrintDocument As New Printing.PrintDocument
         ' StandardPrintController prints without the page-progress status dialog.
-        lPrintDocument.PrintController = CType(New System.Drawing.Printing.StandardPrintController, System.Drawing.Printing.PrintController)
+        lPrintDocument.PrintController = New System.Drawing.Printing.StandardPrintController
         Dim lret As Boolean = (PrintDialog1.ShowDialog() = DialogResult.OK)
 
         If lret = True Then
@@ -208,7 +208,7 @@ Partial Friend Class frmMain
         Dim ypos As Single
 
         Select Case mPrintReportIndex
-            Case 0  'Mass and inertia report
+            Case CONprintMass  'Mass and inertia report
                 ' PrintOutputMass resets mPageNumber to 0 itself, so this report always stays in
                 ' this branch. Its continuation pages are driven by mPageCount alone.
                 If mPageNumber = 0 Then
@@ -218,7 +218,7 @@ Partial Friend Class frmMain
                     If mPageCount = 0 Then e.HasMorePages = False
                 End If
 
-            Case 1 'Pile group properties
+            Case CONprintPileGroup 'Pile group properties
                 ' On the first page mPageCount is set to -1 and the header drawn before the pile
                 ' properties are printed. More pages stop being requested only if the routine leaves it at 0.
                 If mPageNumber = 0 Then mPageCount = -1
@@ -231,7 +231,7 @@ Partial Friend Class frmMain
                 PrintPileGroupProperties(ypos, e)
                 If mPageCount = 0 Then e.HasMorePages = False
 
-            Case 2 'CP2012
+            Case CONprintCP2012 'CP2012
                 If mPageNumber = 0 Then
                     'Call the main output routine.
                     PrintOutputCP2012(e)
@@ -255,7 +255,7 @@ Partial Friend Class frmMain
                     End If
                 End If
 
-            Case 3 'Pile analysis.
+            Case CONprintPileAnalysis 'Pile analysis.
 
                 If mPageNumber = 0 Then
 
@@ -330,7 +330,7 @@ Partial Friend Class frmMain
         mPageNumber = 0
         ' Static keeps the index of the next mass object to print across PrintPage calls, so a
         ' continuation page resumes where the last page stopped.
-        Static al As Short
+        Static lNextMassObject As Short
         Dim yPos As Single
         Dim lStart As Short
         ' The header, gravity and summary totals are printed only on the first page of this
@@ -346,7 +346,7 @@ Partial Friend Class frmMain
             End If
 
             lStart = 1
-            al = 1
+            lNextMassObject = 1
             ' Recomputes the mass properties before they are summed, so the printed totals match
             ' the current input.
             cmdMassGenProps_Click(cmdMassGenProps, New EventArgs)
@@ -461,7 +461,7 @@ Partial Friend Class frmMain
         Else
             'This is continuation page.
 
-            lStart = al
+            lStart = lNextMassObject
 
             PrintCalcSheetContinuationHeaderNET(e, False)
             yPos = 180
@@ -485,7 +485,7 @@ Partial Friend Class frmMain
 
         yPos = yPos + lineHeight
         Dim i As Short
-        ' The Collection is 1-based. lStart is 1 on the first page and al on continuation pages.
+        ' The Collection is 1-based. lStart is 1 on the first page and lNextMassObject on continuation pages.
         For i = lStart To mcolMassObjects.Count
 
             Dim MassObject As cMassObject = CType(mcolMassObjects(i), cMassObject)
@@ -511,7 +511,7 @@ Partial Friend Class frmMain
             If yPos >= 0.95 * e.MarginBounds.Bottom Then
                 e.HasMorePages = True
                 'Do not continue with the main calculations.
-                al = i + 1
+                lNextMassObject = i + 1
                 ' A non-zero mPageCount makes the next call take the continuation branch.
                 mPageCount = mPageCount + 1
                 Exit Sub

@@ -14,7 +14,7 @@ Partial Friend Class frmMain
     ''' <summary>
     ''' 1-based index of the first pile to print on the next page of the table.
     ''' </summary>
-    Private am As Short
+    Private mNextPile As Short
 
 #End Region
 
@@ -23,7 +23,7 @@ Partial Friend Class frmMain
     ''' <summary>
     ''' Prints the pile-group page. mPageCount steers it: -1 means the first page of a multi-page
     ''' set, so the summary prints at the given y. 0 means a continuation header is drawn first and
-    ''' the summary prints at y = 180. Above 0, only the pile table prints, resuming at pile am.
+    ''' the summary prints at y = 180. Above 0, only the pile table prints, resuming at pile mNextPile.
     ''' </summary>
     Private Sub PrintPileGroupProperties(ByVal y As Single, _
                                          ByVal e As System.Drawing.Printing.PrintPageEventArgs)
@@ -104,7 +104,7 @@ Partial Friend Class frmMain
             ' First page of multi page set.
             i = 1
             ' initialise
-            am = 1
+            mNextPile = 1
             ' Resetting to 0 makes the summary block below print on this page.
             mPageCount = 0
         ElseIf mPageCount = 0 Then
@@ -115,7 +115,7 @@ Partial Friend Class frmMain
             ' The y passed in is discarded, because the continuation header fills the page top.
             y = 180
             i = 1
-            am = 1
+            mNextPile = 1
         End If
 
 
@@ -229,7 +229,7 @@ Partial Friend Class frmMain
             PileGroup = Nothing
         Else
             ' print page number
-            i = am
+            i = mNextPile
             General1.PrintCalcSheetContinuationHeaderNET(e, False)
             y = 180
 
@@ -250,7 +250,7 @@ Partial Friend Class frmMain
         e.Graphics.DrawString("PZ (Max)", pfont1, System.Drawing.Brushes.Black, col9 + 20, y)
         y = y + fontsize
 
-        ' i is 1 on the first page and am on continuation pages.
+        ' i is 1 on the first page and mNextPile on continuation pages.
         For intCount = i To mcolPileObjects.Count
             PileObject = mcolPileObjects(intCount)
             e.Graphics.DrawString(PileObject.Description, pfont1, System.Drawing.Brushes.Black, col0, y)
@@ -265,11 +265,11 @@ Partial Friend Class frmMain
             y = y + fontsize
             ' The break test compares against MarginBounds.Bottom, an absolute page coordinate, so
             ' with Bottom = 1000 the table breaks once y reaches 950. The row that crosses the
-            ' limit is already drawn; am then points at the next pile, and the raised mPageCount
+            ' limit is already drawn; mNextPile then points at the next pile, and the raised mPageCount
             ' sends the next call to the continuation branch.
             If y >= 0.95 * e.MarginBounds.Bottom Then
                 e.HasMorePages = True
-                am = intCount + 1
+                mNextPile = intCount + 1
                 mPageCount += 1
                 Exit Sub
             End If

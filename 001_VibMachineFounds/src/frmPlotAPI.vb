@@ -345,12 +345,8 @@ Friend Class frmPlotAPI
         mcPlot.TransformNodesByCollectionRetained(mcNodes, TXarray)
 
 
-        Dim coll As Collection
-
         For Each face In mcPlottingFaces
-            coll = New Collection
-            coll = face.NodeCollection
-            mcPlot.TransformNodesByCollectionRetained(coll, TXarray)
+            mcPlot.TransformNodesByCollectionRetained(face.NodeCollection, TXarray)
         Next
         If ScaleAxes Then mcPlot.TransformNodesByCollectionRetained(mcAxesNodes, TXarray)
 
@@ -613,18 +609,18 @@ Friend Class frmPlotAPI
                 Dim iNumH As Integer = highlightedFaceCollection.Count
                 Dim tmp(iNumH, 2) As Double
                 Dim TmpArr(highlightedFaceCollection.Count - 1) As Double
-                Dim HoleFinderArray(highlightedFaceCollection.Count - 1) As Double
+                Dim FaceIndexArray(highlightedFaceCollection.Count - 1) As Double
                 For i = 0 To highlightedFaceCollection.Count - 1
                     face = highlightedFaceCollection(i + 1)
-                    TmpArr(i) = face.Zmin
-                    HoleFinderArray(i) = i + 1
+                    TmpArr(i) = face.MidZ
+                    FaceIndexArray(i) = i + 1
                 Next
-                ' Array.Sort reorders HoleFinderArray together with TmpArr. Faces are then painted
-                ' from the smallest Zmin up, and later faces cover earlier ones. Array.Sort is not
-                ' stable, so faces with equal Zmin come in no fixed order.
-                Array.Sort(TmpArr, HoleFinderArray)
+                ' Array.Sort reorders FaceIndexArray together with TmpArr. Faces are then painted
+                ' from the smallest MidZ up, and later faces cover earlier ones. Array.Sort is not
+                ' stable, so faces with equal MidZ come in no fixed order.
+                Array.Sort(TmpArr, FaceIndexArray)
                 For k = 0 To TmpArr.Length - 1
-                    face = highlightedFaceCollection(HoleFinderArray(k))
+                    face = highlightedFaceCollection(FaceIndexArray(k))
                     ReDim PointArray(face.NodeCollection.Count - 1)
                     For i = 1 To face.NodeCollection.Count
                         PointArray(i - 1).X = face.NodeCollection(i).px * mScale
@@ -680,18 +676,18 @@ Friend Class frmPlotAPI
             ' With no faces collected the arrays have length zero and the loops draw nothing.
             Dim tmp(highlightedFaceCollection.Count, 2) As Double
             Dim TmpArr(highlightedFaceCollection.Count - 1) As Double
-            Dim HoleFinderArray(highlightedFaceCollection.Count - 1) As Double
+            Dim FaceIndexArray(highlightedFaceCollection.Count - 1) As Double
             For i = 0 To highlightedFaceCollection.Count - 1
                 face = highlightedFaceCollection(i + 1)
-                TmpArr(i) = face.Zmin
-                HoleFinderArray(i) = i + 1
+                TmpArr(i) = face.MidZ
+                FaceIndexArray(i) = i + 1
             Next
-            ' Same painter's order as the highlight pass: larger Zmin is painted last and lies on
+            ' Same painter's order as the highlight pass: larger MidZ is painted last and lies on
             ' top.
-            Array.Sort(TmpArr, HoleFinderArray)
+            Array.Sort(TmpArr, FaceIndexArray)
 
             For k = 0 To TmpArr.Length - 1
-                face = highlightedFaceCollection(HoleFinderArray(k))
+                face = highlightedFaceCollection(FaceIndexArray(k))
                 ReDim PointArray(face.NodeCollection.Count - 1)
                 For i = 1 To face.NodeCollection.Count
                     PointArray(i - 1).X = face.NodeCollection(i).px * mScale
@@ -830,7 +826,7 @@ Friend Class frmPlotAPI
     ''' </summary>
     Private Sub ScalePlot()
         Dim i, iStart, iStop As Integer
-        Dim delFX, delFY, delMZ, delsum, dx, dy, dz, MaxDim As Double
+        Dim MinX, MinY, MinZ, delsum, dx, dy, dz, MaxDim As Double
         Dim n As cNode
         Dim LenX, LenY, LenZ, mXcentre, mYcentre, Margin As Double
 
@@ -846,26 +842,26 @@ Friend Class frmPlotAPI
             dz = n.pz
             iStart = 2
         End If
-        delFX = dx
-        delFY = dy
-        delMZ = dz
+        MinX = dx
+        MinY = dy
+        MinZ = dz
         For i = iStart To mcNodes.Count
             n = mcNodes(i)
             If n.px > dx Then dx = n.px
-            If n.px < delFX Then delFX = n.px
+            If n.px < MinX Then MinX = n.px
             If n.py > dy Then dy = n.py
-            If n.py < delFY Then delFY = n.py
+            If n.py < MinY Then MinY = n.py
             If n.pz > dz Then dz = n.pz
-            If n.pz < delMZ Then delMZ = n.pz
+            If n.pz < MinZ Then MinZ = n.pz
         Next i
-        LenX = dx - delFX
-        LenY = dy - delFY
-        LenZ = dz - delMZ
+        LenX = dx - MinX
+        LenY = dy - MinY
+        LenZ = dz - MinZ
         ' Depth counts too, so a model seen end-on still gets the scale of its longest side.
         If LenX > LenY Then delsum = LenX Else delsum = LenY
         If LenZ > delsum Then delsum = LenZ
-        mXcentre = (dx + delFX) / 2
-        mYcentre = (dy + delFY) / 2
+        mXcentre = (dx + MinX) / 2
+        mYcentre = (dy + MinY) / 2
         Margin = 0.1
         With picPlot
             'X axis is left to right
