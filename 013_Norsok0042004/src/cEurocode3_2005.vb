@@ -1166,7 +1166,7 @@ exitSub:
         Dim alpha_LT As Double
         Dim phi_LT As Double
         Dim Mcr As Double
-        Dim rootWy As Double
+        Dim Wy As Double
         Dim d_b_ratio As Double
 
         AddCalcDetails("6.3.2 Uniform members in bending")
@@ -1183,21 +1183,21 @@ exitSub:
             'A004-46
             Select Case mSectionClassification
                 Case Is <= 2
-                    rootWy = mS.Wply
+                    Wy = mS.Wply
                 Case 3
-                    rootWy = mS.Wely
+                    Wy = mS.Wely
                 Case 4
-                    rootWy = mS.Weffy
+                    Wy = mS.Weffy
             End Select
             'A004-417
             Select Case mS.Shape
                 Case "["
                     Mcr = M_cr_LTB_F4()
-                    LambdaBar_LT = (rootWy * mFy / Mcr) ^ 0.5    '6.56
+                    LambdaBar_LT = (Wy * mFy / Mcr) ^ 0.5    '6.56
                     AddCalcDetails(" Mcr = " & Format(Mcr * mNmmTokNm, "0.00") & "    LambdaBarLT = " & Format(LambdaBar_LT, "0.00"))
                 Case Else
                     Mcr = M_cr_LTB_F4()
-                    LambdaBar_LT = (rootWy * mFy / Mcr) ^ 0.5    '6.56
+                    LambdaBar_LT = (Wy * mFy / Mcr) ^ 0.5    '6.56
                     AddCalcDetails(" Mcr = " & Format(Mcr * mNmmTokNm, "0.00") & "    LambdaBarLT = " & Format(LambdaBar_LT, "0.00"))
             End Select
             'A004-47
@@ -1226,11 +1226,11 @@ exitSub:
             phi_LT = (0.5 * (1.0# + (alpha_LT * (LambdaBar_LT - 0.2)) + (LambdaBar_LT ^ 2.0#)))
             mChiLT = 1.0# / (phi_LT + Math.Sqrt(phi_LT ^ 2.0# - LambdaBar_LT ^ 2.0#))
             mChiLT = Math.Min(Math.Min(mChiLT, 1.0#), 1.0# / LambdaBar_LT ^ 2.0#)
-            mMbRd = mChiLT * rootWy * mFy / mGammaM1
+            mMbRd = mChiLT * Wy * mFy / mGammaM1
             mIR6_54 = mMyed / mMbRd
             AddCalcDetails("xxxxx" & " f_LT = " & Format(alpha_LT, "0.00") & "      phi_LT = " & Format(phi_LT, "0.00"))
             AddCalcDetails(" X_LT = " & Format(mChiLT, "0.00") & "     X_LT * fy = " & Format(mChiLT * mFy, "0.00"))
-            AddCalcDetails(" Wy = " & Format(rootWy, "0.00"))
+            AddCalcDetails(" Wy = " & Format(Wy, "0.00"))
             AddCalcDetails(" Mb.Rd = " & Format(mMbRd * mNmmTokNm, "0.00"))
             AddCalcDetails(" My.Ed/Mb.Rd = " & Format(mIR6_54, "0.00") & vbNewLine)
             If (mIR6_54 > 99.0#) Then mIR6_54 = 99.0#
@@ -1243,7 +1243,7 @@ exitSub:
         Dim alpha_LT As Double
         Dim phi_LT As Double
         Dim Mcr As Double
-        Dim rootWy As Double
+        Dim Wy As Double
         Dim LambdaLT_0 As Double
         Dim Beta As Double
         Dim d_b_ratio As Double
@@ -1262,21 +1262,21 @@ exitSub:
             'A004-46
             Select Case mSectionClassification
                 Case Is <= 2
-                    rootWy = mS.Wply
+                    Wy = mS.Wply
                 Case 3
-                    rootWy = mS.Wely
+                    Wy = mS.Wely
                 Case 4
-                    rootWy = mS.Weffy
+                    Wy = mS.Weffy
             End Select
             'A004-417
             Select Case mS.Shape
                 Case "["
                     Mcr = M_cr_LTB_F4()
-                    LambdaBar_LT = (rootWy * mFy / Mcr) ^ 0.5    '6.56
+                    LambdaBar_LT = (Wy * mFy / Mcr) ^ 0.5    '6.56
                     AddCalcDetails(" Mcr = " & Format(Mcr * mNmmTokNm, "0.00") & "    LambdaBarLT = " & Format(LambdaBar_LT, "0.00"))
                 Case Else
                     Mcr = M_cr_LTB_F4()
-                    LambdaBar_LT = (rootWy * mFy / Mcr) ^ 0.5    '6.56
+                    LambdaBar_LT = (Wy * mFy / Mcr) ^ 0.5    '6.56
                     AddCalcDetails(" Mcr = " & Format(Mcr * mNmmTokNm, "0.00") & "    LambdaBarLT = " & Format(LambdaBar_LT, "0.00"))
             End Select
             'A004-418
@@ -1319,11 +1319,11 @@ exitSub:
             phi_LT = (0.5 * (1.0# + (alpha_LT * (LambdaBar_LT - LambdaLT_0)) + (Beta * LambdaBar_LT ^ 2.0#)))
             mChiLT = 1.0# / (phi_LT + Math.Sqrt(phi_LT ^ 2.0# - Beta * LambdaBar_LT ^ 2.0#))
             mChiLT = Math.Min(Math.Min(mChiLT, 1.0#), 1.0# / LambdaBar_LT ^ 2.0#)
-            mMbRd = mChiLT * rootWy * mFy / mGammaM1
+            mMbRd = mChiLT * Wy * mFy / mGammaM1
             mIR6_54 = mMyed / mMbRd
             AddCalcDetails(" f_LT = " & Format(alpha_LT, "0.00") & "      phi_LT = " & Format(phi_LT, "0.00"))
             AddCalcDetails(" X_LT = " & Format(mChiLT, "0.00") & "     X_LT * fy = " & Format(mChiLT * mFy, "0.00"))
-            AddCalcDetails(" Wy = " & Format(rootWy, "0.00"))
+            AddCalcDetails(" Wy = " & Format(Wy, "0.00"))
             AddCalcDetails(" Mb.Rd = " & Format(mMbRd * mNmmTokNm, "0.00"))
             AddCalcDetails(" My.Ed/Mb.Rd = " & Format(mIR6_54, "0.00") & vbNewLine)
             If (mIR6_54 > 99.0#) Then mIR6_54 = 99.0#
@@ -1341,13 +1341,12 @@ exitSub:
         Dim alpha_LT As Double
         Dim phi_LT As Double
         Dim Mcr As Double
-        Dim rootWy As Double
+        Dim Wy As Double
         Dim LambdaLT_0 As Double
         Dim Beta As Double
         Dim d_b_ratio As Double
         '
         Dim chiLT As Double
-        Dim tobbed As Double
         Dim factor_Chi_LT_modification As Double
         '
         AddCalcDetails("6.3.2 Uniform members in bending")
@@ -1367,11 +1366,11 @@ exitSub:
             Select Case mSectionClassification
                 ' Class 0 (an unloaded section) falls into this case and uses Wpl,y.
                 Case Is <= 2
-                    rootWy = mS.Wply
+                    Wy = mS.Wply
                 Case 3
-                    rootWy = mS.Wely
+                    Wy = mS.Wely
                 Case 4
-                    rootWy = mS.Weffy
+                    Wy = mS.Weffy
             End Select
             'A004-417
             Select Case mS.Shape
@@ -1379,11 +1378,11 @@ exitSub:
                     Mcr = M_cr_LTB_F4()
                     ' λ̄_LT = √(Wy·fy/Mcr). Example: Wy = 1.0e6 mm³, fy = 355 and Mcr = 500e6 N·mm
                     ' give √0.71 = 0.843.
-                    LambdaBar_LT = (rootWy * mFy / Mcr) ^ 0.5    '6.56
+                    LambdaBar_LT = (Wy * mFy / Mcr) ^ 0.5    '6.56
                     AddCalcDetails(" Mcr = " & Format(Mcr * mNmmTokNm, "0.00") & "    " & mchrLambda & "BarLT = " & Format(LambdaBar_LT, "0.00"))
                 Case Else
                     Mcr = M_cr_LTB_F4()
-                    LambdaBar_LT = (rootWy * mFy / Mcr) ^ 0.5    '6.56
+                    LambdaBar_LT = (Wy * mFy / Mcr) ^ 0.5    '6.56
                     AddCalcDetails(" Mcr = " & Format(Mcr * mNmmTokNm, "0.00") & "    " & mchrLambda & "LT = " & Format(LambdaBar_LT, "0.00"))
             End Select
             'A004-47
@@ -1442,8 +1441,7 @@ exitSub:
             mChiLT = (Math.Min(Math.Min(chiLT, 1.0#), 1.0# / LambdaBar_LT ^ 2.0#))
             'Factor_Chi_LT_modification
             If (mS.Shape = "I") Then
-                tobbed = 1.0# - 0.5 * (1.0# - mkcLTB) * (1.0# - 2.0# * (LambdaBar_LT - 0.8) ^ 2.0#)
-                factor_Chi_LT_modification = tobbed
+                factor_Chi_LT_modification = 1.0# - 0.5 * (1.0# - mkcLTB) * (1.0# - 2.0# * (LambdaBar_LT - 0.8) ^ 2.0#)
                 ' Dividing by f raises χ_LT. Example: 0.793 / 0.970 = 0.818. Limiting f to 1 means
                 ' this step can never lower χ_LT.
                 mChiLT = mChiLT / Math.Min(factor_Chi_LT_modification, 1.0#)
@@ -1452,18 +1450,18 @@ exitSub:
             mChiLT = Math.Min(mChiLT, 1.0#)
             ' Mb.Rd is in N·mm because Wy is in mm³ and fy in N/mm². The MbyRd getter converts it
             ' to kN·m.
-            mMbRd = (mChiLT * rootWy * mFy) / mGammaM1
+            mMbRd = (mChiLT * Wy * mFy) / mGammaM1
             ' The ratio is signed. A negative My.Ed gives a negative ir6_54, which the cap below
             ' does not touch.
             mIR6_54 = mMyed / mMbRd
             AddCalcDetails(" " & mchralpha & "_LT = " & Format(alpha_LT, "0.00") & "      " & mchrPhi & "_LT = " & Format(phi_LT, "0.00"))
             If (mS.Shape = "I") Then
-                AddCalcDetails(" 6.3.2.3 (2), f calculated = " & Format(tobbed, "0.00") & "   f used = " & Format(Math.Min(factor_Chi_LT_modification, 1.0#), "0.00") _
+                AddCalcDetails(" 6.3.2.3 (2), f calculated = " & Format(factor_Chi_LT_modification, "0.00") & "   f used = " & Format(Math.Min(factor_Chi_LT_modification, 1.0#), "0.00") _
                                & "    kc = " & mkcLTB)
             End If
-            AddCalcDetails(" X_LT calculated = " & Format(chiLT, "0.00") & " ,   1/X_LT^2 = " & CDbl(1.0# / LambdaBar_LT ^ 2.0#).ToString("0.00"))
+            AddCalcDetails(" X_LT calculated = " & Format(chiLT, "0.00") & " ,   1/X_LT^2 = " & (1.0# / LambdaBar_LT ^ 2.0#).ToString("0.00"))
             AddCalcDetails(" X_LT used = " & Format(mChiLT, "0.00") & " ,    X_LT * fy = " & Format(mChiLT * mFy, "0.00"))
-            AddCalcDetails(" Wy = " & Format(rootWy, "0.00"))
+            AddCalcDetails(" Wy = " & Format(Wy, "0.00"))
             AddCalcDetails(" Mb.Rd = " & Format(mMbRd * mNmmTokNm, "0.00"))
             AddCalcDetails(" My.Ed/Mb.Rd = " & Format(mIR6_54, "0.00") & vbNewLine)
             'A004-415
@@ -2119,28 +2117,28 @@ exitSub:
     End Sub
     '
     Private Function ShearAreaAv() As Double
-        Dim Ats As Double
+        Dim Av As Double
         Select Case mS.Shape
             Case "I", "["
                 If mIsRolled Then
-                    Ats = mS.Area - 2.0# * mS.Bflange * mS.Tflange + (mS.tweb + 2.0# * mS.radius) * mS.Tflange
+                    Av = mS.Area - 2.0# * mS.Bflange * mS.Tflange + (mS.tweb + 2.0# * mS.radius) * mS.Tflange
                 Else
-                    Ats = (mS.Depth - 2.0# * mS.Tflange) * mS.tweb
+                    Av = (mS.Depth - 2.0# * mS.Tflange) * mS.tweb
                 End If
             Case "[]"
                 If mIsRolled Then 'eg RHS
                     ' For a rolled box, Av = A·h/(b + h).
-                    Ats = (mS.Area * mS.Depth) / (mS.Bflange + mS.Depth)
+                    Av = (mS.Area * mS.Depth) / (mS.Bflange + mS.Depth)
                 Else 'CFRHS
-                    Ats = (mS.Depth - 2.0# * mS.Tflange) * 2.0# * mS.tweb
+                    Av = (mS.Depth - 2.0# * mS.Tflange) * 2.0# * mS.tweb
                 End If
             Case "O"
                 ' For a CHS, Av = 2A/π.
-                Ats = 2.0# * mS.Area / mPi
+                Av = 2.0# * mS.Area / mPi
             Case Else
                 MsgBox("Fall through in calculating shear area")
         End Select
-        ShearAreaAv = Ats
+        ShearAreaAv = Av
     End Function
     '
     Private Function KtShear(ByRef A As Double, ByRef hw As Double) As Double
@@ -2964,7 +2962,7 @@ exitSub:
         '
         AddCalcDetails("Class 4 Internal element in pure compression, fmax=fmin=1")
         '
-        If (e.Breadth / e.thickness < WebClass3(CDbl(1.0), CDbl(1.0))) Then
+        If (e.Breadth / e.thickness < WebClass3(1.0, 1.0)) Then
             ' Below 42ε, which is WebClass3 at ψ = 1, the whole breadth counts.
             Class4IntEffectiveBreadth = e.Breadth
         Else
@@ -3012,7 +3010,7 @@ exitSub:
                 AddCalcDetails(" effective area of flanges = " & Format(ae1 + ae2, "0.0") & "     [" & Format(Area, "0.0") & "]")
                 'web 1
                 e = mcElements.Item(3)
-                widthEft = Math.Min(CDbl(e.Breadth), Class4IntEffectiveBreadth(e))
+                widthEft = Math.Min(e.Breadth, Class4IntEffectiveBreadth(e))
                 web_a = widthEft * (e.thickness)
                 AddCalcDetails(" effective area of web = " & Format(web_a, "0.0") & "     [" & Format(e.Breadth * e.thickness, "0.0") & "]")
                 '
@@ -3029,7 +3027,7 @@ exitSub:
                     ' Item with an integer argument is positional. Elements were added in key
                     ' order "1" to "4", so position i is key i.
                     e = mcElements.Item(i)
-                    widthEft = Math.Min(CDbl(e.Breadth), Class4IntEffectiveBreadth(e))
+                    widthEft = Math.Min(e.Breadth, Class4IntEffectiveBreadth(e))
                     ibti = e.Length - widthEft
                     bti = ibti * e.thickness
                     Area = Area - bti
@@ -3135,7 +3133,7 @@ exitSub:
                 rho = RhoClass4(False, lambdaP, psi)
                 BeffOutstandClass4(rho, psi, CDbl(elmin.Breadth), be1, btp)
                 Dim bt As Double
-                bt = Math.Min(CDbl(elmin.Breadth), be1)
+                bt = Math.Min(elmin.Breadth, be1)
                 If (mS.Shape = "I") Then bt = 2 * bt
                 Dim rp As cSectionProperties
                 rp = New cSectionProperties
@@ -3145,9 +3143,9 @@ exitSub:
             Case "[]"
                 elmin = mcElements.Item(4)
                 If mIsRolled Then
-                    bFlange = Math.Min(CDbl(elmin.Breadth), Class4IntEffectiveBreadth(elmin)) + 3.0# * mS.tweb
+                    bFlange = Math.Min(elmin.Breadth, Class4IntEffectiveBreadth(elmin)) + 3.0# * mS.tweb
                 Else
-                    bFlange = Math.Min(CDbl(elmin.Breadth), Class4IntEffectiveBreadth(elmin)) + 2.0# * mS.tweb
+                    bFlange = Math.Min(elmin.Breadth, Class4IntEffectiveBreadth(elmin)) + 2.0# * mS.tweb
                 End If
 
                 Dim toS As New cSectionProperties
@@ -3162,7 +3160,7 @@ exitSub:
                 elmin.Stress1 = s1
                 elmin.Stress2 = s2
 
-                psi = CDbl(elmin.StressMin / elmin.StressMax)
+                psi = elmin.StressMin / elmin.StressMax
                 Ktheta = KthetaInternal(psi)
                 lambdaP = fncLambdaP(elmin, Ktheta)
                 rho = RhoClass4(True, lambdaP, psi)

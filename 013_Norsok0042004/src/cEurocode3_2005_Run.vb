@@ -1373,9 +1373,9 @@ Class cEurocode3_2005_Run
     Public Sub PrintOutputWord()
 
 
-        Dim sHeader1 As String = Nothing
-        Dim sHeader2 As String = Nothing
-        Dim sHeader3 As String = Nothing
+        Dim sFooter1 As String = Nothing
+        Dim sFooter2 As String = Nothing
+        Dim sFooter3 As String = Nothing
 
         ' Word is late bound through COM, so every call on mobjWord and selobj is resolved at run
         ' time.
@@ -1385,13 +1385,13 @@ Class cEurocode3_2005_Run
         mobjDoc = mobjWord.Documents.Add(My.Application.Info.DirectoryPath & "\toolkit.dot")
 
         'header and footer
-        Dim IsMetric As Boolean
+        Dim Cancelled As Boolean
 
-        Call General1.PrintCalcSheetHeaderMSWord(mobjWord, frmMain.RegisteredUser, IsMetric, sHeader1, sHeader2, sHeader3, "")
+        Call General1.PrintCalcSheetHeaderMSWord(mobjWord, frmMain.RegisteredUser, Cancelled, sFooter1, sFooter2, sFooter3, "")
 
-        ' When the header routine leaves IsMetric True, the new document is closed and no
+        ' When the header routine leaves Cancelled True, the new document is closed and no
         ' calculation sheet is written.
-        If IsMetric Then
+        If Cancelled Then
             mobjDoc.Close()
         Else
 
@@ -1410,17 +1410,17 @@ Class cEurocode3_2005_Run
             selobj.typetext(vbCrLf)
 
 
-            ' The order here is the order the sections appear in the document. The header strings
+            ' The order here is the order the sections appear in the document. The footer strings
             ' are typed last, after the results.
             Call PrintDesignLoadsWord()
             Call PrintSectionDataWord()
             Call PrintCodeCheckResultsWord()
 
-            selobj.typetext(sHeader1)
+            selobj.typetext(sFooter1)
             selobj.typeparagraph()
-            selobj.typetext(sHeader2)
+            selobj.typetext(sFooter2)
             selobj.typeparagraph()
-            selobj.typetext(sHeader3)
+            selobj.typetext(sFooter3)
 
             selobj = Nothing
 

@@ -430,8 +430,7 @@ Friend Class cNorsokCHS
     Private mMsg3 As String
     Private mMsg5 As String
     ''' <summary>
-    ''' E and G are fixed for steel. Several formulas below use the literal 210000 instead of this
-    ''' constant.
+    ''' E and G are fixed for steel.
     ''' </summary>
     Private Const mE_Young As Integer = 210000   '"Youngs Modulus For steel (MPa)
     Private Const mGshear As Integer = 80769     'G Shear Modulus for steel (MPa)
@@ -539,7 +538,7 @@ Friend Class cNorsokCHS
         Dim c As Double = 0.3
         Dim Dt As Double            'Diameter/thickness ratio
         ' fcle = 2 * 0.3 * E * t/D. For example, D/t = 50 gives 0.6 * 210000 / 50 = 2520 MPa.
-        mfcle = 2 * c * 210000 * mS.tweb / mS.Depth  '(eq 6.4)
+        mfcle = 2 * c * mE_Young * mS.tweb / mS.Depth  '(eq 6.4)
         'all elastic stresses are stored in MPa
 
 
@@ -556,19 +555,18 @@ Friend Class cNorsokCHS
         'From Norsok (6.5.3)
         Dim mu As Double = mLstiffeners / (mS.Depth) * System.Math.Sqrt(2 * Dt)
         Dim Cd As Double
-        Dim MuTemp As Double = mu
-        If MuTemp >= 1.6 * Dt Then
+        If mu >= 1.6 * Dt Then
             Cd = 0.44 / Dt                                      'a)
-        ElseIf MuTemp >= 0.825 * Dt Then
-            Cd = 0.44 / Dt + 0.21 * Dt ^ 3 / MuTemp ^ 4        'b)
-        ElseIf MuTemp >= 1.5 Then
-            Cd = 0.737 / (MuTemp - 0.579)                      'c)
-        ElseIf MuTemp < 1.5 Then
+        ElseIf mu >= 0.825 * Dt Then
+            Cd = 0.44 / Dt + 0.21 * Dt ^ 3 / mu ^ 4        'b)
+        ElseIf mu >= 1.5 Then
+            Cd = 0.737 / (mu - 0.579)                      'c)
+        ElseIf mu < 1.5 Then
             Cd = 0.8                                           'd)
         Else
             MsgBox("cNorsokCHS, fall through in GetElasticBucklingStresses, mu")
         End If
-        mfhe = 2 * Cd * 210000 / Dt   'Table 2 and equation 6.16
+        mfhe = 2 * Cd * mE_Young / Dt   'Table 2 and equation 6.16
         'Calculate the buckling stress.
         mfcl = fnc_fcl()           'In Norsok section 6.3.3 as 'fcl' or fc in EC3
         'Hoop stress
@@ -608,7 +606,6 @@ Friend Class cNorsokCHS
     End Sub
     Private Function cfnc6_3_7() As Double
         Dim GammaM As Double
-        Dim Epi As Double
         Dim lamda_s_ As Double
         Dim fa As Double
         ' The slenderness values are the square roots of fy over the elastic buckling stresses.
@@ -622,17 +619,16 @@ Friend Class cNorsokCHS
         ' Both ends are continuous, since 0.85 + 0.6 * 0.5 = 1.15 and 0.85 + 0.6 = 1.45.
         Select Case lamda_s_
             Case Is < 0.5
-                Epi = 1.15
+                GammaM = 1.15
             Case Is <= 1
-                Epi = 0.85 + 0.6 * lamda_s_
+                GammaM = 0.85 + 0.6 * lamda_s_
             Case Is > 1
-                Epi = 1.45
+                GammaM = 1.45
             Case Else
                 MsgBox("NorsokCHS, fallthrough in GetGammaM")
         End Select
-        GammaM = Epi
         Me.AddCalcDetails("LambdaS_ = " & Format(lamda_s_, "0.000"))
-        Me.AddCalcDetails("fnc GammaM = " & Format(Epi, "0.00") & vbCrLf)
+        Me.AddCalcDetails("fnc GammaM = " & Format(GammaM, "0.00") & vbCrLf)
         Return GammaM
     End Function
 
@@ -665,8 +661,8 @@ Friend Class cNorsokCHS
         Dim FcReduced As Double
         'Calculate the reduced yield stress.
         'uses functions for other calculations
-        lamY = mLcolY / (mPi * mS.ryy) * Math.Sqrt(mfcl / 210000)   'There are f = mfcl on both sides of the equation
-        lamZ = mLcolZ / (mPi * mS.ryy) * Math.Sqrt(mfcl / 210000)   'There are f = mfcl on both sides of the equation
+        lamY = mLcolY / (mPi * mS.ryy) * Math.Sqrt(mfcl / mE_Young)   'There are f = mfcl on both sides of the equation
+        lamZ = mLcolZ / (mPi * mS.ryy) * Math.Sqrt(mfcl / mE_Young)   'There are f = mfcl on both sides of the equation
         lambdaBar = Math.Max(lamY, lamZ)
         FcReduced = fnc_fc(lambdaBar)
         FcmajorAxis = fnc_fc(lamY)
@@ -714,7 +710,7 @@ Friend Class cNorsokCHS
         Dim Eq As String
         ' fy*D/(E*t) selects the equation. For example, fy = 355 and D/t = 50 give 0.0845, which
         ' uses (6.11).
-        Resistance_class = mFy * mS.Depth / (210000 * mS.tweb)   'for determining classification of cross section (eq 6.3)
+        Resistance_class = mFy * mS.Depth / (mE_Young * mS.tweb)   'for determining classification of cross section (eq 6.3)
         'It’s in the "RIGHT" circular hollow section if ≤0.0517 (eq 7.2 and Table 2)
 
         Select Case Resistance_class
@@ -724,10 +720,10 @@ Friend Class cNorsokCHS
             Case Is <= 0.1034
                 mfm = (1.13 - 2.58 * Resistance_class) * mS.Sxx / mS.Zxx * mFy
                 Eq = "(6.11)"
-            Case Is <= 120 * mFy / 210000
+            Case Is <= 120 * mFy / mE_Young
                 mfm = (0.94 - 0.76 * Resistance_class) * mS.Syy / mS.Zxx * mFy
                 Eq = "(6.12)"
-            Case Is > 120 * mFy / 210000
+            Case Is > 120 * mFy / mE_Young
                 MsgBox("D/t * fy/E > 120. fm set = 10 MPa")
                 mfm = 10
             ' Case Else is reached only for NaN. End stops the whole application, not just this
@@ -743,7 +739,7 @@ Friend Class cNorsokCHS
         mMzRd = mMyRd
         If mApplyHydro = False Then
             Me.AddCalcDetails("6.3.4 Bending")
-            Me.AddCalcDetails("120 fy/E = " & Format(120 * mFy / 210000, "0.0000"))
+            Me.AddCalcDetails("120 fy/E = " & Format(120 * mFy / mE_Young, "0.0000"))
             Me.AddCalcDetails("fyD/Et = " & Format(Resistance_class, "0.0000"))
             Me.AddCalcDetails("Z/W   = " & Format(mS.Sxx / mS.Zxx, "0.000"))
             Me.AddCalcDetails("fm = " & Format(mfm, "0.00"))
@@ -859,12 +855,12 @@ Friend Class cNorsokCHS
             Dnew = mS.Depth - (2 * mS.tweb) + (2 * Y)
             ' Ic = t * Lr * D^2 * fhe / (8E). The external ring uses D - 2t + 2*Ybar in place of
             ' D.
-            mIcRing = (1 / 8) * mS.tweb * mRingSpacing * (Dnew ^ 2) * mfhe / 210000
+            mIcRing = (1 / 8) * mS.tweb * mRingSpacing * (Dnew ^ 2) * mfhe / mE_Young
             '(6.21)
             Debug.Print("Dnew = " & Format(Dnew, "0.00"))
         Else
             'Int Code
-            mIcRing = (0.125 * mfhe * mS.tweb * (mRingSpacing) * (mS.Depth ^ 2)) / 210000
+            mIcRing = (0.125 * mfhe * mS.tweb * (mRingSpacing) * (mS.Depth ^ 2)) / mE_Young
             '(6.21)
         End If
         'Ring check.
@@ -914,7 +910,7 @@ Friend Class cNorsokCHS
         Dim NeZ As Double
         Dim M1 As Double
         Dim M23 As Double
-        Dim TotalArea As Double
+        Dim Ncl As Double
 
         Me.AddCalcDetails("6.3.8 Combined loads without hydrostatic")
         ' In this routine a negative N.Sd is taken as tension, so the tension ratios use -N.Sd.
@@ -933,7 +929,7 @@ Friend Class cNorsokCHS
             ' Axial compression, hydrostatic not used
             Me.AddCalcDetails("6.3.8.2 Compression")
             '    #######Use calculations for mNcRd from previous code
-            TotalArea = mfcl * mS.Area * 0.001 / mGammaM  'Eq 6.1
+            Ncl = mfcl * mS.Area * 0.001 / mGammaM  'Eq 6.1
             '   There are three equations 6.26 to 6.28
             mIR1 = mNsd / mNcRd                         'mNcRD = fcl.Ax / gammam
             If mLcolY = 0 Then
@@ -966,10 +962,10 @@ Friend Class cNorsokCHS
             Me.AddCalcDetails("Total(6.27) = " & Format(mIR1 + mIR2, "0.00") & vbCrLf)
 
             'Check eq 6.28....
-            mIR4 = mNsd / TotalArea
+            mIR4 = mNsd / Ncl
             mIR5 = Math.Sqrt(mMysd ^ 2 + mMzsd ^ 2) / mMyRd
             Me.AddCalcDetails("Eq 6.28")
-            Me.AddCalcDetails("Ncl.Rd = " & Format(TotalArea, "0.00"))
+            Me.AddCalcDetails("Ncl.Rd = " & Format(Ncl, "0.00"))
             Me.AddCalcDetails("N.Sd/Ncl.Rd = " & Format(mIR4, "0.00"))
             Me.AddCalcDetails("My term = " & Format(mMysd / mMyRd, "0.00"))
             Me.AddCalcDetails("Mz term = " & Format(mMzsd / mMyRd, "0.00"))
@@ -1145,8 +1141,8 @@ Friend Class cNorsokCHS
         Me.AddCalcDetails("fch.Rd (6.47, 48) = " & Format(R, "0.00"))
         mNcRd = R * mS.Area / 1000
 
-        lamyATD = mLcolY / (mPi * mS.ryy) * Math.Sqrt(mfcl / 210000)
-        lamzATD = mLcolZ / (mPi * mS.ryy) * Math.Sqrt(mfcl / 210000)
+        lamyATD = mLcolY / (mPi * mS.ryy) * Math.Sqrt(mfcl / mE_Young)
+        lamzATD = mLcolZ / (mPi * mS.ryy) * Math.Sqrt(mfcl / mE_Young)
         ' 6.48
         mNcyRd = fncFchRd(NqSd, lamyATD) * mS.Area / 1000
         mNczRd = fncFchRd(NqSd, lamzATD) * mS.Area / 1000
@@ -1221,8 +1217,8 @@ Friend Class cNorsokCHS
         Nsd = mfaSd
         R = fncFchRd(NqSd)
         mNcRd = R * mS.Area / 1000                                                '(eq 6.47)
-        lamyATD = (mLcolY / (mPi * mS.ryy)) * Math.Sqrt(mfcl / 210000)
-        lamzATD = (mLcolZ / (mPi * mS.ryy)) * Math.Sqrt(mfcl / 210000)
+        lamyATD = (mLcolY / (mPi * mS.ryy)) * Math.Sqrt(mfcl / mE_Young)
+        lamzATD = (mLcolZ / (mPi * mS.ryy)) * Math.Sqrt(mfcl / mE_Young)
         mNcyRd = fncFchRd(NqSd, lamyATD) * mS.Area / 1000
         mNczRd = fncFchRd(NqSd, lamzATD) * mS.Area / 1000
         NsdComp = Math.Sqrt(mfmySd ^ 2 + mfmzSd ^ 2)
@@ -1298,8 +1294,8 @@ Friend Class cNorsokCHS
         Dim mMy As Double
         Dim mMz As Double
         Dim fd As Double
-        Dim PiR As Double
-        Dim Txr As Double
+        Dim MTerm As Double
+        Dim VTerm As Double
 
         fd = mFy / mGammaM
         ' The torsional shear reduces the bending stress by sqrt(1 - 3*(tau/fd)^2), with a floor
@@ -1318,21 +1314,21 @@ Friend Class cNorsokCHS
             Me.AddCalcDetails("6.3.8.4 Shear interaction")
             mMsg1 = "(6.33)"
             If M2 > 0 Then
-                PiR = sig / M2
+                MTerm = sig / M2
             Else
-                PiR = 99.0#
+                MTerm = 99.0#
                 Me.AddCalcDetails("3*(t T.Sd/fd)^2 is > 1.0, fm,Red set equal to zero")
             End If
             ' sqrt(1.4 - V/VRd) is 1.0 at 0.4 and 0.632 at 1.0. At or above 1.4 a divisor of 0.001
             ' is used, and the ratio is capped at 99.
             If (mVsd / mVRd) < 1.4 Then
-                Txr = Math.Sqrt(1.4 - (mVsd / mVRd))
+                VTerm = Math.Sqrt(1.4 - (mVsd / mVRd))
             Else
-                Txr = 0.001
+                VTerm = 0.001
             End If
 
             'Maximum allowanc is 99.0
-            mIR11 = Math.Min(99, PiR / Txr)  'Interaction Ratio for shear only (common for 6.31, 6.32, 6.33)
+            mIR11 = Math.Min(99, MTerm / VTerm)  'Interaction Ratio for shear only (common for 6.31, 6.32, 6.33)
 
             Me.AddCalcDetails("fd = " & Format(fd, "0.00") & "    fm = " & Format(mfm, "0.00") & "     fm,Red = " & Format(fm2, "0.00"))
             Me.AddCalcDetails("Mred.Rd = " & Format(M2, "0.00"))
@@ -1344,32 +1340,32 @@ Friend Class cNorsokCHS
             If (mVsd / mVRd) >= 0.4 And mVRd > 0 Then
                 mMsg1 = "(6.31)"
                 If Mm > 0 Then
-                    PiR = sig / Mm
+                    MTerm = sig / Mm
                 Else
-                    PiR = 99.0#
+                    MTerm = 99.0#
                 End If
                 If (mVsd / mVRd) < 1.4 Then
-                    Txr = Math.Sqrt(1.4 - (mVsd / mVRd))
+                    VTerm = Math.Sqrt(1.4 - (mVsd / mVRd))
                 Else
-                    Txr = 0.001
+                    VTerm = 0.001
                 End If
                 'Maximum allowance is 99.0
-                mIR11 = Math.Min(99, PiR / Txr)  'Interaction Ratio for shear only (common for 6.31, 6.32, 6.33)
+                mIR11 = Math.Min(99, MTerm / VTerm)  'Interaction Ratio for shear only (common for 6.31, 6.32, 6.33)
                 Me.AddCalcDetails("V.Sd / V.Rd >= 0.4, use (6.31)")
             Else
                 mMsg1 = "(6.32)"
                 If Mm > 0 Then
-                    PiR = sig / Mm
+                    MTerm = sig / Mm
                 Else
-                    PiR = 99
+                    MTerm = 99
                 End If
-                Txr = 0
-                mIR11 = Math.Min(99, PiR)
+                VTerm = 0
+                mIR11 = Math.Min(99, MTerm)
                 Me.AddCalcDetails("V.Sd / V.Rd < 0.4, use (6.32). No interaction with Moment")
             End If
         End If
-        Me.AddCalcDetails("M term = " & Format(PiR, "0.00"))
-        Me.AddCalcDetails("V term = " & Format(Txr, "0.00"))
+        Me.AddCalcDetails("M term = " & Format(MTerm, "0.00"))
+        Me.AddCalcDetails("V term = " & Format(VTerm, "0.00"))
         Me.AddCalcDetails("IR shear  = " & Format(mIR11, "0.00") & vbCrLf)
 
     End Sub
@@ -1383,7 +1379,7 @@ Friend Class cNorsokCHS
         Dim A As Double
         Dim fch As Double
         If lam < 0 Then
-            lambdaBar = Math.Max(mLcolY, mLcolZ) / (mPi * mS.ryy) * Math.Sqrt(mfcl / 210000)
+            lambdaBar = Math.Max(mLcolY, mLcolZ) / (mPi * mS.ryy) * Math.Sqrt(mfcl / mE_Young)
         Else
             lambdaBar = lam
         End If

@@ -21,7 +21,7 @@ Friend Class frmHydroData
         Dim P10 As Double, MWLwave As Double
         Dim StillWaterDepth As Double, DepthToMember As Double
         Dim WaveHeight As Double, WavePeriod As Double
-        Dim Dgdith As Double
+        Dim WaveNumber As Double
         Dim ExpAD As Double
         Dim ExpD As Double
         Dim Cosh2A As Double, CoshD As Double
@@ -85,9 +85,9 @@ Friend Class frmHydroData
         ' Wave number k = 2π/L. The next four lines build cosh(k(d − z))/cosh(kd) from Exp, which
         ' is the decay of wave pressure with depth z below still water. Example: L = 100 m, d = 50
         ' m, z = 10 m gives cosh(2.513)/cosh(3.142) = 6.21/11.59 = 0.536.
-        Dgdith = 2 * mPi / LambdaW
-        ExpAD = Math.Exp(Dgdith * (StillWaterDepth - DepthToMember))
-        ExpD = Math.Exp(Dgdith * StillWaterDepth)
+        WaveNumber = 2 * mPi / LambdaW
+        ExpAD = Math.Exp(WaveNumber * (StillWaterDepth - DepthToMember))
+        ExpD = Math.Exp(WaveNumber * StillWaterDepth)
         Cosh2A = (ExpAD + 1 / ExpAD) / 2
         CoshD = (ExpD + 1 / ExpD) / 2
         ' Still-water head plus half the wave height scaled by the decay ratio. With H = 10 m in
