@@ -490,7 +490,7 @@ Class cEurocode3_2005_Run
         mcolIRs = New Collection
         ' The same loading codes and ratio sums are repeated in PrintIRs. A case added or changed
         ' here has to be mirrored there, or the printed sheet will disagree with the screen.
-        Dim LoadingID As Integer = CInt(mCC.LoadCombination)
+        Dim LoadingID As Integer = mCC.LoadCombination
         Dim LoadingDesc As String = mCC.LoadCombinationDescription
 
         With frmMain
@@ -801,7 +801,7 @@ Class cEurocode3_2005_Run
                         PassFail(.lblPass_Fail_1, sum621)
 
                         sum627 = mCC.ir21
-                        AddInteractionRatio(mcolIRs, "6.2.9", CDbl(sum627), "(6.42)")
+                        AddInteractionRatio(mcolIRs, "6.2.9", sum627, "(6.42)")
 
                         .lbl_res_10.Text = "6.2.9  Bending and axial (class 3)"
                         .lbl_res_11.Text = "(6.42)"
@@ -812,7 +812,7 @@ Class cEurocode3_2005_Run
                         PassFail(.lblPass_Fail_2, sum627)
                     Else
                         sum627 = mCC.ir21 + mCC.ir22 + mCC.ir23
-                        AddInteractionRatio(mcolIRs, "6.2.9", CDbl(sum627), "(6.44)")
+                        AddInteractionRatio(mcolIRs, "6.2.9", sum627, "(6.44)")
 
                         .lbl_res_10.Text = "6.2.9  Bending and axial  (class 4)"
                         .lbl_res_11.Text = "(6.44)"
@@ -1236,7 +1236,7 @@ Class cEurocode3_2005_Run
 
         ' Print coords
         Dim startpoint As SizeF
-        Dim leftmargin As Integer
+        Dim colWidth As Integer
         ' Cols
         Dim col1 As Integer, col2 As Single, col3 As Single, col4 As Single, _
             col5 As Single, col6 As Single, col7 As Single, col8 As Single, _
@@ -1254,18 +1254,18 @@ Class cEurocode3_2005_Run
         End If
 
         ' Column PrintFont and spacing
-        leftmargin = e.MarginBounds.Width / 10
+        colWidth = e.MarginBounds.Width / 10
         col1 = e.MarginBounds.X
 
-        col2 = col1 + leftmargin
-        col3 = col1 + 2 * leftmargin
-        col4 = col1 + 3 * leftmargin
-        col5 = col1 + 4 * leftmargin
-        col6 = col1 + 5 * leftmargin
-        col7 = col1 + 6 * leftmargin
-        col8 = col1 + 7 * leftmargin
-        col9 = col1 + 8 * leftmargin
-        col10 = col1 + 9 * leftmargin
+        col2 = col1 + colWidth
+        col3 = col1 + 2 * colWidth
+        col4 = col1 + 3 * colWidth
+        col5 = col1 + 4 * colWidth
+        col6 = col1 + 5 * colWidth
+        col7 = col1 + 6 * colWidth
+        col8 = col1 + 7 * colWidth
+        col9 = col1 + 8 * colWidth
+        col10 = col1 + 9 * colWidth
 
         printFont = New Font("Courier New", 10, FontStyle.Regular)
         printFontB = New Font("Courier New", 10, FontStyle.Bold)
@@ -1304,7 +1304,7 @@ Class cEurocode3_2005_Run
     End Sub
     Private Sub PrintDesignResistances(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
         ' Cols
-        Dim leftmargin As Integer
+        Dim colWidth As Integer
         Dim col1 As Integer, col2 As Single, col3 As Single, col4 As Single, _
             col5 As Single, col6 As Single, col7 As Single, col8 As Single, _
             col9 As Single, col10 As Single
@@ -1316,18 +1316,18 @@ Class cEurocode3_2005_Run
 
 
         ' Column PrintFont and spacing
-        leftmargin = e.MarginBounds.Width / 10
+        colWidth = e.MarginBounds.Width / 10
         col1 = e.MarginBounds.X
 
-        col2 = col1 + leftmargin
-        col3 = col1 + 2 * leftmargin
-        col4 = col1 + 3 * leftmargin
-        col5 = col1 + 4 * leftmargin
-        col6 = col1 + 5 * leftmargin
-        col7 = col1 + 6 * leftmargin
-        col8 = col1 + 7 * leftmargin
-        col9 = col1 + 8 * leftmargin
-        col10 = col1 + 9 * leftmargin
+        col2 = col1 + colWidth
+        col3 = col1 + 2 * colWidth
+        col4 = col1 + 3 * colWidth
+        col5 = col1 + 4 * colWidth
+        col6 = col1 + 5 * colWidth
+        col7 = col1 + 6 * colWidth
+        col8 = col1 + 7 * colWidth
+        col9 = col1 + 8 * colWidth
+        col10 = col1 + 9 * colWidth
 
         printFont = New Font("Courier New", 10, FontStyle.Regular)
         printFontB = New Font("Courier New", 10, FontStyle.Bold)
@@ -1355,7 +1355,7 @@ Class cEurocode3_2005_Run
     Private Sub PrintcodeCheckResults(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
 
         ' Cols
-        Dim leftmargin As Integer
+        Dim colWidth As Integer
         Dim col1 As Integer, col2 As Single, col3 As Single, col4 As Single, _
            col5 As Single, col6 As Single, col7 As Single, col8 As Single, _
            col9 As Single, col10 As Single
@@ -1376,18 +1376,18 @@ Class cEurocode3_2005_Run
 
 
         ' Column PrintFont and spacing
-        leftmargin = e.MarginBounds.Width / 10
+        colWidth = e.MarginBounds.Width / 10
         col1 = e.MarginBounds.X
 
-        col2 = col1 + leftmargin
-        col3 = col1 + 2 * leftmargin
-        col4 = col1 + 3 * leftmargin
-        col5 = col1 + 4 * leftmargin
-        col6 = col1 + 5 * leftmargin
-        col7 = col1 + 6 * leftmargin
-        col8 = col1 + 7 * leftmargin
-        col9 = col1 + 8 * leftmargin
-        col10 = col1 + 9 * leftmargin
+        col2 = col1 + colWidth
+        col3 = col1 + 2 * colWidth
+        col4 = col1 + 3 * colWidth
+        col5 = col1 + 4 * colWidth
+        col6 = col1 + 5 * colWidth
+        col7 = col1 + 6 * colWidth
+        col8 = col1 + 7 * colWidth
+        col9 = col1 + 8 * colWidth
+        col10 = col1 + 9 * colWidth
 
         printFont = New Font("Courier New", 10, FontStyle.Regular)
         printFontB = New Font("Courier New", 10, FontStyle.Bold)
@@ -1481,7 +1481,7 @@ Class cEurocode3_2005_Run
     Private Sub PrintIRs(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
 
         ' Cols
-        Dim leftmargin As Integer
+        Dim colWidth As Integer
         Dim col1 As Integer, col2 As Single, col3 As Single, col4 As Single, _
            col5 As Single, col6 As Single, col7 As Single, col8 As Single, _
            col9 As Single, col10 As Single
@@ -1497,18 +1497,18 @@ Class cEurocode3_2005_Run
 
 
         ' Column PrintFont and spacing
-        leftmargin = e.MarginBounds.Width / 10
+        colWidth = e.MarginBounds.Width / 10
         col1 = e.MarginBounds.X
 
-        col2 = col1 + leftmargin
-        col3 = col1 + 2 * leftmargin
-        col4 = col1 + 3 * leftmargin
-        col5 = col1 + 4 * leftmargin
-        col6 = col1 + 5 * leftmargin
-        col7 = col1 + 6 * leftmargin
-        col8 = col1 + 7 * leftmargin
-        col9 = col1 + 8 * leftmargin
-        col10 = col1 + 9 * leftmargin
+        col2 = col1 + colWidth
+        col3 = col1 + 2 * colWidth
+        col4 = col1 + 3 * colWidth
+        col5 = col1 + 4 * colWidth
+        col6 = col1 + 5 * colWidth
+        col7 = col1 + 6 * colWidth
+        col8 = col1 + 7 * colWidth
+        col9 = col1 + 8 * colWidth
+        col10 = col1 + 9 * colWidth
 
         printFont = New Font("Courier New", 10, FontStyle.Regular)
         printFontB = New Font("Courier New", 10, FontStyle.Bold)
@@ -1521,7 +1521,7 @@ Class cEurocode3_2005_Run
 
 
         ' Loading descriptionand axial design load
-        Dim LoadingID As Integer = CInt(mCC.LoadCombination)
+        Dim LoadingID As Integer = mCC.LoadCombination
         Dim LoadingDesc As String = mCC.LoadCombinationDescription
 
         ' These loading codes and sums must match those in DisplayCodeCheckResults, so that the
@@ -1695,7 +1695,7 @@ Class cEurocode3_2005_Run
 
         ' Cols
 
-        Dim leftmargin As Integer
+        Dim colWidth As Integer
         Dim col1 As Integer, col2 As Single, col3 As Single, col4 As Single, _
            col5 As Single, col6 As Single, col7 As Single, col8 As Single, _
            col9 As Single, col10 As Single
@@ -1709,18 +1709,18 @@ Class cEurocode3_2005_Run
 
 
         ' Column PrintFont and spacing
-        leftmargin = e.MarginBounds.Width / 10
+        colWidth = e.MarginBounds.Width / 10
         col1 = e.MarginBounds.X
 
-        col2 = col1 + leftmargin
-        col3 = col1 + 2 * leftmargin
-        col4 = col1 + 3 * leftmargin
-        col5 = col1 + 4 * leftmargin
-        col6 = col1 + 5 * leftmargin
-        col7 = col1 + 6 * leftmargin
-        col8 = col1 + 7 * leftmargin
-        col9 = col1 + 8 * leftmargin
-        col10 = col1 + 9 * leftmargin
+        col2 = col1 + colWidth
+        col3 = col1 + 2 * colWidth
+        col4 = col1 + 3 * colWidth
+        col5 = col1 + 4 * colWidth
+        col6 = col1 + 5 * colWidth
+        col7 = col1 + 6 * colWidth
+        col8 = col1 + 7 * colWidth
+        col9 = col1 + 8 * colWidth
+        col10 = col1 + 9 * colWidth
 
         printFont = New Font("Courier New", 10, FontStyle.Regular)
         printFontB = New Font("Courier New", 10, FontStyle.Bold)
@@ -1836,7 +1836,7 @@ Class cEurocode3_2005_Run
 
 
         ' Cols
-        Dim leftmargin As Integer
+        Dim colWidth As Integer
         Dim col1 As Integer, col2 As Single, col3 As Single, col4 As Single, _
            col5 As Single, col6 As Single, col7 As Single, col8 As Single, _
            col9 As Single, col10 As Single
@@ -1848,18 +1848,18 @@ Class cEurocode3_2005_Run
 
 
         ' Column PrintFont and spacing
-        leftmargin = e.MarginBounds.Width / 10
+        colWidth = e.MarginBounds.Width / 10
         col1 = e.MarginBounds.X
 
-        col2 = col1 + leftmargin
-        col3 = col1 + 2 * leftmargin
-        col4 = col1 + 3 * leftmargin
-        col5 = col1 + 4 * leftmargin
-        col6 = col1 + 5 * leftmargin
-        col7 = col1 + 6 * leftmargin
-        col8 = col1 + 7 * leftmargin
-        col9 = col1 + 8 * leftmargin
-        col10 = col1 + 9 * leftmargin
+        col2 = col1 + colWidth
+        col3 = col1 + 2 * colWidth
+        col4 = col1 + 3 * colWidth
+        col5 = col1 + 4 * colWidth
+        col6 = col1 + 5 * colWidth
+        col7 = col1 + 6 * colWidth
+        col8 = col1 + 7 * colWidth
+        col9 = col1 + 8 * colWidth
+        col10 = col1 + 9 * colWidth
 
         printFont = New Font("Courier New", 10, FontStyle.Regular)
         printFontB = New Font("Courier New", 10, FontStyle.Bold)
@@ -1891,9 +1891,9 @@ Class cEurocode3_2005_Run
         ' This routine is for all the codes
 
         ' Vars
-        Dim PageTitle As String = Nothing
-        Dim PageHeading As String = Nothing
-        Dim Units As String = Nothing
+        Dim strFooter1 As String = Nothing
+        Dim strFooter2 As String = Nothing
+        Dim strFooter3 As String = Nothing
 
         ' Instantiate Word object
         mobjWord = CreateObject("Word.application", "")
@@ -1902,13 +1902,13 @@ Class cEurocode3_2005_Run
         mobjDoc = mobjWord.Documents.Add(My.Application.Info.DirectoryPath & "\toolkit.dot")
 
         ' Do header elements
-        Dim IsLandscape As Boolean
-        ' The header routine returns IsLandscape, PageTitle, PageHeading and Units through its
+        Dim Cancelled As Boolean
+        ' The header routine returns Cancelled, strFooter1, strFooter2 and strFooter3 through its
         ' arguments.
-        Call PrintCalcSheetHeaderMSWord(mobjWord, frmMain.RegisteredUser, IsLandscape, PageTitle, PageHeading, Units, "")
+        Call PrintCalcSheetHeaderMSWord(mobjWord, frmMain.RegisteredUser, Cancelled, strFooter1, strFooter2, strFooter3, "")
 
-        ' A landscape header closes the new document without writing any results.
-        If IsLandscape Then
+        ' A cancelled header closes the new document without writing any results.
+        If Cancelled Then
             mobjDoc.Close()
         Else
 
@@ -1932,15 +1932,15 @@ Class cEurocode3_2005_Run
                 ' Code check results
                 PrintCodeCheckResultsWord()
 
-                ' Title, heading and units are typed after the results, so they appear at the end
+                ' The three footer lines are typed after the results, so they appear at the end
                 ' of the typed text.
-                .typetext(PageTitle)
+                .typetext(strFooter1)
                 .typeparagraph
 
-                .typetext(PageHeading)
+                .typetext(strFooter2)
                 .typeparagraph
 
-                .typetext(Units)
+                .typetext(strFooter3)
 
 
             End With
@@ -2137,9 +2137,9 @@ Class cEurocode3_2005_Run
         Dim UOM4 As String
         Dim UOM5 As String
         Dim IRsum As Double
-        Dim Hnd As Double
-        Dim AbuMSWord As Double
-        Dim Blah As Double
+        Dim IR_63_1 As Double
+        Dim IR_T As Double
+        Dim IR_63_4 As Double
         Dim fname As String
         Dim objSel As Object
         Dim imp As String
@@ -2180,26 +2180,26 @@ Class cEurocode3_2005_Run
         If mNed < 0 Then
             objSel.typetext("6.2.1 General" & vbCrLf)
             objSel.typetext("(6.2) Local yield" & vbTab)
-            Hnd = mCC.ir1 + mCC.ir2 + mCC.ir3
+            IR_63_1 = mCC.ir1 + mCC.ir2 + mCC.ir3
             objSel.typetext(Format(mCC.ir1, "0.00") & " + " & Format(mCC.ir2, "0.00") & " + " & _
-                  Format(mCC.ir3, "0.00") & " = " & Format(Hnd, "0.00") & vbCrLf)
+                  Format(mCC.ir3, "0.00") & " = " & Format(IR_63_1, "0.00") & vbCrLf)
 
             objSel.typetext(vbCrLf)
             objSel.typetext("6.2.3  Tension" & vbCrLf)
-            AbuMSWord = mCC.ir6_5
-            objSel.typetext("N.Ed / Nt.Rd =   " & Format(AbuMSWord, "0.00") & vbCrLf)
+            IR_T = mCC.ir6_5
+            objSel.typetext("N.Ed / Nt.Rd =   " & Format(IR_T, "0.00") & vbCrLf)
             objSel.typetext(vbCrLf)
             objSel.typetext("6.2.9 Bending and axial force. " & vbCrLf)
 
             objSel.typetext("(" & mCC.EqYield & ")" & vbTab)
-            Hnd = mCC.ir21 + mCC.ir22 + mCC.ir23
+            IR_63_1 = mCC.ir21 + mCC.ir22 + mCC.ir23
             ' When the governing yield equation is (6.41), only two terms are summed in the text.
             ' Any other equation shows three, with ir23 included.
             If mCC.EqYield = "6.41" Then
-                objSel.typetext(Format(mCC.ir21, "0.00") & " + " & Format(mCC.ir22, "0.00") & " = " & Format(Hnd, "0.00") & vbCrLf)
+                objSel.typetext(Format(mCC.ir21, "0.00") & " + " & Format(mCC.ir22, "0.00") & " = " & Format(IR_63_1, "0.00") & vbCrLf)
             Else
                 objSel.typetext(Format(mCC.ir21, "0.00") & " + " & Format(mCC.ir22, "0.00") & " + " _
-                        & Format(mCC.ir23, "0.00") & " = " & Format(Hnd, "0.00") & vbCrLf)
+                        & Format(mCC.ir23, "0.00") & " = " & Format(IR_63_1, "0.00") & vbCrLf)
             End If
 
 
@@ -2207,9 +2207,9 @@ Class cEurocode3_2005_Run
 
             objSel.typetext("6.2.1 General" & vbCrLf)
             objSel.typetext("(6.2) Local yield" & vbTab)
-            Hnd = mCC.ir1 + mCC.ir2 + mCC.ir3
+            IR_63_1 = mCC.ir1 + mCC.ir2 + mCC.ir3
             objSel.typetext(Format(mCC.ir1, "0.00") & "+ " & Format(mCC.ir2, "0.00") & " + " & _
-                  Format(mCC.ir3, "0.00") & " = " & Format(Hnd, "0.00") & vbCrLf)
+                  Format(mCC.ir3, "0.00") & " = " & Format(IR_63_1, "0.00") & vbCrLf)
 
             ' Lateral torsional buckling (6.54) is written only when the check object found it
             ' required.
@@ -2219,8 +2219,8 @@ Class cEurocode3_2005_Run
                 objSel.typetext("6.3.2  Uniform members in bending" & vbCrLf)
 
                 objSel.typetext("(6.54)" & vbTab)
-                AbuMSWord = mCC.ir6_54
-                objSel.typetext("My.Ed / Mb.Rd = " & Format(AbuMSWord, "0.00") & vbCrLf)
+                IR_T = mCC.ir6_54
+                objSel.typetext("My.Ed / Mb.Rd = " & Format(IR_T, "0.00") & vbCrLf)
 
                 objSel.typetext(vbCrLf)
 
@@ -2230,19 +2230,19 @@ Class cEurocode3_2005_Run
 
             objSel.typetext("6.2.1 General" & vbCrLf)
             objSel.typetext("(6.2) Local yield" & vbTab)
-            Hnd = mCC.ir1 + mCC.ir2 + mCC.ir3
+            IR_63_1 = mCC.ir1 + mCC.ir2 + mCC.ir3
             objSel.typetext(Format(mCC.ir1, "0.00") & " + " & Format(mCC.ir2, "0.00") & " + " & _
-                  Format(mCC.ir3, "0.00") & " = " & Format(Hnd, "0.00") & vbCrLf)
+                  Format(mCC.ir3, "0.00") & " = " & Format(IR_63_1, "0.00") & vbCrLf)
 
             objSel.typetext(vbCrLf)
             objSel.typetext("6.2.9 Bending and axial force. " & vbCrLf)
             objSel.typetext("(" & mCC.EqYield & ")" & vbTab)
-            Hnd = mCC.ir21 + mCC.ir22 + mCC.ir23
+            IR_63_1 = mCC.ir21 + mCC.ir22 + mCC.ir23
             If mCC.EqYield = "6.41" Then
-                objSel.typetext(Format(mCC.ir21, "0.00") & " + " & Format(mCC.ir22, "0.00") & " = " & Format(Hnd, "0.00") & vbCrLf)
+                objSel.typetext(Format(mCC.ir21, "0.00") & " + " & Format(mCC.ir22, "0.00") & " = " & Format(IR_63_1, "0.00") & vbCrLf)
             Else
                 objSel.typetext(Format(mCC.ir21, "0.00") & " + " & Format(mCC.ir22, "0.00") & " + " _
-                        & Format(mCC.ir23, "0.00") & " = " & Format(Hnd, "0.00") & vbCrLf)
+                        & Format(mCC.ir23, "0.00") & " = " & Format(IR_63_1, "0.00") & vbCrLf)
             End If
             objSel.typetext(vbCrLf)
 
@@ -2258,9 +2258,9 @@ Class cEurocode3_2005_Run
             objSel.typetext(Format(mCC.ir4, "0.00") & " + " & Format(mCC.ir5, "0.00") & " + " & Format(mCC.ir6, "0.00") & _
                             " = " & Format(IRsum, "0.00") & vbCrLf)
             objSel.typetext("  (6.62)" & vbTab)
-            Blah = mCC.ir7 + mCC.ir8 + mCC.IR9
+            IR_63_4 = mCC.ir7 + mCC.ir8 + mCC.IR9
             objSel.typetext(Format(mCC.ir7, "0.00") & " + " & Format(mCC.ir8, "0.00") & " + " & Format(mCC.IR9, "0.00") & _
-                            " = " & Format(Blah, "0.00") & vbCrLf)
+                            " = " & Format(IR_63_4, "0.00") & vbCrLf)
 
         End If
 

@@ -305,7 +305,7 @@ Friend Class cNorsok2004run
     Private Sub DisplaySectionData()
         Dim strLine As String
         ' Scientific format keeps large values, such as second moments, short on the labels.
-        Dim mFormat As String = "00.00E+00"
+        Dim fmt As String = "00.00E+00"
 
         With frmMain
             .lblsection.Text = mS.ID
@@ -353,11 +353,11 @@ Friend Class cNorsok2004run
 
             End If
 
-            strLine = "Area = " & Format(mS.Area, mFormat)
+            strLine = "Area = " & Format(mS.Area, fmt)
             .lbl_sec_data_5.Text = strLine
-            strLine = "Iy = " & Format(mS.Ixx, mFormat)
+            strLine = "Iy = " & Format(mS.Ixx, fmt)
             .lbl_sec_data_6.Text = strLine
-            strLine = "Iz = " & Format(mS.Iyy, mFormat)
+            strLine = "Iz = " & Format(mS.Iyy, fmt)
             .lbl_sec_data_7.Text = strLine
             If mS.Shape = "I" Or mS.Shape = "[" Then
                 strLine = "iy = " & Format(mS.rxx, "####.## ")
@@ -375,13 +375,13 @@ Friend Class cNorsok2004run
             strLine = "section weight = " & Format((mS.Area * 7850) / 1000000, "0.0") & " kg/m"
             .lbl_sec_data_13.Text = strLine
 
-            strLine = Format(mS.Zxx, mFormat)
+            strLine = Format(mS.Zxx, fmt)
             .lbl_sec_data_11.Text = strLine
-            strLine = Format(mS.Zyy, mFormat)
+            strLine = Format(mS.Zyy, fmt)
             .lbl_sec_data_12.Text = strLine
-            strLine = Format(mS.Sxx, mFormat)
+            strLine = Format(mS.Sxx, fmt)
             .lbl_sec_data_14.Text = strLine
-            strLine = Format(mS.Syy, mFormat)
+            strLine = Format(mS.Syy, fmt)
             .lbl_sec_data_15.Text = strLine
 
 
@@ -946,11 +946,11 @@ L0:
         tag8Left = tag0Left + tagWidth * 8
         tag9Left = tag0Left + tagWidth * 9
 
-        Dim fontName, BoldFont, ItalicFont, BoldItalic As Font
+        Dim fontName, BoldFont, ItalicFont, BoldUnderline As Font
         fontName = New System.Drawing.Font("Courier New", 10, FontStyle.Regular)
         BoldFont = New System.Drawing.Font("Courier New", 10, FontStyle.Bold)
         ItalicFont = New System.Drawing.Font("Courier New", 10, FontStyle.Italic)
-        BoldItalic = New System.Drawing.Font("Courier New", 10, FontStyle.Bold Or FontStyle.Underline)
+        BoldUnderline = New System.Drawing.Font("Courier New", 10, FontStyle.Bold Or FontStyle.Underline)
         Dim lineHeight As Single
 
         lineHeight = fontName.GetHeight(e.Graphics)
@@ -1061,7 +1061,7 @@ L0:
         ' passes.
         If sum1 <= 1 And sum2 <= 1 And sum3 <= 1 And sum4 <= 1 And sum5 <= 1 And mCC.ir10 <= 1 And mCC.ir11 <= 1 And mCC.ir21 <= 1 Then
 
-            e.Graphics.DrawString("Section O.K.    use  " + mS.ID, BoldItalic, System.Drawing.Brushes.Black, tag4Left, y)
+            e.Graphics.DrawString("Section O.K.    use  " + mS.ID, BoldUnderline, System.Drawing.Brushes.Black, tag4Left, y)
 
         Else
             e.Graphics.DrawString("Section fails", BoldFont, System.Drawing.Brushes.Black, tag4Left, y)
@@ -1094,11 +1094,11 @@ L0:
         tag8Left = tag0Left + tagWidth * 8
         tag9Left = tag0Left + tagWidth * 9
 
-        Dim fontName, BoldFont, ItalicFont, BoldItalic As Font
+        Dim fontName, BoldFont, ItalicFont, BoldUnderline As Font
         fontName = New System.Drawing.Font("Courier New", 10, FontStyle.Regular)
         BoldFont = New System.Drawing.Font("Courier New", 10, FontStyle.Bold)
         ItalicFont = New System.Drawing.Font("Courier New", 10, FontStyle.Italic)
-        BoldItalic = New System.Drawing.Font("Courier New", 10, FontStyle.Bold Or FontStyle.Underline)
+        BoldUnderline = New System.Drawing.Font("Courier New", 10, FontStyle.Bold Or FontStyle.Underline)
         Dim lineHeight As Single
 
         lineHeight = fontName.GetHeight(e.Graphics)
@@ -1375,7 +1375,7 @@ L0:
 
     Public Sub PrintOutputWord()
 
-        Dim applyHydro As Boolean
+        Dim Cancelled As Boolean
 
 
 
@@ -1387,10 +1387,10 @@ L0:
         End If
         ' The new document is based on the toolkit.dot template in the program folder.
         mobjDoc = mobjWord.Documents.Add(My.Application.Info.DirectoryPath & "\toolkit.dot")
-        PrintCalcSheetHeaderMSWord(mobjWord, frmMain.RegisteredUser, applyHydro, mFooter1, mFooter2, mFooter3, "")
-        ' applyHydro starts False and is not assigned here, so this branch runs only if the header
+        PrintCalcSheetHeaderMSWord(mobjWord, frmMain.RegisteredUser, Cancelled, mFooter1, mFooter2, mFooter3, "")
+        ' Cancelled starts False and is not assigned here, so this branch runs only if the header
         ' call changes it by reference. The document is then closed and nothing more is written.
-        If applyHydro Then
+        If Cancelled Then
             mobjDoc.Close()
             mobjDoc = Nothing
             Exit Sub

@@ -418,28 +418,28 @@ Friend Class cWaterWaveCalculations
         Dim i, j As Short
         Dim ratio As Double
         Dim a As Double
-        Dim Ratio_LT As Double
-        Dim X_Lamb0, X_Lamb1, F_Lamb, MU_B2, MU_B1, X_LambdaN As Double
+        Dim kd2 As Double
+        Dim X_Lamb0, X_Lamb1, F_Lamb, Kd, Y_guess, X_LambdaN As Double
 
         ratio = 0.0001
 
         '  Calc initial kd from deep water wavelength
-        MU_B1 = (2 * mPi) * (2 * mPi) * D / (mGravity * t ^ 2)
-        Ratio_LT = MU_B1
-        If (Ratio_LT < 1) Then
-            Ratio_LT = 1
+        Y_guess = (2 * mPi) * (2 * mPi) * D / (mGravity * t ^ 2)
+        kd2 = Y_guess
+        If (kd2 < 1) Then
+            kd2 = 1
         End If
 
         i = 0
         Do
-            k_d = Ratio_LT
+            k_d = kd2
             i = i + 1
 
-            Call CalcBcoeffs(Ratio_LT, B22, B24, B33, B35, B44, B55)
-            Call CalcCcoeffs(Ratio_LT, C1, C2, C3, C4)
+            Call CalcBcoeffs(kd2, B22, B24, B33, B35, B44, B55)
+            Call CalcCcoeffs(kd2, C1, C2, C3, C4)
             ' 0.5 * H / d * kd equals kH/2, since k = kd / d. Example: H = 10 m, d = 100 m and
             ' kd = 2.795 give 0.140.
-            X_Lamb0 = 0.5 * h / D * Ratio_LT
+            X_Lamb0 = 0.5 * h / D * kd2
 
             j = 0
             X_Lamb1 = X_Lamb0
@@ -463,11 +463,11 @@ Friend Class cWaterWaveCalculations
 
             ' New kd comes from 4 pi^2 d / gT^2 = kd tanh(kd)(1 + C1 lambda^2 + C2 lambda^4).
             ' The next trial is the average of the old and new values.
-            MU_B2 = MU_B1 / (TanH(Ratio_LT) * (1 + C1 * X_Lamb1 ^ 2 + C2 * (X_Lamb1 ^ 4)))
-            If (MU_B2 < (1 + ratio) * Ratio_LT And MU_B2 > (1 - ratio) * Ratio_LT) Then
+            Kd = Y_guess / (TanH(kd2) * (1 + C1 * X_Lamb1 ^ 2 + C2 * (X_Lamb1 ^ 4)))
+            If (Kd < (1 + ratio) * kd2 And Kd > (1 - ratio) * kd2) Then
                 Exit Do
             End If
-            Ratio_LT = (Ratio_LT + MU_B2) / 2
+            kd2 = (kd2 + Kd) / 2
             ' The outer kd loop behaves the same way: after more than 30 passes the message is
             ' shown and the application ends.
             If i > 30 Then
@@ -476,7 +476,7 @@ Friend Class cWaterWaveCalculations
             End If
         Loop
         lambda = X_Lamb1
-        k_d = Ratio_LT
+        k_d = kd2
 
     End Sub
     ''' <summary>

@@ -304,11 +304,11 @@ Friend Class frmCmFactorsNorsok
 
     Private Sub CmTransverseLoad()
 
-        Dim stressratio As Double
+        Dim fc As Double
         Dim fey As Double, fez As Double
 
         ' Axial force times 1000 over the area; this is fc in the Cm = 1 - 0.4 * fc/fe formula.
-        stressratio = mNsd * 1000 / mArea
+        fc = mNsd * 1000 / mArea
 
         '   Calculate Cmyy
         If mkLy > 0 Then
@@ -316,8 +316,8 @@ Friend Class frmCmFactorsNorsok
             fey = mEyoung * mPi * mPi / (mkLy / mry) ^ 2
             ' Keeps Cm positive; when 0.4 * fc/fe is 1 or more, 0.85 is used. Example: fc 100 with
             ' fey 207.3 gives 1 - 0.193 = 0.81.
-            If 0.4 * stressratio / fey < 1 Then
-                mCmy = Math.Min(1 - 0.4 * stressratio / fey, 0.85)
+            If 0.4 * fc / fey < 1 Then
+                mCmy = Math.Min(1 - 0.4 * fc / fey, 0.85)
             Else
                 mCmy = 0.85
             End If
@@ -331,8 +331,8 @@ Friend Class frmCmFactorsNorsok
         '   Calculate Cmzz
         If mkLz > 0 Then
             fez = mEyoung * mPi * mPi / (mkLz / mrz) ^ 2
-            If 0.4 * stressratio / fez < 1 Then
-                mCmz = Math.Min(1 - 0.4 * stressratio / fez, 0.85)
+            If 0.4 * fc / fez < 1 Then
+                mCmz = Math.Min(1 - 0.4 * fc / fez, 0.85)
             Else
                 mCmz = 0.85
             End If

@@ -430,8 +430,8 @@ Partial Friend Class frmMain
 
         mSteelThicknesscode = "EN"
 
-        Dim fy As New cSteelYield
-        Call fy.LoadListBoxSteelCodes(lstSteel, True)
+        Dim SY As New cSteelYield
+        Call SY.LoadListBoxSteelCodes(lstSteel, True)
         ' Val gives 0 for a non-numeric stored value. Negative indices are clamped to 0.
         index = Val(GetSetting("NORSOK_N004", "SteelCode", "idx", "0"))
 

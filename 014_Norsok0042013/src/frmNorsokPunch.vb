@@ -140,11 +140,11 @@ Partial Friend Class frmNorsokPunch
 
         'member section properties
         'Elastic section properties based on design thickness
-        mAb = (0.25 * 3.14159265) * (mBraceD ^ 2 - (mBraceD - 2 * mBraceT) ^ 2)
-        mIb = (3.14159265 / 64) * (mBraceD ^ 4 - (mBraceD - 2 * mBraceT) ^ 4)
+        mAb = (0.25 * mPi) * (mBraceD ^ 2 - (mBraceD - 2 * mBraceT) ^ 2)
+        mIb = (mPi / 64) * (mBraceD ^ 4 - (mBraceD - 2 * mBraceT) ^ 4)
         mZb = mIb * 2 / mBraceD
-        mAc = (0.25 * 3.14159265) * (mChordD ^ 2 - (mChordD - 2 * mChordT) ^ 2)
-        mIc = (3.14159265 / 64) * (mChordD ^ 4 - (mChordD - 2 * mChordT) ^ 4)
+        mAc = (0.25 * mPi) * (mChordD ^ 2 - (mChordD - 2 * mChordT) ^ 2)
+        mIc = (mPi / 64) * (mChordD ^ 4 - (mChordD - 2 * mChordT) ^ 4)
         mZc = mIc * 2 / mChordD
 
         'bending stress, N/mm2 etc

@@ -486,14 +486,14 @@ Friend Class frmShear1993_1_5
         Dim Kt As Single
 
         Dim lambda_w As Single
-        Dim ccEta As Single
+        Dim sigmaE As Single
 
         Kt = fncKt()
 
         ' Worked example: tw/hw = 0.01 gives 19 here. With kt = 5.34 and fyw = 355, lambda_w =
         ' 0.76 * √(355 / 101.5) = 1.42.
-        ccEta = 190000 * (mS.tweb / mHw) ^ 2
-        lambda_w = 0.76 * Sqrt(mfyw / (ccEta * Kt))
+        sigmaE = 190000 * (mS.tweb / mHw) ^ 2
+        lambda_w = 0.76 * Sqrt(mfyw / (sigmaE * Kt))
 
         ' Continuing the example, lambda_w = 1.42 is at least 1.08. A rigid end post then gives
         ' 1.37 / 2.12 = 0.65, and any other end type gives 0.83 / 1.42 = 0.58.
