@@ -13,7 +13,7 @@ Partial Friend Class frmMain
     Private mOmega1x, mOmega1y, mOmega2 As Single
     Private mGrade, mLoadUnits, mSteelThicknessCode As String
 
-    ' txtInput_0 and _1 have their own handlers in frmMain.2.vb; the index is the number in the box's name.
+    ' txtInput_0 and _1 have their own handlers in frmMain.FormEvents.vb; the index is the number in the box's name.
     Private Sub txtInput_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtInput_2.TextChanged, txtInput_3.TextChanged, txtInput_4.TextChanged, txtInput_5.TextChanged, txtInput_6.TextChanged, txtInput_7.TextChanged, txtInput_8.TextChanged, txtInput_9.TextChanged, txtInput_10.TextChanged
         InputData(CShort(Mid(sender.Name, 10)))
     End Sub
