@@ -5,8 +5,9 @@ Imports vb = Microsoft.VisualBasic
 
 ''' <summary>
 ''' frmMain's handlers for the inputs, lists, shape filters, buttons and menus its designer
-''' declares, written as 014's frmMain.5/.6 handle the same controls (the 2004 form has no
-''' ULS/ALS choice, continuous beam, Vy or torsional buckling length inputs).
+''' declares, written as 014's frmMain.FilesAndMenus.vb and frmMain.InputBoxes.vb handle the
+''' same controls (the 2004 form has no ULS/ALS choice, continuous beam, Vy or torsional
+''' buckling length inputs).
 ''' </summary>
 Partial Friend Class frmMain
 
