@@ -333,6 +333,7 @@ Partial Friend Class frmMain
         Static lNextMassObject As Short
         Dim yPos As Single
         Dim lStart As Short
+        Try
         ' The header, gravity and summary totals are printed only on the first page of this
         ' report. Continuation pages carry only the table.
         If mPageCount = 0 Then
@@ -520,6 +521,16 @@ Partial Friend Class frmMain
         yPos = yPos + lineHeight
         ' Zero marks the table as finished, which lets Print_Output end the document.
         mPageCount = 0
+
+        Finally
+            PrintFont.Dispose()
+            PrintFontB.Dispose()
+            PenBlack.Dispose()
+            PenRed.Dispose()
+            PrintFont8.Dispose()
+            RedBrush.Dispose()
+            BlackBrush.Dispose()
+        End Try
 
     End Sub
 
