@@ -77,6 +77,7 @@ Partial Friend Class frmMain
 
         redBrush = New SolidBrush(Color.Red)
         blackBrush = New SolidBrush(Color.Black)
+        Try
 
         fontsize = pfont1.GetHeight(e.Graphics)
         pOrigin.Width = e.MarginBounds.X
@@ -86,8 +87,10 @@ Partial Friend Class frmMain
 
         Try
             ' Only reading Count can throw here, when the collection has not been created. In that
-            ' case the page just states that no piles exist.
-            If mcolPileObjects.Count > 0 Then
+            ' case, or when it is empty, the page just states that no piles exist.
+            If mcolPileObjects.Count = 0 Then
+                e.Graphics.DrawString("No piles entered yet.", pfont1, System.Drawing.Brushes.Black, col0, y)
+                Exit Sub
             End If
         Catch ex As Exception
             e.Graphics.DrawString("No piles entered yet.", pfont1, System.Drawing.Brushes.Black, col0, y)
@@ -280,6 +283,15 @@ Partial Friend Class frmMain
         ' summary block again.
         mPageCount = 0
 
+        Finally
+            pfont1.Dispose()
+            pfontbold.Dispose()
+            pfont2.Dispose()
+            PrintPen.Dispose()
+            redPen.Dispose()
+            redBrush.Dispose()
+            blackBrush.Dispose()
+        End Try
     End Sub
 
 #End Region

@@ -54,4 +54,11 @@ Public Class PileTests
             Assert.Equal(pages + 3, PrintPages(f, 3))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub PileGroupReportWithNoPilesEndsOnOnePage()
+        Using f = NewMain()
+            Assert.Equal(1, PrintPages(f, 1))
+        End Using
+    End Sub
 End Class
