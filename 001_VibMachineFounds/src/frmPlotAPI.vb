@@ -115,9 +115,10 @@ Friend Class frmPlotAPI
         RunPlot()
     End Sub
     Private Sub cmdPlanes_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPlanes.Click
-        ' Clearing the faces alone stops all highlighting, because the highlight pass runs only
-        ' when mcHighLightedFaces is not empty.
+        ' Clearing the picked faces and shapes stops all highlighting, because the highlight pass
+        ' runs only when mcHighLightedFaces is not empty.
         mcHighLightedFaces = New Collection
+        mcHighLightedShapes = New Collection
         RunPlot()
     End Sub
 
@@ -500,9 +501,12 @@ Friend Class frmPlotAPI
             ' zoom. The translate above anchors them at the model origin.
             If mPlotAxes Then PlotTransformedAxes(graphBMP)
             On Error GoTo 0
+            graphBMP.Dispose()
 
             ' Nothing changes on screen until the finished bitmap is assigned here.
+            Dim oldImage As Drawing.Image = .Image
             .Image = NodeBMP
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End With
 
     End Sub
@@ -629,6 +633,7 @@ Friend Class frmPlotAPI
                     g.DrawPolygon(Pens.Black, PointArray)
                     B = New Drawing.SolidBrush(face.Colour)
                     g.FillPolygon(B, PointArray)
+                    B.Dispose()
 
                 Next
             Else
@@ -697,6 +702,7 @@ Friend Class frmPlotAPI
 
                 B = New Drawing.SolidBrush(face.Colour)
                 g.FillPolygon(B, PointArray)
+                B.Dispose()
 
             Next
         End If
@@ -1460,11 +1466,13 @@ Friend Class frmPlotAPI
             Dim YPixelOffset As Single = CSng(mOffsetY)
 
             ' A click without a drag gives zero width and height. The returned scale is then
-            ' infinite, and the test below skips the redraw.
+            ' infinite, and the current view is kept.
             GetFramePlottingScale(Me.picPlot.Width, PlotR, ThisPlotScale, XPixelOffset, YPixelOffset)
-            mOffsetY = YPixelOffset
-            mOffsetX = XPixelOffset
-            mScale = ThisPlotScale
+            If Not Single.IsInfinity(ThisPlotScale) Then
+                mOffsetY = YPixelOffset
+                mOffsetX = XPixelOffset
+                mScale = ThisPlotScale
+            End If
 
             Try
                 Dim limitScale As Double = 1.0E+50
@@ -1499,7 +1507,9 @@ Friend Class frmPlotAPI
 
         ' The band is drawn on the control surface, not on the plot bitmap, so repainting that
         ' area removes it.
-        DrawBand(picPlot.CreateGraphics(), theRectangle)
+        Using bandGraphics As Graphics = picPlot.CreateGraphics()
+            DrawBand(bandGraphics, theRectangle)
+        End Using
     End Sub
 
     Private Sub DrawBand(ByVal eg As System.Drawing.Graphics, ByVal Rect As System.Drawing.Rectangle)
@@ -1507,9 +1517,13 @@ Friend Class frmPlotAPI
 
         ' Draw the rectangle.
 
-        eg.DrawRectangle(New Pen(brush_color), Rect)
+        Using bandPen As New Pen(brush_color)
+            eg.DrawRectangle(bandPen, Rect)
+        End Using
 
-        eg.FillRectangle(New SolidBrush(Color.FromArgb(64, brush_color)), Rect)
+        Using bandBrush As New SolidBrush(Color.FromArgb(64, brush_color))
+            eg.FillRectangle(bandBrush, Rect)
+        End Using
 
     End Sub
 
