@@ -7,7 +7,7 @@ Public Class frmAISC360_16_Tee
     Private IsInitialising As Boolean
     Private Sub frmAISC360_Tee_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        mTitle = "AISC 360-16 Check Tee section"
+        If String.IsNullOrEmpty(mTitle) Then mTitle = "AISC 360-16 Check Tee section"
         ' The stored tag "UK" means SI (mm, MPa, kN), and anything else selects US. Checking a
         ' radio button below fires its CheckedChanged handler, which saves the setting and
         ' recalculates. With the boxes still empty Fy is 0, so CheckData stops that recalculation.
@@ -69,7 +69,9 @@ Public Class frmAISC360_16_Tee
         If HaveError Then Return
 
         GenerateSection()
+        Dim OldImage As System.Drawing.Image = picPlot.Image
         picPlot.Image = DrawSectionBMP(True, picPlot.Width, picPlot.Height)  'Draw the image
+        If OldImage IsNot Nothing Then OldImage.Dispose()
         RunCodeCheck()
         DisplayResults()
 
@@ -228,7 +230,7 @@ Public Class frmAISC360_16_Tee
         lblSect_10.Text = Format(mS.xbar, "0.0")
 
         ' Stresses and interaction results are written only when the axial load, moment or shear
-        ' is nonzero. With all three zero the labels keep their previous text.
+        ' is nonzero. With all three zero the earlier results are cleared and left blank.
         If mPu <> 0 Or mMux <> 0 Or mVuy <> 0 Then
             lblStress_0.Text = "Section elastic stresses"
             lblStress_1.Text = "faxial    = " & Format(mCC.FcActual, "0.00")
@@ -275,6 +277,8 @@ Public Class frmAISC360_16_Tee
             DisplayPassFail(lblPass_Fail_2, IRAll)
 
 
+        Else
+            ClearCodeResults()
         End If
 
 
@@ -331,7 +335,9 @@ Public Class frmAISC360_16_Tee
     Private Sub CheckData(ByRef HaveError As Boolean)
         DisplayError(lblError, "clear")
 
-        If mFy < 100 Or mFy > 800 Then
+        Dim Convert As cCodeUnitConvert = New cCodeUnitConvert
+        Dim FyMPa As Double = mFy * mcvF / Convert.MPa_ksi
+        If FyMPa < 100 Or FyMPa > 800 Then
             DisplayError(lblError, "100 > Fy > 800 MPa")
             HaveError = True
 
@@ -520,6 +526,7 @@ Public Class frmAISC360_16_Tee
                     ArialFont.Dispose()
                     solidBrushRed.Dispose()
                 End If
+                PCG1.Dispose()
 
         End Select
 
@@ -549,6 +556,9 @@ Public Class frmAISC360_16_Tee
             End Select
 
         End If
+        bt.Dispose() : dashedPen.Dispose() : PCG.Dispose() : ArialFont.Dispose()
+        solidBrushRed.Dispose() : solidBrushBlack.Dispose() : solidBrushRedBorder.Dispose()
+        solidBrushGreenBorder.Dispose() : solidBrushWhite.Dispose()
         Return bm
 
 
@@ -576,6 +586,7 @@ Public Class frmAISC360_16_Tee
             PrintDoc.DefaultPageSettings.Margins = New Printing.Margins(40, 10, 15, 10)
             PrintDoc.OriginAtMargins = True
         Else
+            PrintDoc.Dispose()
             PrintDoc = Nothing
             Exit Sub
         End If
@@ -594,6 +605,7 @@ Public Class frmAISC360_16_Tee
 
 
         RemoveHandler PrintDoc.PrintPage, AddressOf Me.Print_Output
+        PrintDoc.Dispose()
 
 
     End Sub
@@ -648,6 +660,7 @@ Public Class frmAISC360_16_Tee
         YPos += LineHeight
 
         e.Graphics.DrawString(Footer3, PrintFont, Brushes.Black, Lf, YPos)
+        PrintFont.Dispose() : FontBold.Dispose()
 
     End Sub
     Private Sub PrintDesignLoads(e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -697,6 +710,7 @@ Public Class frmAISC360_16_Tee
         e.Graphics.DrawString("Mr(x) = " & Format(mCC.B1_Mux, "##,##0.00"), PrintFont, Brushes.Black, Lf, y)
         e.Graphics.DrawString("Mr(y) = " & Format(mCC.B1_Muy, "##,##0.00"), PrintFont, Brushes.Black, C5, y)
         e.Graphics.DrawString(Momentunits, PrintFont, Brushes.Black, C7, y)
+        PrintFont.Dispose() : FontBold.Dispose()
 
     End Sub
     Private Sub PrintSectionData(e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -783,6 +797,7 @@ Public Class frmAISC360_16_Tee
         e.Graphics.DrawString("Bottom (stem)", PrintFont, Brushes.Black, Lf, y)
         e.Graphics.DrawString(Format(mS.xbar, "###0.0 "), PrintFont, Brushes.Black, C4, y)
         y = y + 2 * LineHeight
+        PrintFont.Dispose() : FontBold.Dispose()
 
     End Sub
 
@@ -858,6 +873,7 @@ Public Class frmAISC360_16_Tee
             End If
 
         End With
+        PrintFont.Dispose() : FontBold.Dispose() : FontBoldItal.Dispose()
 
     End Sub
 
