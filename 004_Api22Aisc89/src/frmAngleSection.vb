@@ -251,6 +251,8 @@ Partial Friend Class frmAngleSection
         e.Graphics.DrawString(Footer1, FontSMALL, Brushes.Black, x1, y) : y = y + LineHeightNormal
         e.Graphics.DrawString(Footer2, FontSMALL, Brushes.Black, x1, y) : y = y + LineHeightNormal
         e.Graphics.DrawString(Footer3, FontSMALL, Brushes.Black, x1, y)
+        FontSMALL.Dispose()
+        FontTITLE.Dispose()
 
     End Sub
 
