@@ -43,6 +43,7 @@ Partial Friend Class frmMain
         Dim fnum As Short = FreeFile()
         Dim line, msg As String
         FileOpen(fnum, fname, OpenMode.Input)
+        Try
         line = LineInput(fnum)
         ' The first line is only a format marker and needs to contain "AISC 9th". Answering Yes
         ' reads the rest in the same fixed order anyway, so a file from another layout fills the
@@ -104,6 +105,10 @@ Partial Friend Class frmMain
         mLoadUnits = LineInput(fnum).Trim
         mDesignMethod = LineInput(fnum).Trim
         mAllowSF = LineInput(fnum).Trim
+        Catch
+            FileClose(fnum)
+            Throw
+        End Try
 
         FileClose(fnum)
         m_MruList.Add(fname)
@@ -189,12 +194,17 @@ Partial Friend Class frmMain
         'SORT OUT THE SECTION LISTS AND DATA FILE HERE:
         Dim sDatafileName As String = ""
         Dim ans As Integer
+        Dim bError As Boolean
         '1. GET THE DATA FILENAME FOR THE CHOSEN LISTED SECTION:
         sDatafileName = SectionsListBoxSelected(Combo_sect.Text, dlgOpen)
         '2. READ THE DATA FILE FOR THE CHOSEN SECTION LIST:
         ' (Reading the data input file here reduces the number of
         '   MULTIPLE ACTIONS to one - see later) 
-        Read_Input_File(sDatafileName, dlgOpen, False)
+        Read_Input_File(sDatafileName, dlgOpen, bError)
+        If bError Then
+            MessageBox.Show("The section data file could not be read.", mTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         ' 3. LOAD THE LISTBOXES FOR THE CHOSEN TABLES
         Me.mSelectedShape = "ALL"
