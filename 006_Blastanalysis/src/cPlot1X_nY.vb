@@ -38,6 +38,8 @@ Friend Class cPlot1X_nY
     Private mXLowerBound As Double
     Private mYUpperBound As Double
     Private mYLowerBound As Double
+    Private mHaveYUpperBound As Boolean
+    Private mHaveYLowerBound As Boolean
     Private mPointsToPlot(,) As Double
     Private mHavePointsToPlot As Boolean
     Private mPlotOrigin As Boolean
@@ -263,11 +265,13 @@ Friend Class cPlot1X_nY
     Public WriteOnly Property YUpperBound As Double
         Set(value As Double)
             mYUpperBound = value
+            mHaveYUpperBound = True
         End Set
     End Property
     Public WriteOnly Property YLowerBound As Double
         Set(value As Double)
             mYLowerBound = value
+            mHaveYLowerBound = True
         End Set
     End Property
     Public WriteOnly Property FontSizeTitle As Single
@@ -369,6 +373,10 @@ Friend Class cPlot1X_nY
         Else
             ' en is a Static local and is never reset, so each call adds a new series number.
             ' Series n is drawn with mPens(n) and labelled by mKeyArray(n).
+            If en >= YLIMIT Then
+                MsgBox("cGraphplotter.Yarray: Upper limit of Yarrays exceeded", MsgBoxStyle.Critical, "ERROR")
+                Exit Sub
+            End If
             en = en + 1
             mYcount = en
             If en = 1 Then
@@ -449,11 +457,11 @@ Friend Class cPlot1X_nY
             Next
         Next
         'Possibility to force any desired Y range by specifying YUpperBound, YLowerBound
-        If Not IsNothing(mYUpperBound) Then
+        If mHaveYUpperBound Then
             ' The bounds can only widen the data range, never narrow it.
             If mYUpperBound > mMaximumY Then mMaximumY = mYUpperBound
         End If
-        If Not IsNothing(mYLowerBound) Then
+        If mHaveYLowerBound Then
             If mYLowerBound < mMinimumY Then mMinimumY = mYLowerBound
         End If
         If mPlotTicksPrimaryY Then
@@ -513,7 +521,10 @@ Friend Class cPlot1X_nY
         'PlotLeft is at Xmin. PlotYtop is at value Y = 0.
         Dim SpanX As Double, SpanY As Double, xVal As Double, Yval As Double
 
-        If Ploterror = True Then Exit Sub
+        If Ploterror = True Then
+            TextFont.Dispose() : blackBrush.Dispose() : CrossPen.Dispose() : CircleContext.Dispose() : LineContext.Dispose() : XaxisPen.Dispose()
+            Exit Sub
+        End If
         SpanX = mMaximumX - mMinimumX
         SpanY = mMaximumY - mMinimumY
         xVal = xWhole * (1 - 2 * mBorderX) / SpanX
@@ -522,14 +533,14 @@ Friend Class cPlot1X_nY
         ' Worked example: width 500, BorderX 0.1, X from -10 to 40 gives xVal = 500*0.8/50 = 8 and
         ' mXleft = 50 + 80 = 130. So x = -10 lands at pixel 50 and x = 40 at 130 + 320 = 450,
         ' leaving a 50 pixel border on each side.
-        mXleft = xWhole * mBorderX + System.Math.Abs(xVal * System.Math.Min(0, mMinimumX))
+        mXleft = xWhole * mBorderX - xVal * mMinimumX
         ' mXright is the surface width less mXleft, not the right end of the data. Then (mXright -
         ' mXleft)/2 is the surface centre in translated coordinates, which PlotLabels uses to
         ' centre the title and X caption.
         mXright = xWhole - mXleft
         ' mYtop is the pixel row of Y = 0, found the same way as mXleft but from the top using the
-        ' largest positive Y.
-        mYtop = yWhole * mBorderY + System.Math.Abs(Yval * System.Math.Max(0, mMaximumY))
+        ' largest Y.
+        mYtop = yWhole * mBorderY + Yval * mMaximumY
         mYbottom = yWhole - mYtop
         'THICK CLASS FEATURE
         mScaleX = xVal
@@ -573,7 +584,7 @@ Friend Class cPlot1X_nY
                         .DrawEllipse(mPens(Yref), xCurrent - xSpacing, yCurrent - xSpacing, CircleDiameter, CircleDiameter)
                         'This is to prevent the last point from vanishing under the x vertical line or x axis when the last point is plotted
                         If Xref = UBound(mXarray) - 1 Then
-                            .DrawEllipse(mPens(Yref), xCurrent - xSpacing, yCurrent - xSpacing, CircleDiameter, CircleDiameter)
+                            .DrawEllipse(mPens(Yref), xNext - xSpacing, yNext - xSpacing, CircleDiameter, CircleDiameter)
                         End If
                     End If
                 Next
@@ -607,6 +618,7 @@ Friend Class cPlot1X_nY
         Catch ex As Exception
 
         End Try
+        TextFont.Dispose() : blackBrush.Dispose() : CrossPen.Dispose() : CircleContext.Dispose() : LineContext.Dispose() : XaxisPen.Dispose()
 
     End Sub
     Private Sub PlotAxes(ByVal wid As Single, ByVal hgt As Single, ByVal skaleX As Double, ByVal skaleY As Double)
@@ -680,16 +692,23 @@ Friend Class cPlot1X_nY
             'Plot the y axis
             If mPlotTicksPrimaryY Then
                 'Need major ticks
-                tickNumber0X = CInt(mMinimumX / mTickIntervalPrimaryX)
-                tickNumber1X = CInt(mMaximumX / mTickIntervalPrimaryX) + 1
+                If mTickIntervalPrimaryX <> 0 Then
+                    tickNumber0X = CInt(mMinimumX / mTickIntervalPrimaryX)
+                    tickNumber1X = CInt(mMaximumX / mTickIntervalPrimaryX) + 1
+                End If
                 tickNumber0Y = CInt(mMinimumY / mTickIntervalPrimaryY)
                 tickNumber1Y = CInt(mMaximumY / mTickIntervalPrimaryY) + 1
                 'Plot the major (primary) ticks (labels) and the primary tick gridlines
                 For i = tickNumber0Y To tickNumber1Y
                     lidxZ = CSng((-i) * skaleY * (mTickIntervalPrimaryY))
                     Dim lidx1 As Single
-                    lidx = CSng(skaleX * (mTickIntervalPrimaryX) * tickNumber0X)
-                    lidx1 = CSng(skaleX * (mTickIntervalPrimaryX) * tickNumber1X)
+                    If mTickIntervalPrimaryX <> 0 Then
+                        lidx = CSng(skaleX * (mTickIntervalPrimaryX) * tickNumber0X)
+                        lidx1 = CSng(skaleX * (mTickIntervalPrimaryX) * tickNumber1X)
+                    Else
+                        lidx = CSng(skaleX * mMinimumX)
+                        lidx1 = CSng(skaleX * mMaximumX)
+                    End If
                     mPlotObject.DrawLine(Pens.LightGray, lidx, lidxZ, lidx1, lidxZ)
                     TickLabel = CStr(i * mTickIntervalPrimaryY)
                     sizeText = mPlotObject.MeasureString(TickLabel, TextFont)
@@ -719,6 +738,8 @@ Friend Class cPlot1X_nY
                 mMaxYaxisYcoord = mMaximumY
             End If
         End If 'Finished drawing y axis
+        TextFont.Dispose() : blackBrush.Dispose() : redBrush.Dispose() : grayBrush.Dispose()
+        lightGrayPen.Dispose() : XaxisPen.Dispose()
 
     End Sub
     ' Draw the graph's labels
@@ -781,6 +802,7 @@ Friend Class cPlot1X_nY
                 .RotateTransform(90)
             End If
         End With
+        titleFont.Dispose() : xAxisFont.Dispose() : yAxisFont.Dispose()
     End Sub
     ''' <summary>
     ''' This picks a tick spacing of 0.1, 0.2, 0.25, 0.5 or 1 times a power of ten that gives about
