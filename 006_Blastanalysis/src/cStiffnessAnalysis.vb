@@ -329,11 +329,11 @@ Friend Class cStiffnessAnalysis
             ' Evaluate the joint loading vector
             y = ((3 * NLD(t, 1)) - 3 + NLD(t, 2))
             y = FR(y)
-            ' Assigned, not added: a second load on the same node and direction replaces the
-            ' first. This loop must come before the member loads, which add into BB. A load on a
+            ' Added, not assigned: loads on the same node and direction sum. The member loads
+            ' below also add into BB. A load on a
             ' restrained direction goes to BB(0) and shows up only when it is subtracted in the
             ' support reactions below.
-            BB(y) = NLD(t, 3)       ' Add the nodal loading into the loading matrix
+            BB(y) = BB(y) + NLD(t, 3)       ' Add the nodal loading into the loading matrix
         Next t
 
         For t = 1 To ML
@@ -558,6 +558,7 @@ Friend Class cStiffnessAnalysis
             '------------------------------------------------------------------------------
             ' <Solve the equations>=
             a = DD(t, 1)
+            If (a = 0.0#) Then GoTo Solve_Err
             On Error GoTo Solve_Err
             ' Normalize the equation by the diagonal coefficient
             For y = 1 To E1
