@@ -70,6 +70,8 @@ Partial Public Class frmMain_117
         If General1.PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then
             y = 180.0#
         Else
+            Font.Dispose()
+            FontBold.Dispose()
             Exit Sub
         End If
         e.Graphics.DrawString("SDOF oscillator.", FontBold, Brushes.Black, x0, y)
@@ -130,6 +132,8 @@ Partial Public Class frmMain_117
         ' This reuses the first chart's rectangle, so the second chart gets the same Y, width and
         ' a height taken from picResults_0's aspect ratio.
         e.Graphics.DrawImage(picResults_1.Image, bRectf)
+        Font.Dispose()
+        FontBold.Dispose()
     End Sub
 
     ''' <summary>
@@ -286,6 +290,8 @@ Partial Public Class frmMain_117
             If General1.PrintCalcSheetHeaderNET(mRegisteredUser, e, False) Then
                 y = 180.0#
             Else
+                Font.Dispose()
+                FontBold.Dispose()
                 Exit Sub
             End If
             iStart = 0
@@ -348,8 +354,12 @@ Partial Public Class frmMain_117
                 ' state carried between pages.
                 mNextTableRow = i + 1
                 PageCount = PageCount + 1
+                Font.Dispose()
+                FontBold.Dispose()
                 Exit Sub
             End If
         Next
+        Font.Dispose()
+        FontBold.Dispose()
     End Sub
 End Class
