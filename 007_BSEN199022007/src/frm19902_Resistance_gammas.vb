@@ -100,9 +100,17 @@ Public Class frm19902_Resistance_gammas
     ''' </summary>
     Private Sub cmdApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdApply.Click
         If mIsJoint Then
+            If mGammaRj <= 0 Or mGammaRq <= 0 Then
+                MsgBox("Resistance factors must be numbers greater than zero.", MsgBoxStyle.Exclamation, Me.Text)
+                Exit Sub
+            End If
             frmCallingForm.GammaRj = mGammaRj
             frmCallingForm.GammaRq = mGammaRq
         Else
+            If mGammaRt <= 0 Or mGammaRc <= 0 Or mGammaRb <= 0 Or mGammaRv <= 0 Or mGammaRh <= 0 Then
+                MsgBox("Resistance factors must be numbers greater than zero.", MsgBoxStyle.Exclamation, Me.Text)
+                Exit Sub
+            End If
             With frmCallingForm
                 .GammaRt = mGammaRt
                 .GammaRc = mGammaRc
