@@ -159,9 +159,9 @@ Friend Class frmHydroData
 
     Private Sub frmHydroData_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         mHydroCapForceIsInPd = False
-        ' This runs when the form first loads and sets the units to UK, overriding any value given
+        ' This runs when the form first loads and sets the units to UK, unless a value was given
         ' to InputUnits before then.
-        mUnits = "UK"
+        If mUnits = "" Then mUnits = "UK"
 
         ' Kept in step with the designer's default text of "1.3" in txtGammafG1.
         mGammafG1 = 1.3
@@ -196,10 +196,12 @@ Friend Class frmHydroData
         End If
         ' A thickness of 0 means the part was not entered, so the minimum is only checked once a
         ' value is given.
-        If mRingtw > 0 And mRingtw < 10 Then
+        Dim MinT As Double = 10
+        If mUnits <> "UK" Then MinT = 10 / 25.4
+        If mRingtw > 0 And mRingtw < MinT Then
             mFault = "Web thickness < 10mm"
         End If
-        If mRingTf > 0 And mRingTf < 10 Then
+        If mRingTf > 0 And mRingTf < MinT Then
             mFault = "Flange thickness < 10mm"
         End If
 
