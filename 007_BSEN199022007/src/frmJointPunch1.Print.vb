@@ -245,6 +245,9 @@ Partial Public Class frmJointPunch1
         yPos += lineHeight
         e.Graphics.DrawString(General1.Footer3, PrintFont, Brushes.Black, startX, yPos)
         yPos += lineHeight
+        PrintFont.Dispose()
+        PrintFontB.Dispose()
+        PrintFontBU.Dispose()
 
 
     End Sub
