@@ -219,10 +219,19 @@ Partial Public Class frmJointPunch1
 
             ' The picture is only replaced if the polygon fills without error. Otherwise the
             ' previous sketch stays.
+            Dim oldImage As Image = pic.Image
             pic.Image = bm
+            If oldImage IsNot Nothing AndAlso oldImage IsNot bm Then oldImage.Dispose()
 
         Catch ex As Exception
-
+            If pic.Image IsNot bm Then bm.Dispose()
+        Finally
+            gr.Dispose()
+            penline.Dispose()
+            pensect.Dispose()
+            chordfont.Dispose()
+            brush1.Dispose()
+            brush2.Dispose()
         End Try
     End Sub
 #End Region
