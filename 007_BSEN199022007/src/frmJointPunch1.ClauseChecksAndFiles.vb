@@ -36,10 +36,10 @@ Partial Public Class frmJointPunch1
         HaveError = False
         If mChordD = 0 Or mChordTnom = 0 Then
             DisplayError("Chord data incomplete") : HaveError = True
-        ElseIf mHaveChordCan Then
-            If mChordTcan = 0 Then DisplayError("Chord can data incomplete") : HaveError = True
-        Else
-            If mBraceD = 0 Or mBraceT = 0 Then DisplayError("Brace data incomplete") : HaveError = True
+        ElseIf mHaveChordCan And mChordTcan = 0 Then
+            DisplayError("Chord can data incomplete") : HaveError = True
+        ElseIf mBraceD = 0 Or mBraceT = 0 Then
+            DisplayError("Brace data incomplete") : HaveError = True
         End If
         ' Stop here while geometry is incomplete, so the ratio and comparison checks below never
         ' run on missing diameters or thicknesses.
@@ -294,6 +294,7 @@ Partial Public Class frmJointPunch1
         data_file = FreeFile()
         FileOpen(data_file, fname, OpenMode.Input)
 
+        Try
         temp = LineInput(data_file)
         temp = LineInput(data_file)
 
@@ -354,10 +355,13 @@ Partial Public Class frmJointPunch1
         temp = LineInput(data_file)
         txtInput_3.Text = temp
 
-        FileClose(data_file)
-
         ' Add to MRU list.
         m_MruList.Add(fname)
+        Catch ex As Exception
+            DisplayError("Data file could not be read")
+        Finally
+            FileClose(data_file)
+        End Try
     End Sub
     Private Sub DisplayPassFail(ByRef lbl As System.Windows.Forms.Label, ByRef IR_actual As Double, ByRef IR_limit As Double)
         ' -99.0 marks a ratio with no result and hides the indicator.
