@@ -24,8 +24,8 @@ Partial Friend Class frmMain
 					' Converts square inches to square metres; 1 in² = 0.00064516 m², since
 					' 0.0254² = 0.00064516.
 					.SectionArea = mS.Area * 0.00064516
-					.SectionIxx = mS.Ixx * 0.00064516
-					.SectionIyy = mS.Iyy * 0.00064516
+					.SectionIxx = mS.Ixx * 0.00064516 * 0.00064516
+					.SectionIyy = mS.Iyy * 0.00064516 * 0.00064516
 				Case "mm"
 					' Divides mm² by 10^6 and mm^4 by 10^12, so an area of 5000 mm² is passed as
 					' 0.005 m².

@@ -117,6 +117,22 @@ Public Class MemberCheckTests
     End Sub
 
     <Fact>
+    Public Sub UsUnitsGivenBeforeShowGiveTheWaveLengthInFeet()
+        Using h As New frmHydroData
+            ' as cmdHydroData does with a file in US units: units first, then the dialog opens
+            h.InputUnits = "US"
+            h.Show()
+            h.txtInput_0.Text = "328.08" : h.txtInput_2.Text = "65.616" : h.txtPeriod.Text = "12"   '100 m, 20 m
+            Click(h, "cmdCalcLength_Click")
+            Dim w As New cWaterWaveCalculations
+            w.StillWaterDepth = 100 : w.WaveHeight = 20 : w.WavePeriod = 12
+            w.CalculateWaveData()
+            Assert.Equal(Format(w.WaveLength * 3.2808, "0"), h.txtInput_3.Text)
+            Assert.Equal("length    (ft)", h.lblGeneral_5.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ResistanceFactorScalesTheCompressionTerms()
         Dim f As frmMain = MainWithCHS(508, 12.5)
         Loads(f, "10000", "2000", "200", "0")
@@ -168,6 +184,35 @@ Public Class MemberCheckTests
         Assert.Equal("0.05", f.lblVy_IR.Text)
         f.txtInput_6.Text = ""
         File.Delete(fname)
+    End Sub
+
+    <Fact>
+    Public Sub UsFileGivesTheBeamAnalysisIxxInM4()
+        Dim fname As String = Path.Combine(Path.GetTempPath(), "member007_us.txt")
+        Dim f As frmMain = MainWithCHS(508, 12.5)
+        f.GetType().GetProperty("m_MruList", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(f, New cMruList("BSEN_19902_test", "frmMainMRU", f.mnuFileM, 5), Nothing)
+        Loads(f, "10000", "2000", "200", "0")
+        CallPrivate(f, "SaveData", fname)
+        ' the same data saved with US units (units line 5th from the end) opens as an inch section
+        Dim lines() As String = File.ReadAllLines(fname)
+        lines(lines.Length - 5) = "US"
+        File.WriteAllLines(fname, lines)
+        Try
+            CallPrivate(f, "m_MruList_OpenFile", fname)
+            Assert.Equal("inch", f.SectionObject.Units)
+            Click(f, "cmdBeamAnalysis_Click")
+            Using b As frmBeamAnalysisUnits = Application.OpenForms.OfType(Of frmBeamAnalysisUnits)().Last()
+                b.txtSpan.Text = "6"
+                b.dgvLoads.Rows.Add("UDL", "10", "", "", "")
+                Click(b, "cmdAnalyse_Click")
+                ' the beam form works in m: I = Ixx x 0.0254^4 m4, delta = 5 w L^4 / (384 E I), E = 2.1E8 kN/m2
+                Dim I As Double = f.SectionObject.Ixx * 0.0254 ^ 4
+                Assert.Equal(1.0, CType(Member(b, "mBA"), cBeamAnalysis).MaxDeflection / (5 * 10 * 6 ^ 4 / (384 * 210000000.0 * I)), 3)
+            End Using
+        Finally
+            SetField(f, "mLoadUnits", "UK")
+            File.Delete(fname)
+        End Try
     End Sub
 
     <Fact>
