@@ -25,11 +25,13 @@ Friend Class frmPlotSection
     End Sub
 
     Private Sub frmPlotSection_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
-        ' A redraw needs both form dimensions above 300. A smaller dimension is set back to 300,
+        ' A redraw needs both form dimensions at least 300. A smaller dimension is set back to 300,
         ' which raises Resize again.
         If mIsLoaded Then
-            If Me.Width > 300 And Me.Height > 300 Then
+            If Me.Width >= 300 And Me.Height >= 300 Then
+                Dim oldImage As Image = picSection.Image
                 picSection.Image = DrawSectionBMP(True, picSection.Width, picSection.Height)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
             Else
                 If Me.Width < 300 Then Me.Width = 300
                 If Me.Height < 300 Then Me.Height = 300
@@ -161,9 +163,9 @@ Friend Class frmPlotSection
 
             Case "O"
 
-                ' For a tube Depth is the outer diameter (it is labelled OD below), and only the
-                ' picture width sets the scale.
-                s_plot_per = (percentageOfDepth * wid) / (ms.Depth)
+                ' For a tube Depth is the outer diameter (it is labelled OD below), and the
+                ' smaller picture dimension sets the scale.
+                s_plot_per = (percentageOfDepth * Math.Min(wid, hgt)) / (ms.Depth)
 
         End Select
 
@@ -435,6 +437,7 @@ Friend Class frmPlotSection
                     g.DrawString("ID > OD", font_plot, font_brush, 0, 0)
                     font_brush.Dispose()
                 End If
+                pen1.Dispose()
 
 
         End Select
@@ -541,7 +544,7 @@ Friend Class frmPlotSection
                 g.DrawLine(pen_dim, x1, y1 - 2, x2, y2 + 2)
                 g.DrawLine(pen_dim, x1 - 2, y1, x1 + 2, y1)
                 g.DrawLine(pen_dim, x2 - 2, y2, x2 + 2, y2)
-                szd = g.MeasureString(ms.Tflange1.ToString("0.00"), font_plot, szd)
+                szd = g.MeasureString(ms.Tflange1.ToString("0.00"), font_plot)
                 x1 += 5
                 y1 = (y1 + y2) / 2 - szd.Height / 2
                 g.DrawString(ms.Tflange1.ToString("0.00"), font_plot, Brushes.Black, x1, y1)
@@ -557,7 +560,7 @@ Friend Class frmPlotSection
                 g.DrawLine(pen_dim, x1 - 2, y1, x2 + 2, y1)
                 g.DrawLine(pen_dim, x1, y1 + 2, x1, y1 - 2)
                 g.DrawLine(pen_dim, x2, y1 + 2, x2, y1 - 2)
-                szd = g.MeasureString(ms.Bflange2.ToString("0.00"), font_plot, szd)
+                szd = g.MeasureString(ms.Bflange2.ToString("0.00"), font_plot)
                 If ms.Shape = "[" Then
                     x1 = 0 + Xregion + (bflange2_plot - szd.Width) / 2
                 Else
@@ -579,7 +582,7 @@ Friend Class frmPlotSection
                 g.DrawLine(pen_dim, x1, y1 + 2, x2, y2 - 2)
                 g.DrawLine(pen_dim, x1 - 2, y1, x1 + 2, y1)
                 g.DrawLine(pen_dim, x2 - 2, y2, x2 + 2, y2)
-                szd = g.MeasureString(ms.Tflange2.ToString("0.00"), font_plot, szd)
+                szd = g.MeasureString(ms.Tflange2.ToString("0.00"), font_plot)
                 x1 += 5
                 y1 = (y1 + y2) / 2 - szd.Height / 2
                 g.DrawString(ms.Tflange2.ToString("0.00"), font_plot, Brushes.Black, x1, y1)
@@ -606,7 +609,7 @@ Friend Class frmPlotSection
                     x2 = 0 + Xregion + web_plot / 2
                 End If
                 g.DrawLine(pen_arrow, x1, y1, x2, y2)
-                szd = g.MeasureString(ms.tweb.ToString("0.00"), font_plot, szd)
+                szd = g.MeasureString(ms.tweb.ToString("0.00"), font_plot)
                 g.DrawString(Format(ms.tweb, "0.00"), font_plot, Brushes.Black, x1 + 5, y1 - szd.Height / 2)
 
                 ' y-bar of channel
@@ -626,7 +629,7 @@ Friend Class frmPlotSection
                     g.DrawLine(pen_dim, x1, y1 - 2, x1, y2 + 12)
                     x1 = 0 + Xregion - web_plot / 2 - 20
                     y1 = 0 + Yregion - depth_plot / 4
-                    szd = g.MeasureString(ms.ybar.ToString("0.00"), font_plot, szd)
+                    szd = g.MeasureString(ms.ybar.ToString("0.00"), font_plot)
                     g.DrawString(Format(ms.ybar, "0.00"), font_plot, Brushes.Black, x1 - szd.Width - 10, y1)
                 End If
 
@@ -640,7 +643,7 @@ Friend Class frmPlotSection
                 g.DrawLine(pen_dim, x1, y1 - 2, x2, y2 + 2)
                 g.DrawLine(pen_dim, x1 - 2, y1, x1 + 2, y1)
                 g.DrawLine(pen_dim, x1 - 2, y2, x1 + 2, y2)
-                szd = g.MeasureString(ms.xbar.ToString("0.00"), font_plot, szd)
+                szd = g.MeasureString(ms.xbar.ToString("0.00"), font_plot)
                 g.DrawString(Format(ms.xbar, "0.00"), font_plot, Brushes.Black, x1 - szd.Width - 10, (y1 + y2) / 2 - szd.Height / 2)
 
                 ' depth
@@ -651,9 +654,25 @@ Friend Class frmPlotSection
                 g.DrawLine(pen_dim, x1, y1 - 2, x2, y2 + 2)
                 g.DrawLine(pen_dim, x1 - 2, y1, x1 + 2, y1)
                 g.DrawLine(pen_dim, x1 - 2, y2, x1 + 2, y2)
-                szd = g.MeasureString(ms.Depth.ToString("0.00"), font_plot, szd)
+                szd = g.MeasureString(ms.Depth.ToString("0.00"), font_plot)
                 g.DrawString(Format(ms.Depth, "0.00"), font_plot, Brushes.Black, x1 - szd.Width - 20, (y1 + y2) / 2 - szd.Height / 2)
         End Select
+
+        g.Dispose()
+        pen_base.Dispose()
+        pen_plot_rflat.Dispose()
+        pen_datum.Dispose()
+        pen_datum_y.Dispose()
+        pen_web_outline.Dispose()
+        pen_dim.Dispose()
+        pen_arrow.Dispose()
+        pen_box.Dispose()
+        font_plot.Dispose()
+        font_brush.Dispose()
+        section_brush.Dispose()
+        rflat_brush.Dispose()
+        brush_plot1.Dispose()
+        brush_plot2.Dispose()
 
         Return bmp
     End Function
