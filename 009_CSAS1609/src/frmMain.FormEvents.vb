@@ -15,6 +15,7 @@ Partial Friend Class frmMain
 
         fnum = FreeFile()
         FileOpen(fnum, fname, OpenMode.Input)
+        Try
 
         ' The first line must contain "CSA_S16". Otherwise the file is closed and nothing on the
         ' form changes.
@@ -61,7 +62,7 @@ Partial Friend Class frmMain
         mFy = LineInput(fnum).Trim
 
         ' CDbl follows the current culture and throws on blank or non-numeric text, unlike the Val
-        ' used when typing, so a bad omega line aborts the restore with the file still open.
+        ' used when typing, so a bad omega line aborts the restore.
         mOmega1x = CSng(CDbl(LineInput(fnum).Trim))
         mOmega1y = CSng(CDbl(LineInput(fnum).Trim))
         mOmega2 = CSng(CDbl(LineInput(fnum).Trim))
@@ -77,6 +78,10 @@ Partial Friend Class frmMain
         mVf = LineInput(fnum).Trim
         mLoadUnits = LineInput(fnum).Trim
         mSteelThicknessCode = LineInput(fnum).Trim
+        Catch
+            FileClose(fnum)
+            Throw
+        End Try
         ' Closed before the option buttons are set, because their handlers can call PassInputData.
         ReDim p(0)
         p(0) = fnum
@@ -444,6 +449,7 @@ Partial Friend Class frmMain
 
         fnum = FreeFile()
         FileOpen(fnum, fname, OpenMode.Input)
+        Try
 
         fr = LineInput(fnum)
 
@@ -532,10 +538,10 @@ Partial Friend Class frmMain
 
         'Now read section properties
         i = 0
-        Do
+        Do While Not EOF(fnum)
 L12:
             fr = LineInput(fnum)
-            If Microsoft.VisualBasic.Left(LTrim(fr), 1) = "*" Then GoTo L12
+            If Microsoft.VisualBasic.Left(LTrim(fr), 1) = "*" Then GoTo L13
             ' The first eleven non-comment lines after Iwarping are skipped. Every later
             ' non-comment line has i = 11 and overwrites mFy from columns 10-29, because i stops
             ' counting, so the last such line in the file wins.
@@ -544,7 +550,11 @@ L12:
                 mFy = Val(Microsoft.VisualBasic.Mid(fr, 10, 20))
             End If
 L13:
-        Loop While Not EOF(fnum)
+        Loop
+        Catch
+            FileClose(fnum)
+            Throw
+        End Try
 
         ReDim p(0)
         p(0) = fnum
