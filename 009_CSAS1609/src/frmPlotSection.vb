@@ -29,10 +29,11 @@ Friend Class frmPlotSection
 
     Private Sub frmPlotSection_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         If mIsLoaded Then
-            ' Setting a dimension below 300 back to 300 raises Resize again. A dimension of
-            ' exactly 300 neither clamps nor redraws.
-            If Me.Width > 300 And Me.Height > 300 Then
+            ' Setting a dimension below 300 back to 300 raises Resize again, which then redraws.
+            If Me.Width >= 300 And Me.Height >= 300 Then
+                Dim oldImage As Image = picSection.Image
                 picSection.Image = Me.DrawSectionBMP(True, picSection.Width, picSection.Height)
+                If oldImage IsNot Nothing Then oldImage.Dispose()
             Else
                 If Me.Width < 300 Then
                     Me.Width = 300
@@ -128,8 +129,8 @@ Friend Class frmPlotSection
                     theplot = plotting_scale
                 End If
             Case "O"
-                ' The tube is scaled from the width only, since Depth is its diameter.
-                theplot = facx * dw / ms.Depth
+                ' Depth is the tube's diameter, so it is scaled from the smaller bitmap dimension.
+                theplot = facx * Math.Min(dw, dh) / ms.Depth
 
         End Select
 
@@ -298,6 +299,7 @@ Friend Class frmPlotSection
                     grPlot.DrawString("ID>OD", myfont, brush_xxyy, 0, 0)
                     brush_xxyy.Dispose()
                 End If
+                pen_stroke.Dispose()
         End Select
 
 
@@ -394,7 +396,7 @@ Friend Class frmPlotSection
                 grPlot.DrawLine(pen_xbar, xsh, ysh - 2, xb, yb + 2)
                 grPlot.DrawLine(pen_xbar, xsh - 2, ysh, xsh + 2, ysh)
                 grPlot.DrawLine(pen_xbar, xb - 2, yb, xb + 2, yb)
-                sz = grPlot.MeasureString(ms.Tflange1.ToString("0.00"), myfont, sz)
+                sz = grPlot.MeasureString(ms.Tflange1.ToString("0.00"), myfont)
                 xsh += 5
                 ysh = (ysh + yb) / 2 - sz.Height / 2
                 grPlot.DrawString(ms.Tflange1.ToString("0.00"), myfont, Brushes.Black, xsh, ysh)
@@ -412,7 +414,7 @@ Friend Class frmPlotSection
                 grPlot.DrawLine(pen_xbar, xb, ysh + 2, xb, ysh - 2)
 
 
-                sz = grPlot.MeasureString(ms.Bflange2.ToString("0.00"), myfont, sz)
+                sz = grPlot.MeasureString(ms.Bflange2.ToString("0.00"), myfont)
                 If ms.Shape = "[" Then
                     xsh = CType(xoffset + (b2 - sz.Width) / 2, Single)
                 Else
@@ -433,7 +435,7 @@ Friend Class frmPlotSection
                 grPlot.DrawLine(pen_xbar, xsh, ysh + 2, xb, yb - 2)
                 grPlot.DrawLine(pen_xbar, xsh - 2, ysh, xsh + 2, ysh)
                 grPlot.DrawLine(pen_xbar, xb - 2, yb, xb + 2, yb)
-                sz = grPlot.MeasureString(ms.Tflange2.ToString("0.00"), myfont, sz)
+                sz = grPlot.MeasureString(ms.Tflange2.ToString("0.00"), myfont)
                 xsh += 5
                 ysh = (ysh + yb) / 2 - sz.Height / 2
                 grPlot.DrawString(ms.Tflange2.ToString("0.00"), myfont, Brushes.Black, xsh, ysh)
@@ -461,7 +463,7 @@ Friend Class frmPlotSection
                 End If
 
                 grPlot.DrawLine(pen_ybar, xsh, yb, xb, ysh)
-                sz = grPlot.MeasureString(ms.tweb.ToString("0.00"), myfont, sz)
+                sz = grPlot.MeasureString(ms.tweb.ToString("0.00"), myfont)
                 grPlot.DrawString(Format(ms.tweb, "0.00"), myfont, Brushes.Black, xsh + 5, yb - sz.Height / 2)
 
                 'print the distance to the shear center and the shear center location.
@@ -486,7 +488,7 @@ Friend Class frmPlotSection
                     grPlot.DrawLine(pen_xbar, xsh, ysh - 2, xsh, ysh + 12)
                     xsh = CType(xoffset - tw / 2 - 20, Single)
                     yb = CType(yoffset - td / 4, Single)
-                    sz = grPlot.MeasureString(ms.rsc_y.ToString("0.00"), myfont, sz)
+                    sz = grPlot.MeasureString(ms.rsc_y.ToString("0.00"), myfont)
 
                     grPlot.DrawString(Format(ms.rsc_y, "0.00"), myfont, Brushes.Black, xsh - sz.Width - 10, yb)
 
@@ -502,7 +504,7 @@ Friend Class frmPlotSection
                 grPlot.DrawLine(pen_xbar, xsh, yb - 2, xb, ysh + 2)
                 grPlot.DrawLine(pen_xbar, xsh - 2, yb, xsh + 2, yb)
                 grPlot.DrawLine(pen_xbar, xsh - 2, ysh, xsh + 2, ysh)
-                sz = grPlot.MeasureString(ms.xbar.ToString("0.00"), myfont, sz)
+                sz = grPlot.MeasureString(ms.xbar.ToString("0.00"), myfont)
                 grPlot.DrawString(Format(ms.xbar, "0.00"), myfont, Brushes.Black, xsh - sz.Width - 10, (yb + ysh) / 2 - sz.Height / 2)
 
                 ' This position uses sz from the xbar label measured just above, so the depth
@@ -515,11 +517,26 @@ Friend Class frmPlotSection
                 grPlot.DrawLine(pen_xbar, xsh, yb - 2, xb, ysh + 2)
                 grPlot.DrawLine(pen_xbar, xsh - 2, yb, xsh + 2, yb)
                 grPlot.DrawLine(pen_xbar, xsh - 2, ysh, xsh + 2, ysh)
-                sz = grPlot.MeasureString(ms.Depth.ToString("0.00"), myfont, sz)
+                sz = grPlot.MeasureString(ms.Depth.ToString("0.00"), myfont)
                 grPlot.DrawString(Format(ms.Depth, "0.00"), myfont, Brushes.Black, xsh - sz.Width - 20, (yb + ysh) / 2 - sz.Height / 2)
 
         End Select
 
+
+        pen_dimension1.Dispose()
+        pen_axis.Dispose()
+        pen_axis_y.Dispose()
+        pen_outline.Dispose()
+        pen_xbar.Dispose()
+        pen_ybar.Dispose()
+        crossline_pen_shown.Dispose()
+        brush_xxyy.Dispose()
+        brush_section.Dispose()
+        brush_circle.Dispose()
+        brush_plot.Dispose()
+        brush_hole.Dispose()
+        myfont.Dispose()
+        grPlot.Dispose()
 
         ' The caller owns the new bitmap; both callers assign it straight to picSection.Image.
         DrawSectionBMP = bmp
