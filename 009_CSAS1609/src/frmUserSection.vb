@@ -212,12 +212,16 @@ Public Class frmUserSection
                 Me.txtIn_2.Text = s.Bflange1
                 Me.txtIn_3.Text = s.Tflange1
                 Me.txtIn_4.Text = s.tweb
-                ' A zero spacing leaves box 12 with whatever it already holds.
+                ' A zero spacing clears box 12.
                 If s.WebStiffenerCentres > 0 Then
                     Me.txtIn_12.Text = s.WebStiffenerCentres
+                Else
+                    Me.txtIn_12.Text = ""
                 End If
             Case Else : '"unknown"
         End Select
+        ' A shape change empties the combo text, so the chosen description is put back.
+        Me.cboPreviousSections.Text = mUserDescription
         s = Nothing
 
     End Sub
@@ -397,6 +401,7 @@ Public Class frmUserSection
                 ' box gives 0.172 and a drawn circle of about 86.
                 scalefac = CSng(scale * wid / depth)
         End Select
+        If Single.IsInfinity(scalefac) Then scalefac = 0
 
         'Set basic dims to scale
         mY = scalefac * depth
@@ -491,8 +496,17 @@ Public Class frmUserSection
                     font.Dispose()
                     fontBrush.Dispose()
                 End If
+                penBlack1.Dispose()
         End Select
 
+        p8.Dispose()
+        font.Dispose()
+        fontBrush.Dispose()
+        brushBlack.Dispose()
+        brushRed.Dispose()
+        brushGreen.Dispose()
+        brushWhite.Dispose()
+        g.Dispose()
         Return BMP1
 
         '------ERROR HANDLER-----
@@ -506,7 +520,7 @@ DrawSectionBMP_Load_Error:
     Private Sub frmUserSection_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         mLoadingForm = True
         mcPreviousSections = New Collection
-        mUnits = "mm"
+        If Me.optUnits_inch.Checked Then mUnits = "in" Else mUnits = "mm"
 
         ' The designer checks optShape_UB while IsInitializing is True, so its handler exits then.
         ' This call sets the I-shape state and draws the first preview.
@@ -551,7 +565,7 @@ DrawSectionBMP_Load_Error:
 
         SetScreen()
 
-        Pic_draw.Image = DrawSectionBMP(Me.Pic_draw.Width, Me.Pic_draw.Height)
+        ShowPreview()
 
     End Sub
 
@@ -561,14 +575,20 @@ DrawSectionBMP_Load_Error:
         If IsInitializing Then Exit Sub
         Select Case index
             Case 1, 2
-                Pic_draw.Image = DrawSectionBMP(Me.Pic_draw.Width, Me.Pic_draw.Height)
+                ShowPreview()
 
             Case 3, 4
                 ' Boxes 3 and 4 are hidden for a pipe and play no part in its drawing.
-                If mSectionShape <> "O" Then Pic_draw.Image = DrawSectionBMP(Me.Pic_draw.Width, Me.Pic_draw.Height)
+                If mSectionShape <> "O" Then ShowPreview()
 
         End Select
 
+    End Sub
+
+    Private Sub ShowPreview()
+        Dim oldImage As Image = Pic_draw.Image
+        Pic_draw.Image = DrawSectionBMP(Me.Pic_draw.Width, Me.Pic_draw.Height)
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
     'Set screen text
