@@ -290,8 +290,7 @@ Module modSectionPropertiesData
             'resize arrays and reopen the temp file
             ReDim mSectionIDArray(tmp - 1)
             ReDim mData(tmp - 1, 14)
-            ' mcSections is not rebuilt in this routine, so after it returns the collection
-            ' can still describe an earlier file.
+            ' mcSections is rebuilt from these arrays once the temp file has been read.
             FileOpen((fnWrite), fnTemp, OpenMode.Input)
             i = 0
             Do
@@ -325,6 +324,9 @@ Module modSectionPropertiesData
             i = i - 1
             'close the files
             FileClose((fnWrite))
+
+            'now populate the collection with properties
+            GenerateCollection()
         End If
         ' Runs on both branches, and both handles are already closed by this point.
         Kill(fnTemp)
@@ -409,9 +411,9 @@ Module modSectionPropertiesData
                     Else
                         s.rsc_y = s.ybar 'Assume Shear Center is at Centriod
                     End If
-                    ' The extreme fibre is the flange tip farther from rsc_y. For example,
-                    ' breadth 90 and rsc_y 25 divide Iminor by 65.
-                    s.Zminor = s.Iminor / Math.Max(s.rsc_y, s.Bflange - s.rsc_y)
+                    ' The extreme fibre is the flange tip farther from ybar. For example,
+                    ' breadth 90 and ybar 25 divide Iminor by 65.
+                    s.Zminor = s.Iminor / Math.Max(s.ybar, s.Bflange - s.ybar)
                 Else
                     s.Zminor = s.Iminor / (0.5 * s.Bflange1)
                 End If

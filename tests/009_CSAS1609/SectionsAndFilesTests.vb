@@ -135,4 +135,42 @@ Public Class SectionsAndFilesTests
         Assert.Equal("Plated 400x200", plot.Text)
         plot.Close()
     End Sub
+
+    ' Two sections saved on the user-section screen, a box "Box" with web stiffeners at 1500 and a
+    ' channel "Rail" without: picking "Box" and then "Rail" from the list hands back "Rail" unstiffened.
+    <Fact>
+    Public Sub SavedUserSectionComesBackWithItsOwnNameAndSpacing()
+        Dim f = MainForm("W 12x50 ", "350")
+        Using u As New frmUserSection
+            CallPrivate(u, "frmUserSection_Load", u, EventArgs.Empty)
+            u.CallingObject = f
+            u.optShape_RHS.Checked = True
+            u.txtIn_1.Text = "400" : u.txtIn_2.Text = "200" : u.txtIn_3.Text = "16" : u.txtIn_4.Text = "10" : u.txtIn_12.Text = "1500"
+            u.cboPreviousSections.Text = "Box"
+            Click(u, "cmdFinished_1_Click")
+            u.optShape_C.Checked = True
+            u.txtIn_1.Text = "300" : u.txtIn_2.Text = "100" : u.txtIn_3.Text = "16" : u.txtIn_4.Text = "9"
+            u.cboPreviousSections.Text = "Rail"
+            Click(u, "cmdFinished_1_Click")
+            u.cboPreviousSections.SelectedIndex = 0
+            u.cboPreviousSections.SelectedIndex = 1
+            Click(u, "cmdFinished_1_Click")
+        End Using
+        Assert.Equal("Rail", f.SectionObject.UserDescription)
+        Assert.Equal(0.0, f.SectionObject.WebStiffenerCentres)
+    End Sub
+
+    ' A user table whose channel line gives the shear-centre offset ysc = 55 mm (d 300, b 100, tw 9,
+    ' tf 16.5, Iy 5.68e6 mm4): the centroid lies ybar = (2 x 1650 x 50 + 2403 x 4.5) / 5703 = 30.83 mm
+    ' from the web back, so Zminor = Iy / (100 - 30.83) = 82.11e3 mm3 (not Iy / 55 = 103.3e3).
+    <Fact>
+    Public Sub ChannelMinorModulusIsTakenAtTheFlangeTipFromTheCentroid()
+        Dim file As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(file, "PFC 300x100x46     300   100    9 16.5   15   82.3   5.68   641         368   5860            55" & vbCrLf)
+        Dim err As Boolean
+        Read_Input_File(file, Nothing, err)
+        IO.File.Delete(file)
+        Assert.False(err)
+        Assert.Equal(82.11, SectionByID("PFC 300x100x46").Zminor / 1000.0, 2)
+    End Sub
 End Class
