@@ -186,9 +186,14 @@ Partial Friend Class frmMain
     Private Sub Combo_sect_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo_sect.SelectedIndexChanged
         Dim strFilename As String
         Dim iNum As Integer
+        Dim bError As Boolean
         strFilename = ""
         strFilename = SectionsListBoxSelected(Combo_sect.Text, dlgOpen)
-        Read_Input_File(strFilename, dlgOpen, False)
+        Read_Input_File(strFilename, dlgOpen, bError)
+        If bError Then
+            MessageBox.Show("The section data file could not be read.", mTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         mSelectedShape = "I"
 
