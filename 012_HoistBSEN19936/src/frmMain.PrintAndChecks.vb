@@ -147,7 +147,9 @@ Partial Friend Class frmMain
         theRectangle.Width = 200
         theRectangle.Height = CInt(theRectangle.Width / 5)
 
-        e.Graphics.DrawImage(DrawBeamBMP(CDbl(theRectangle.Width), CDbl(theRectangle.Height)), theRectangle)
+        Using beamBMP As Bitmap = DrawBeamBMP(CDbl(theRectangle.Width), CDbl(theRectangle.Height))
+            e.Graphics.DrawImage(beamBMP, theRectangle)
+        End Using
 
         ' Only the first true case runs. With neither flag set, no span lines are printed.
         Select Case True
@@ -296,6 +298,10 @@ Partial Friend Class frmMain
         e.Graphics.DrawString(General1.Footer2, TextFontTitle, Brushes.Black, leftMargin, CurrentYPoint)
         CurrentYPoint = CurrentYPoint + TextHeight
         e.Graphics.DrawString(General1.Footer3, TextFontTitle, Brushes.Black, leftMargin, CurrentYPoint)
+        TextFontTitle.Dispose()
+        TextFontBold.Dispose()
+        TextFontUnderline.Dispose()
+        TextSymbolFont.Dispose()
     End Sub
     ''' <summary>
     ''' The horizontal and vertical scales are compared and the smaller is used, so the sketch fits
@@ -416,6 +422,8 @@ Partial Friend Class frmMain
 
         myGr.DrawLine(myPen, myLeft, myBottom, myRight, myTop)
 
+        myPen.Dispose()
+        myGr.Dispose()
         Return myBM
     End Function
     ''' <summary>
@@ -522,8 +530,8 @@ Partial Friend Class frmMain
                 .BorderStyle = BorderStyle.None
                 .BackColor = Color.Red
                 .ForeColor = Color.White
-                ' A new bold Font is built from the label's current font on each call.
-                .Font = New Font(lbl.Font, FontStyle.Bold)
+                ' A new bold Font is built from the label's current font when it is not already bold.
+                If .Font.Style <> FontStyle.Bold Then .Font = New Font(lbl.Font, FontStyle.Bold)
                 .Visible = True
                 .Text = txt
             End With
@@ -541,7 +549,7 @@ Partial Friend Class frmMain
                 .BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
                 .BackColor = ColorTranslator.FromOle(&H80FFFF) ' RGB(255, 255, 128) '
                 .ForeColor = Color.Black
-                .Font = New Font(lbl.Font, FontStyle.Regular)
+                If .Font.Style <> FontStyle.Regular Then .Font = New Font(lbl.Font, FontStyle.Regular)
                 .Visible = True
                 .Text = txt
 
