@@ -1155,7 +1155,7 @@ exitSub:
         Else
             ans1 = 1.0# - 0.05 * mLambdaBarZ / (mCmLT - 0.25) * mNed / mNbzRd
             ans2 = 1.0# - 0.05 / (mCmLT - 0.25) * mNed / mNbzRd
-            kzy = Math.Min(ans1, ans2)
+            kzy = Math.Max(ans1, ans2)
         End If
         fnckzy = kzy
     End Function
@@ -2145,9 +2145,9 @@ exitSub:
         Dim kt As Double
         If A > 0.0# Then
             If (A / hw) < 1.0# Then
-                kt = 5.34 + 4.0# / (hw / A) ^ 2.0#
+                kt = 4.0# + 5.34 * (hw / A) ^ 2.0#
             Else
-                kt = 4.0 + 5.34 / (hw / A) ^ 2.0#
+                kt = 5.34 + 4.0# * (hw / A) ^ 2.0#
             End If
         Else
             ' With no stiffeners (spacing ≤ 0), kτ = 5.34.
@@ -2660,7 +2660,7 @@ exitSub:
             ElseIf (mS.Shape = "I") Then
                 udr.Breadth = (mS.Bflange2 - mS.tweb - 2.0# * mS.radius) / 2.0#
             Else
-                udr.Breadth = (mS.Bflange1 - mS.tweb - mS.radius) / 2.0#
+                udr.Breadth = mS.Bflange1 - mS.tweb - mS.radius
 
             End If
 
@@ -3028,7 +3028,7 @@ exitSub:
                     ' order "1" to "4", so position i is key i.
                     e = mcElements.Item(i)
                     widthEft = Math.Min(e.Breadth, Class4IntEffectiveBreadth(e))
-                    ibti = e.Length - widthEft
+                    ibti = e.Breadth - widthEft
                     bti = ibti * e.thickness
                     Area = Area - bti
                     AddCalcDetails(" element (i) = " & i & "  compression breadth =" & Format(e.Breadth, "0.0"))
@@ -3065,7 +3065,7 @@ exitSub:
                 bFlange = Math.Min(bFlange, Class4IntEffectiveBreadth(elmax) + 2.0# * mS.tweb)
             End If
         Else
-            bFlange = Math.Min(bFlange, Class4OutEffectiveBreadth(elmax) * mS.tweb)
+            bFlange = Math.Min(bFlange, Class4OutEffectiveBreadth(elmax) + mS.tweb)
         End If
         If (mS.Shape = "I") Then bFlange = 2 * bFlange
         'A004-424
@@ -3175,7 +3175,7 @@ exitSub:
                 rp = New cSectionProperties
                 rp.ReducedSection(mS.Shape, mS.Bflange, bFlange, mS.tweb, mS.Depth, mS.tweb, _
                                   mS.Tflange, be1, be2, btp)
-                mS.EffZyy = rp.Zxxt
+                mS.Weffz = rp.Zxxt
         End Select
     End Sub
     '

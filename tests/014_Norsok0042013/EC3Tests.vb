@@ -209,4 +209,64 @@ Public Class EC3Tests
         Assert.Equal(3, CInt(Member(Member(f, "mCrun"), "mCC").SectionClassUsed))
         Assert.Equal(0.48, Val(f.lbl_res_9.Text), 2)
     End Sub
+    <Fact>
+    Public Sub Class3InteractionTakesTheLargerKzy()
+        ' IPE 360 with 7 mm flanges (class 3), L = 5 m, N.Ed = 400 kN, My.Ed = 80 kNm: λz = 5000/37.9/76.40 = 1.727,
+        ' curve b: Nb.z.Rd = 699.0; Annex B Table B.2, class 3: kzy = max(1 - 0.05 λz nz/(CmLT - 0.25), 1 - 0.05 nz/(CmLT - 0.25))
+        ' = max(0.934, 0.962) = 0.96
+        Dim s As cSectionProperties = IPE360()
+        s.Tflange = 7
+        Dim f As frmMain = MainForm(s, 5000, 400, 80, 0, 0)
+        Dim cc As Object = Member(Member(f, "mCrun"), "mCC")
+        Assert.Equal(699.0, CDbl(cc.NbzRd), 1)
+        Assert.Contains("kzy = 0.96", CStr(cc.CalcDetails))
+    End Sub
+    <Fact>
+    Public Sub StiffenedWebShearBucklingUsesAnnexA3()
+        ' Welded I 1000 x 300 x 20, web 960 x 6, S355, V.Ed = 500 kN; σE = 190000 (6/960)² = 7.42, η = 1.2 (EN 1993-1-5)
+        Dim s As New cSectionProperties
+        s.ID = "WB1000"
+        s.SetDimensionsByShape("I", 1000, 300, 20, 300, 20, 6)
+        ' a = 1920, a/hw = 2: kτ = 5.34 + 4 (hw/a)² = 6.34 (A.5), λw = 0.76 √(fy/(kτ σE)) = 2.087 (5.3),
+        ' rigid end post: χw = 1.37/(0.7 + λw) = 0.491, Vbw.Rd = χw fy hw t/√3 = 580.2 kN (5.2)
+        s.WebStiffenerCentres = 1920
+        Dim f As frmMain = MainForm(s, 1000, 0, 0, 0, 500)
+        Assert.Equal(580.22, CDbl(Member(Member(f, "mCrun"), "mCC").VcRd), 1)
+        ' a = 480, a/hw = 0.5: kτ = 4 + 5.34 (hw/a)² = 25.36, λw = 1.044, χw = 0.83/λw = 0.795: 938.8 kN
+        s.WebStiffenerCentres = 480
+        f.RunCodeCheck()
+        Assert.Equal(938.8, CDbl(Member(Member(f, "mCrun"), "mCC").VcRd), 1)
+    End Sub
+    <Fact>
+    Public Sub Class4FlangeOutstandReducesWeffY()
+        ' Welded channel 400 x 150 x 8, web 10, S355, My.Ed = 100 kNm: flange c = 150 - 10 = 140, c/t = 17.5 > 14ε (class 4);
+        ' EN 1993-1-5 4.4, ψ = 1: kσ = 0.43, λp = 1.155, ρ = (λp - 0.188)/λp² = 0.725, ceff = 101.49;
+        ' compression flange ceff + tw = 111.49 wide, web fully effective: Weff,y = 603,976 mm3, Mc.y.Rd = 214.41 kNm
+        Dim s As New cSectionProperties
+        s.ID = "C400"
+        s.SetDimensionsByShape("[", 400, 150, 8, 150, 8, 10)
+        Dim f As frmMain = MainForm(s, 1000, 0, 100, 0, 0)
+        Dim cc As Object = Member(Member(f, "mCrun"), "mCC")
+        Assert.Equal(4, CInt(cc.SectionClassUsed))
+        Assert.Equal(214.41, CDbl(cc.McyRd), 1)
+    End Sub
+    <Fact>
+    Public Sub Class4BoxUsesTheEffectiveWidthOfEachWall()
+        ' Welded box 300 x 300 x 6, S355: walls c = 288, c/t = 48 > 42ε; ψ = 1: kσ = 4, λp = 1.039, ρ = 0.759, ceff = 218.55
+        Dim s As New cSectionProperties
+        s.ID = "BOX300"
+        s.SetDimensionsByShape("[]", 300, 300, 6, 300, 6, 6)
+        Dim f As frmMain = MainForm(s, 1000, 500, 0, 0, 0)
+        SetField(f, "mRolled", False)
+        SetField(f, "mWelded", True)
+        f.RunCodeCheck()
+        ' N.Ed = 500 kN: Aeff = 7056 - 4 (288 - 218.55) 6 = 5389.2, Nc.Rd = 1913.2 kN
+        Assert.Equal(1913.16, CDbl(Member(Member(f, "mCrun"), "mCC").NcRd), 1)
+        ' Mz.Ed = 50 kNm: compression wall 218.55 + 2 x 6 wide, other walls fully effective:
+        ' Weff,z = 578,549 mm3, Mc.z.Rd = 205.38 kNm (6.44 uses Weff,z)
+        SetField(f, "mNsd", 0.0)
+        SetField(f, "mMzsd", 50.0)
+        f.RunCodeCheck()
+        Assert.Equal(205.38, CDbl(Member(Member(f, "mCrun"), "mCC").MczRd), 1)
+    End Sub
 End Class
