@@ -216,9 +216,9 @@ Class cEurocode3_2005_Run
         DisplayWarnings()
 
         ' The results panel, mcolIRs and mCodeCheckPassed are refreshed only when there is an
-        ' axial load of either sign or a positive moment or shear. Otherwise they keep whatever
+        ' axial load, moment or shear of either sign. Otherwise they keep whatever
         ' the last run that met this test left.
-        If Math.Abs(mNed) > 0.0 Or mMyed > 0 Or mMzed > 0 Or mVed > 0 Then DisplayCodeCheckResults()
+        If Math.Abs(mNed) > 0.0 Or Math.Abs(mMyed) > 0 Or Math.Abs(mMzed) > 0 Or Math.Abs(mVed) > 0 Then DisplayCodeCheckResults()
         With frmMain
 
 
@@ -670,6 +670,7 @@ Class cEurocode3_2005_Run
                     Exit Sub
 
                 End If
+                If mS.Units = "inch" Then mS.ConvertUnits(Message)
 
             Else
 
@@ -781,10 +782,11 @@ Class cEurocode3_2005_Run
 
             ' Loads arrive in kN and kNm, as the printed sheet labels them, and go to the check
             ' object multiplied up to N and Nmm to match the section data in mm. For example, 250
-            ' kN gives 250000 and 120 kNm gives 120000000.
+            ' kN gives 250000 and 120 kNm gives 120000000. The check's ratios are written for
+            ' positive moments, so a moment of either sign goes in as its magnitude.
             .Pdaxial = mNed * 1000#
-            .MdMajor = mMyed * 1000000#
-            .MdMinor = mMzed * 1000000#
+            .MdMajor = Math.Abs(mMyed) * 1000000#
+            .MdMinor = Math.Abs(mMzed) * 1000000#
             .VSd = mVed * 1000#
 
         End With
@@ -951,6 +953,8 @@ Class cEurocode3_2005_Run
         e.Graphics.DrawString(General1.Footer2, font10, System.Drawing.Brushes.Black, (e.MarginBounds.Left), y)
         y = y + line_height
         e.Graphics.DrawString(General1.Footer3, font10, System.Drawing.Brushes.Black, (e.MarginBounds.Left), y)
+        font10.Dispose()
+        font10B.Dispose()
 
     End Sub
     Private Sub PrintDesignResistances(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -996,6 +1000,8 @@ Class cEurocode3_2005_Run
         e.Graphics.DrawString("Mcz.Rd  = " & Format(mCC.MczRd, "0.00"), font10, Brushes.Black, X3, y)
         e.Graphics.DrawString("V.Rd    = " & Format(mCC.VcRd, "0.00"), font10, Brushes.Black, X6, y)
         y = y + (2 * line_height)
+        font10.Dispose()
+        font10B.Dispose()
 
 
     End Sub
@@ -1100,7 +1106,7 @@ Class cEurocode3_2005_Run
 
                 IR_T = mCC.ir6_54
 
-                e.Graphics.DrawString("My.Ed / Mb.Rd =    " & Format(IR_T, "0.00"), font10, Brushes.Black, X0, y) 'always is Mrdx only
+                e.Graphics.DrawString("My.Ed / Mb.Rd =    " & Format(IR_T, "0.00"), font10, Brushes.Black, X5, y) 'always is Mrdx only
                 y = y + line_height
 
             End If
@@ -1164,6 +1170,10 @@ Class cEurocode3_2005_Run
 
             e.Graphics.DrawString("Section fails", font10BU, Brushes.Black, X4, y)
         End If
+        font10.Dispose()
+        font10B.Dispose()
+        font10I.Dispose()
+        font10BU.Dispose()
 
     End Sub
 
@@ -1240,6 +1250,7 @@ Class cEurocode3_2005_Run
 
                 e.Graphics.DrawString("Ix,y = " & Format(mS.Ixx, "###0.0 "), font10, Brushes.Black, X0, y)
                 e.Graphics.DrawString("rx,y = " & Format(mS.rxx, "###0.0 "), font10, Brushes.Black, X3, y)
+                y = y + line_height
                 e.Graphics.DrawString("Wel.y,z   = " & Format(mS.Zxx, "###,###,###") & "  mm3", font10, Brushes.Black, X0, y)
                 e.Graphics.DrawString("Wpl.y,z  = " & Format(mS.Sxx, "###,###,###") & "  mm3", font10, Brushes.Black, X3, y)
                 y = y + line_height
@@ -1312,6 +1323,8 @@ Class cEurocode3_2005_Run
 
         End With
         y = y + (2.0 * line_height)
+        font10.Dispose()
+        font10B.Dispose()
 
     End Sub
     Private Sub PrintLoadData(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -1367,6 +1380,8 @@ Class cEurocode3_2005_Run
 
         e.Graphics.DrawString("Moment z-z (Mz.Ed) = " & Format(mMzed, "##,##0.00"), font10, Brushes.Black, X4, y)
         y = y + (2.0 * line_height)
+        font10.Dispose()
+        font10B.Dispose()
 
     End Sub
 

@@ -81,6 +81,12 @@ Public Class MemberCheckTests
         Assert.Equal("0.78", f.lbl_res_20.Text)
         Assert.Equal("0.85", f.lbl_res_25.Text)
         Assert.Equal(System.Drawing.Color.Lime, f.lblPass_Fail_4.BackColor)
+        ' a hogging moment is checked by its size, with or without the axial load
+        Loads(f, "4000", "200", "-150")
+        Assert.Equal("0.78", f.lbl_res_20.Text)
+        Assert.Equal("0.85", f.lbl_res_25.Text)
+        Loads(f, "4000", "0", "-150")
+        Assert.Equal("0.68", f.lbl_res_15.Text)   ' (6.54) 150/221.73
     End Sub
 
     <Fact>
