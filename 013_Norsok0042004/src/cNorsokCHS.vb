@@ -452,8 +452,8 @@ Friend Class cNorsokCHS
     ''' Runs the whole check in a fixed order. The cap force must be set before GetElasticStresses,
     ''' because fcap.Sd is derived from it. The stresses and buckling stresses must exist before the
     ''' material factor, which uses them. GammaM must be set before compression and bending, which
-    ''' divide by it. The result fields are not cleared here, so a ratio or message that this run
-    ''' does not write keeps the value from an earlier run on the same instance.
+    ''' divide by it. The ratio, message and flag fields are cleared here, so none keeps its value
+    ''' from an earlier run on the same instance.
     ''' </summary>
     Public Sub CodeCheck()
         Dim DataError As Boolean
@@ -464,6 +464,9 @@ Friend Class cNorsokCHS
             'Don't run the code.
         Else
             mCalcDetails = ""
+            mIR1 = 0 : mIR2 = 0 : mIR3 = 0 : mIR4 = 0 : mIR5 = 0 : mIR6 = 0 : mIR7 = 0 : mIR8 = 0 : mIR9 = 0
+            mIR10 = 0 : mIR11 = 0 : mIR12 = 0 : mIR20 = 0 : mIR21 = 0 : mIR22 = 0 : mIR23 = 0
+            mMsg1 = "" : mMsg2 = "" : mMsg3 = "" : mMsg4 = "" : mMsg5 = "" : mChecking_6_41 = False
             Me.AddCalcDetails("NORSOK N-004 Rev 2 Oct 2004")
             Me.AddCalcDetails("Section = " & mS.ID)
             Me.AddCalcDetails("Steel yield = " & CStr(mFy))
@@ -770,7 +773,7 @@ Friend Class cNorsokCHS
         'torsion Eq 6.9 (simplified version)
         mMtRd = 2 * (mS.Imajor + mS.Iminor) * mFy * 0.000001 / (mS.Depth * Math.Sqrt(3) * GammaM)
         If mMtRd > 0 Then
-            mIR12 = mMtsd / mMtRd
+            mIR12 = Math.Abs(mMtsd) / mMtRd
         Else
             mIR12 = 99.99
         End If
@@ -1308,9 +1311,9 @@ Friend Class cNorsokCHS
         Mm = mS.Zyy * mfm * 0.000001 / mGammaM          'pg 46
         M2 = mS.Zyy * fm2 * 0.000001 / mGammaM
         sig = Math.Sqrt(mMysd ^ 2 + mMzsd ^ 2)
-        ' Only a positive torsion moment selects this branch. Zero or negative torsion uses
+        ' Any nonzero torsion moment, of either sign, selects this branch. Zero torsion uses
         ' 6.3.8.3.
-        If mMtsd > 0 Then                          ' Torsion  (no interaction check)
+        If Math.Abs(mMtsd) > 0 Then                          ' Torsion  (no interaction check)
             Me.AddCalcDetails("6.3.8.4 Shear interaction")
             mMsg1 = "(6.33)"
             If M2 > 0 Then
@@ -1322,7 +1325,7 @@ Friend Class cNorsokCHS
             ' sqrt(1.4 - V/VRd) is 1.0 at 0.4 and 0.632 at 1.0. At or above 1.4 a divisor of 0.001
             ' is used, and the ratio is capped at 99.
             If (mVsd / mVRd) < 1.4 Then
-                VTerm = Math.Sqrt(1.4 - (mVsd / mVRd))
+                VTerm = Math.Min(1, Math.Sqrt(1.4 - (mVsd / mVRd)))
             Else
                 VTerm = 0.001
             End If
@@ -1520,7 +1523,7 @@ Friend Class cNorsokCHS
     End Sub
 
     ''' <summary>
-    ''' Writes IR7 and IR8 only when the condition holds. Otherwise they keep their earlier values.
+    ''' Writes IR7 and IR8 when the condition holds. Otherwise they and the flag are reset to zero and False.
     ''' </summary>
     Private Sub Check_6_41(ByRef fcsd As Double)
         '6.3.9.2 (Method A) limited safe space equations 6.41 and 6.43....
@@ -1528,16 +1531,19 @@ Friend Class cNorsokCHS
         Me.AddCalcDetails("Check fcSd > 0.5 * mfhe / GammaM And mfcle > 0.5 * mfhe (6.41)")
         Me.AddCalcDetails("fcsd = " & Format(fcsd, "0.00") & "   0.5*fhe/GammaM = " & Format(0.5 * mfhe / mGammaM, "0.00"))
         Me.AddCalcDetails("fcle = " & Format(mfcle, "0.00") & "   0.5*fhe = " & Format(0.5 * mfhe, "0.00"))
-        ' Both conditions must hold. Otherwise IR7 and IR8 are left untouched.
+        ' Both conditions must hold. Otherwise IR7 and IR8 are set to zero.
         If fcsd > 0.5 * mfhe / mGammaM And mfcle > 0.5 * mfhe Then
-            ' Nothing in this class sets this back to False, so once set it stays True on this
-            ' instance.
+            ' Set back to False below when the condition does not hold.
             mChecking_6_41 = True
             ' This ratio is 0 at fcsd = 0.5*fhe/GammaM and reaches 1 at fcsd = fcle/GammaM.
             mIR7 = (fcsd - 0.5 * mfhe / mGammaM) / (mfcle / mGammaM - 0.5 * mfhe / mGammaM)
             mIR8 = (mfpSd / (mfhe / mGammaM)) ^ 2
             Me.AddCalcDetails("fcSd > 0.5 * mfcle / GammaM And mfcle > 0.5 * mfhe (6.41)")
             Me.AddCalcDetails(" (6.41)   " & Format(mIR7, "0.00") & "  + " & Format(mIR8, "0.00") & " = " & Format(mIR7 + mIR8, "0.00"))
+        Else
+            mChecking_6_41 = False
+            mIR7 = 0
+            mIR8 = 0
         End If
 
 

@@ -111,6 +111,23 @@ Public Class MemberCheckTests
     End Sub
 
     <Fact>
+    Public Sub TorsionOfEitherSignReducesTheBendingResistance()
+        ' CHS 1219x20, NORSOK S460, My.Sd = 2000 kNm, Mt.Sd = ±3000 kNm, V.Sd = 100 kN: fm = 499.22, γM = 1.15 (as above);
+        ' τ = Mt/(2π r² t) = 64.26, fd = 400: (6.30) fm,Red = fm √(1 - 3 (τ/fd)²) = 479.50, MRed.Rd = W fm,Red/γM = 9263.8;
+        ' V.Sd/V.Rd = 100/8699 < 0.4: (6.34) M.Sd/MRed.Rd = 0.216 (√(1.4 - V.Sd/V.Rd) is not taken above 1)
+        ' Mt.Rd = 2 (Iy + Iz) fy/(D √3 γM) = 10261.8: Mt.Sd/Mt.Rd = 0.292
+        Dim f As frmMain = MainWith("Tubulars (Nordic)", "CHS 1219x20", 3, "S460")
+        Loads(f, "20000", "0", "2000")
+        f.txtInput_10.Text = "100"
+        For Each mt As String In {"3000", "-3000"}
+            f.txtInput_6.Text = mt
+            Dim cc As Object = Member(Member(f, "mCrun"), "mCC")
+            Assert.Equal(0.216, CDbl(cc.ir11), 3)
+            Assert.Equal(0.292, CDbl(cc.ir12), 3)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub HydrostaticPressureRunsTheHydroChecks()
         Dim f As frmMain = MainWith("Tubulars (Nordic)", "CHS 1219x20", 3, "S460")
         Loads(f, "20000", "2000", "0")
