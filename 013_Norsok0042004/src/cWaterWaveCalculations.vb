@@ -439,7 +439,7 @@ Friend Class cWaterWaveCalculations
                 ' Solves lambda + B33*lambda^3 + (B35 + B55)*lambda^5 = k*H/2, where AA is k*H/2
                 ' because kd2/D is the wave number.
                 ff = X_old + alpha * X_old ^ 3 + (e + n) * X_old ^ 5 - AA
-                f_prime = 1 + 3 * alpha * X_old ^ 2 + 5 * (alpha + n) * X_old ^ 4
+                f_prime = 1 + 3 * alpha * X_old ^ 2 + 5 * (e + n) * X_old ^ 4
                 X_next = X_old - (ff / f_prime)
                 If (X_next < (1 + conv_error) * X_old) And (X_next > (1 - conv_error) * X_old) Then Exit Do
                 X_old = X_next
