@@ -120,8 +120,8 @@ Partial Friend Class frmMain
                 Case "inch"
                     ' One square inch is 0.00064516 m², for example 10 in² gives 0.0064516 m².
                     .SectionArea = mS.Area * 0.00064516
-                    .SectionIxx = mS.Ixx * 0.00064516
-                    .SectionIyy = mS.Iyy * 0.00064516
+                    .SectionIxx = mS.Ixx * 0.00064516 * 0.00064516
+                    .SectionIyy = mS.Iyy * 0.00064516 * 0.00064516
                 Case "mm"
                     ' Area goes from mm² to m², for example 5000 mm² gives 0.005 m². Second
                     ' moments go from mm^4 to m^4 by dividing by 1e12.
