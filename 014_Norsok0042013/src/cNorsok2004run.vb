@@ -257,7 +257,7 @@ Friend Class cNorsok2004run
 
         ' Results are shown only when some load is present. Axial load uses its magnitude because
         ' tension is negative.
-        If Math.Abs(mNsd) > 0 Or mMysd > 0 Or mMzsd > 0 Or mVsd > 0 Or mMtsd > 0 Then
+        If Math.Abs(mNsd) > 0 Or Math.Abs(mMysd) > 0 Or Math.Abs(mMzsd) > 0 Or mVsd > 0 Or Math.Abs(mMtsd) > 0 Then
             ' Only tubes get a result display. Other shapes show none.
             If mS.Shape = "O" Then
                 DisplayCodeCheckResultsCHS()
@@ -688,6 +688,7 @@ Friend Class cNorsok2004run
 
         Unit = FreeFile()
         FileOpen(Unit, fname, OpenMode.Input)
+        Try
         System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
         ' The first two lines are the header comment lines written by SaveInputData and are
         ' discarded. The third is the section ID.
@@ -751,9 +752,9 @@ L0:
             ' Lines whose first non-blank character is * are skipped without counting, so the
             ' loads heading does not shift the count.
             If (Left(LTrim(LineIn), 1) = "*") Then GoTo L0
-            If i <= 10 Then
+            If i <= 7 Then
                 i = i + 1
-            ElseIf i = 11 Then
+            ElseIf i = 8 Then
                 ' The value starts at column 10, after a nine-character label such as "Fy     = ".
                 mFy = Val(Mid(LineIn, 10, 20))
             End If
@@ -762,7 +763,9 @@ L0:
             If EOF(Unit) Then Exit Do
         Loop
 
-        FileClose(Unit)
+        Finally
+            FileClose(Unit)
+        End Try
         frmMain.lblsection.Text = mS.ID
         frmMain.txt_Fy.Enabled = True
         frmMain.txt_Fy.Text = mFy
@@ -921,6 +924,8 @@ L0:
         e.Graphics.DrawString(Footer2, fontName, System.Drawing.Brushes.Black, e.MarginBounds.Left, HtCntr)
         HtCntr = HtCntr + lineHeight
         e.Graphics.DrawString(Footer3, fontName, System.Drawing.Brushes.Black, e.MarginBounds.Left, HtCntr)
+        fontName.Dispose()
+        BoldFont.Dispose()
 
 
 
@@ -1067,12 +1072,16 @@ L0:
             e.Graphics.DrawString("Section fails", BoldFont, System.Drawing.Brushes.Black, tag4Left, y)
 
         End If
+        fontName.Dispose()
+        BoldFont.Dispose()
+        ItalicFont.Dispose()
+        BoldUnderline.Dispose()
 
 
     End Sub
     ''' <summary>
     ''' Prints the hydrostatic clauses and fills sum1, sum2, sum3 and sum5 for the caller's verdict.
-    ''' sum4 becomes the ring ratio when the checker reports a ring.
+    ''' sum4 becomes the larger of the torsion and ring ratios when the checker reports a ring.
     ''' </summary>
     Private Sub PrintCodeCheckResultsCHShydro(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single, ByRef sum1 As Double, ByRef sum2 As Double, ByRef sum3 As Double, ByRef sum4 As Double, ByRef sum5 As Double)
 
@@ -1183,9 +1192,9 @@ L0:
         y = y + lineHeight
         ' This uses the checker's ring flag, not mRingExists, so the two can differ.
         If mCC.RingExists Then
-            sum4 = mCC.ir20
+            sum4 = Math.Max(sum4, mCC.ir20)
             e.Graphics.DrawString("(6.21)", fontName, System.Drawing.Brushes.Black, tag0Left, y)
-            strLine = "Ic/Iring  = " & Format(sum4, "0.00")
+            strLine = "Ic/Iring  = " & Format(mCC.ir20, "0.00")
 
 
         Else
@@ -1193,6 +1202,10 @@ L0:
         End If
         e.Graphics.DrawString(strLine, fontName, System.Drawing.Brushes.Black, tag2Left, y)
         y = y + lineHeight
+        fontName.Dispose()
+        BoldFont.Dispose()
+        ItalicFont.Dispose()
+        BoldUnderline.Dispose()
 
 
     End Sub
@@ -1295,6 +1308,8 @@ L0:
 
         s = Nothing
         y = y + lineHeight
+        fontName.Dispose()
+        BoldFont.Dispose()
 
     End Sub
     Private Sub PrintLoadData(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -1353,8 +1368,8 @@ L0:
         y = y + lineHeight
 
 
-        ' The hydrostatic lines depend on a tube with positive pressure, not on mApplyHydro.
-        If mS.Shape = "O" And mHydroPressure > 0 Then
+        ' The hydrostatic lines depend on a tube with positive pressure and on mApplyHydro.
+        If mS.Shape = "O" And mHydroPressure > 0 And mApplyHydro Then
             e.Graphics.DrawString(" Hydrostatic pressure (p.Sd) = " & Format(mHydroPressure, "##,##0.00"), fontName, System.Drawing.Brushes.Black, tag0Left, y)
             y = y + lineHeight
             If mHydroCapForceInNsd Then
@@ -1370,6 +1385,8 @@ L0:
             End If
         End If
         y = y + lineHeight
+        fontName.Dispose()
+        BoldFont.Dispose()
     End Sub
 
 
@@ -1430,8 +1447,8 @@ L0:
 
     End Sub
     ''' <summary>
-    ''' Writes the load block. The hydrostatic lines here follow mApplyHydro, unlike the printed
-    ''' version, which follows pressure and shape.
+    ''' Writes the load block. The hydrostatic lines here follow mApplyHydro only, while the printed
+    ''' version also needs positive pressure and a tube.
     ''' </summary>
     Private Sub PrintLoadDataWord()
 
@@ -1735,10 +1752,10 @@ L0:
             .font.italic = False
 
             ' The ring ratio replaces the torsion ratio in sum4 only when the checker reports a
-            ' ring.
+            ' ring and the ring ratio is larger.
             If mCC.RingExists Then
-                sum4 = mCC.ir20
-                .typetext("(6.21)" & vbTab & "Ic/Iring  = " & Format(sum4, "0.00") & vbCrLf)
+                sum4 = Math.Max(sum4, mCC.ir20)
+                .typetext("(6.21)" & vbTab & "Ic/Iring  = " & Format(mCC.ir20, "0.00") & vbCrLf)
             Else
 
                 .typetext("No rings used" & vbCrLf)

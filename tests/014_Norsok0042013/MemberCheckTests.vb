@@ -85,6 +85,19 @@ Public Class MemberCheckTests
         Assert.Equal("1.56", f.lbl_res_9.Text)
         Assert.Equal("X", f.lblPass_Fail_1.Text)
     End Sub
+
+    <Fact>
+    Public Sub NegativeMomentAndTorsionAreCheckedByTheirMagnitude()
+        Dim f As frmMain = MainWithCHS(273, 10)
+        Loads(f, "15000", "0", "-30", "0")
+        f.txtInput_6.Text = "-20"
+        ' only negative loads: (6.27) 0.85 x 30 / 213.6 = 0.12; (6.14) 20 / 186.8 = 0.11
+        Assert.Equal("0.12", f.lbl_res_9.Text)
+        Assert.Equal("0.11", f.lbl_res_24.Text)
+        ' torsion selects (6.33): tau = 20e6 / (2 pi 136.5^2 x 10) = 17.1 MPa, Mred.Rd = 213.6 sqrt(1 - 3 (17.1/308.7)^2) = 212.6;
+        ' V.Sd < 0.4 V.Rd, so the V term is 1 as in (6.32), not (1.4 - 0)^0.5: 30 / 212.6 = 0.14
+        Assert.Equal("(6.33)  M term / V term   =  0.14", f.lbl_res_3.Text)
+    End Sub
     <Fact>
     Public Sub HydrostaticPressureSwitchesToTheHydroChecks()
         Dim f As frmMain = MainWithCHS(508, 12.5)
@@ -138,6 +151,20 @@ Public Class MemberCheckTests
         Assert.Equal(4000, Val(f.txtLcrT.Text))
         Click(f, "cmdReset_Click")
         File.Delete(fname)
+    End Sub
+
+    <Fact>
+    Public Sub RunFileRestoresTheSavedFy()
+        Dim fname As String = Path.Combine(Path.GetTempPath(), "run014_test.txt")
+        Dim f As frmMain = MainWithCHS(273, 10)
+        Loads(f, "15000", "500", "30", "20")
+        Dim run As Object = Member(f, "mCrun")
+        run.SaveInputData(fname)
+        SetField(run, "mFy", 0.0)
+        run.RestoreInputData(fname)
+        File.Delete(fname)
+        ' the ninth line after the section block is "Fy     = 355"
+        Assert.Equal(355.0, CDbl(Member(run, "mFy")))
     End Sub
 
     <Fact>
