@@ -530,10 +530,12 @@ Friend Class cNorsokCHS
         CheckInputData(DataError)
         If DataError = True Then Exit Sub
 
-        ' Only the report text is cleared here. Ratio, message and flag fields are not reset, so a
-        ' field that the current path does not assign keeps its value from an earlier run on this
-        ' object.
+        ' The report text, ratio, message and flag fields are cleared here, so no field keeps its
+        ' value from an earlier run on this object.
         mCalcDetails = ""
+        mIR1 = 0 : mIR2 = 0 : mIR3 = 0 : mIR4 = 0 : mIR5 = 0 : mIR6 = 0 : mIR7 = 0 : mIR8 = 0 : mIR9 = 0
+        mIR10 = 0 : mIR11 = 0 : mIR12 = 0 : mIR20 = 0 : mIR21 = 0 : mIR22 = 0 : mIR23 = 0
+        mMsg1 = "" : mMsg2 = "" : mMsg3 = "" : mMsg4 = "" : mMsg5 = "" : mChecking_6_41 = False
         AddCalcDetails("NORSOK N-004 Rev 3 Oct 2013")
         AddCalcDetails("Section = " & mS.ID)
 
@@ -997,7 +999,7 @@ Friend Class cNorsokCHS
         'dimensioned kN.m
 
         If mMtRd > 0 Then
-            mIR12 = mMtsd / mMtRd
+            mIR12 = Math.Abs(mMtsd) / mMtRd
         Else
             mIR12 = 99.99
         End If
@@ -1141,9 +1143,9 @@ Friend Class cNorsokCHS
 
             'McR is the resistance moment:
             'Mred.Rd if there is torsion or shear, otherwise M.Rd
-            If mMtsd > 0 Or mVsd > 0 Then
-                ' Only positive torsion or shear switches to the reduced moment; negative values
-                ' are treated as none. When fm,Red is 0, McR is zero and the moment ratio is
+            If Math.Abs(mMtsd) > 0 Or mVsd > 0 Then
+                ' Torsion of either sign, or positive shear, switches to the reduced moment; negative
+                ' shear is treated as none. When fm,Red is 0, McR is zero and the moment ratio is
                 ' infinite, which SetIRlimits caps at 99.99.
                 McR = fmred_6_3_8_4() * mS.Zyy * (10 ^ -6) / mGammaM
             Else
@@ -1674,7 +1676,7 @@ Friend Class cNorsokCHS
         AddCalcDetails("M.Sd = (My.Sd^2 + Mz.Sd^2)^0.5 = " & AddedM.ToString("0.00") & vbCrLf)
 
         'Mred.Rd (lateral shear stress and torsion)
-        If mMtsd > 0 Then
+        If Math.Abs(mMtsd) > 0 Then
             AddCalcDetails("6.3.8.4 Shear interaction")
             mMsg1 = "(6.33)"
 
@@ -1689,7 +1691,7 @@ Friend Class cNorsokCHS
             ' Example V.Sd/V.Rd = 0.6: √0.8 ≈ 0.894, which raises the moment ratio by about 12%.
             ' From 1.4 upward the divisor is 0.001, driving the ratio to the cap of 99.
             If mVsd / mVRd < 1.4 Then
-                mVshearSD = (1.4 - mVsd / mVRd) ^ 0.5
+                mVshearSD = Math.Min(1, (1.4 - mVsd / mVRd) ^ 0.5)
             Else
                 mVshearSD = 0.001
             End If
