@@ -177,6 +177,7 @@ Friend Class cWaterWaveCalculations
         Else
             mHaveInputDataError = True
             mInputDataError = "Incomplete wave input, Height, period, SWdepth"
+            mWaveTheory = "Invalid"
             Exit Sub
         End If
 
@@ -375,6 +376,9 @@ Friend Class cWaterWaveCalculations
         Dim y As Double
 
         CalcLambda_kd(mWaveHeight, mWavePeriod, mStillWaterDepth, lambda, k_d)
+        If k_d <= 0 Then
+            Exit Sub
+        End If
 
         ' L = 2 pi d / kd. Example: d = 100 m and kd = 1.5 give 418.9 m. beta below is the
         ' wave number kd / d.
@@ -446,17 +450,20 @@ Friend Class cWaterWaveCalculations
             Do
                 j = j + 1
                 F_Lamb = X_Lamb1 + B33 * X_Lamb1 ^ 3 + (B35 + B55) * X_Lamb1 ^ 5 - X_Lamb0
-                a = 1 + 3 * B33 * (X_Lamb1 ^ 2) + 5 * (B33 + B55) * (X_Lamb1 ^ 4)
+                a = 1 + 3 * B33 * (X_Lamb1 ^ 2) + 5 * (B35 + B55) * (X_Lamb1 ^ 4)
                 X_LambdaN = X_Lamb1 - F_Lamb / a
                 If X_LambdaN < (1 + ratio) * X_Lamb1 And X_LambdaN > (1 - ratio) * X_Lamb1 Then
                     Exit Do
                 End If
                 X_Lamb1 = X_LambdaN
                 If j > 30 Then
-                    ' End stops the whole application, not just this calculation. It happens
-                    ' after more than 30 Newton steps for lambda.
+                    ' This calculation is abandoned and reported as an input data error. It
+                    ' happens after more than 30 Newton steps for lambda.
                     MsgBox("CalcLambda_kd, after 20 j<= 30")
-                    End
+                    mHaveInputDataError = True
+                    mInputDataError = "CalcLambda_kd, lambda did not converge"
+                    k_d = 0
+                    Exit Sub
                 End If
             Loop
             X_Lamb1 = X_LambdaN
@@ -469,10 +476,13 @@ Friend Class cWaterWaveCalculations
             End If
             kd2 = (kd2 + Kd) / 2
             ' The outer kd loop behaves the same way: after more than 30 passes the message is
-            ' shown and the application ends.
+            ' shown and the calculation ends with an input data error.
             If i > 30 Then
                 MsgBox("CalcLambda_kd, after 30, i<= 30")
-                End
+                mHaveInputDataError = True
+                mInputDataError = "CalcLambda_kd, kd did not converge"
+                k_d = 0
+                Exit Sub
             End If
         Loop
         lambda = X_Lamb1
@@ -684,7 +694,7 @@ Friend Class cWaterWaveCalculations
     ''' <summary>
     ''' Five-harmonic kinematics at phase theta and height s above the seabed. Velocities are c
     ''' times the sum over n of n phi_n cosh(n beta s) times cos or sin(n theta). Ju and Jv are
-    ''' the matching sums with sin and cos swapped, and they give the spatial gradients.
+    ''' the matching sums with sin and cos swapped and n^2 weights, and they give the spatial gradients.
     ''' </summary>
     Private Sub calcStokesData(ByRef phi() As Double, ByRef theta As Double, ByRef beta As Double, ByRef s As Double, ByRef D As Double, ByRef Celerity As Double, ByRef k As Double, ByRef u As Double, ByRef v As Double, ByRef u_dot As Double, ByRef v_dot As Double, ByRef Pressure As Double)
         'Calc velocity and accn components, plus pressure
@@ -729,14 +739,14 @@ Friend Class cWaterWaveCalculations
         u3v = 3 * phi3 * CosH(3 * beta * s) * Math.Sin(3 * theta)
         u4v = 4 * phi4 * CosH(4 * beta * s) * Math.Sin(4 * theta)
         u5v = 5 * phi5 * CosH(5 * beta * s) * Math.Sin(5 * theta)
-        Ju = u1v + u2v + u3v + u4v + u5v
+        Ju = u1v + 2 * u2v + 3 * u3v + 4 * u4v + 5 * u5v
 
         v1p = 1 * phi1 * SinH(1 * beta * s) * Math.Cos(1 * theta)
         v2p = 2 * phi2 * SinH(2 * beta * s) * Math.Cos(2 * theta)
         v3p = 3 * phi3 * SinH(3 * beta * s) * Math.Cos(3 * theta)
         v4p = 4 * phi4 * SinH(4 * beta * s) * Math.Cos(4 * theta)
         v5p = 5 * phi5 * SinH(5 * beta * s) * Math.Cos(5 * theta)
-        Jv = v1p + v2p + v3p + v4p + v5p
+        Jv = v1p + 2 * v2p + 3 * v3p + 4 * v4p + 5 * v5p
 
         ' dudy and dvdx are the same sum, and dvdy = -dudx, as in irrotational incompressible
         ' flow.

@@ -68,6 +68,28 @@ Public Class AnodeTests
     End Sub
 
     <Fact>
+    Public Sub StokesWaveAccelerationFollowsItsVelocityField()
+        ' H = 8 m, T = 10 s, d = 30 m: d/gT² = 0.0306, H/gT² = 0.0082 > 0.033 x 0.0306, Stokes 5th.
+        ' A wave of permanent form moving at c has du/dt = (u - c) du/dx + v du/dy (and the same for v);
+        ' the slopes are taken from the wave's own velocities 1 cm either side, at L/8 and 3 m below still water.
+        Dim w As New cWaterWaveCalculations
+        w.WaveHeight = 8 : w.WavePeriod = 10 : w.StillWaterDepth = 30
+        w.CalculateWaveData()
+        Assert.Equal("Stokes 5th", w.WaveTheory)
+        Dim x As Double = w.WaveLength / 8, y As Double = 27, h As Double = 0.01
+        Dim vel = Function(px As Double, py As Double) As Double()
+                      w.Uposition = px : w.Vposition = py
+                      w.CalculateWaveData()
+                      Return {w.Uvelocity, w.Vvelocity}
+                  End Function
+        Dim xp = vel(x + h, y), xm = vel(x - h, y), yp = vel(x, y + h), ym = vel(x, y - h), p = vel(x, y)
+        Dim du = (p(0) - w.Celerity) * (xp(0) - xm(0)) / (2 * h) + p(1) * (yp(0) - ym(0)) / (2 * h)
+        Dim dv = (p(0) - w.Celerity) * (xp(1) - xm(1)) / (2 * h) + p(1) * (yp(1) - ym(1)) / (2 * h)
+        Assert.Equal(du, w.Uacceleration, 4)
+        Assert.Equal(dv, w.Vacceleration, 4)
+    End Sub
+
+    <Fact>
     Public Sub FatigueDamageIsLinearInOccurrences()
         Dim f As frm_struct = Form()
         f.grid_fatigue.Rows.Add("4", "8", "200000")
