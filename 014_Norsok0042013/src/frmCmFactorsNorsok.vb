@@ -167,8 +167,8 @@ Friend Class frmCmFactorsNorsok
     End Sub
 
     ''' <summary>
-    ''' Calculate stays disabled until the No option is checked again; editing the moments only
-    ''' enables Apply.
+    ''' Calculate stays disabled until the No option is checked again or the moments are edited;
+    ''' editing the moments also clears the result.
     ''' </summary>
     Private Sub DisableCalculateButton()
 
@@ -215,9 +215,9 @@ Friend Class frmCmFactorsNorsok
         absMoment2 = Math.Abs(mMomentEnd2)
         maxMoment = Math.Max(absMoment1, absMoment2)
 
-        ' The larger end moment is drawn 0.45 of the bitmap width long. maxMoment is nonzero
+        ' The larger end moment is drawn 0.45 of the bitmap height long. maxMoment is nonzero
         ' because both-zero input never gets here.
-        scale = 0.45 * bmp.Width / maxMoment
+        scale = 0.45 * bmp.Height / maxMoment
 
         s1 = scale * mMomentEnd1
         s2 = scale * mMomentEnd2
@@ -232,7 +232,17 @@ Friend Class frmCmFactorsNorsok
         g.DrawLine(momentsPen, 0, s1, trans, s2)
         g.DrawLine(momentsPen, trans, s2, trans, 0)
 
+        Dim oldImage As Image = pic.Image
         pic.Image = bmp
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+
+        g.Dispose()
+        mainPen.Dispose()
+        momentsPen.Dispose()
+        minorPen.Dispose()
+        deformationPen.Dispose()
+        font.Dispose()
+        myBrush.Dispose()
 
     End Sub
 
@@ -381,15 +391,24 @@ Friend Class frmCmFactorsNorsok
         Else
             lblError.BackColor = Color.Red
             lblError.Text = txt
+            lblError.Visible = True
         End If
 
     End Sub
 
     Private Sub txtMoments_0_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMoments_0.TextChanged
+        If Not mHaveTransverseLoad Then
+            mHaveValidResult = False
+            cmdCalculate.Enabled = True
+        End If
         cmdApply.Enabled = True
     End Sub
 
     Private Sub txtMoments_1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMoments_1.TextChanged
+        If Not mHaveTransverseLoad Then
+            mHaveValidResult = False
+            cmdCalculate.Enabled = True
+        End If
         cmdApply.Enabled = True
     End Sub
 
@@ -422,6 +441,7 @@ Friend Class frmCmFactorsNorsok
 
             '      Unloaded
             mHaveTransverseLoad = False
+            mHaveValidResult = False
             fraMomentPlot.Visible = True
             cmdCalculate.Enabled = True
             lblCmTransverseLoad_0.Text = ""
