@@ -260,6 +260,10 @@ Partial Friend Class frmNorsokPunch
         e.Graphics.DrawString(General1.Footer3, normalfont, Brushes.Black, col0, y)
         y = y + lineheight
 
+        normalfont.Dispose()
+        HeaderFont.Dispose()
+        myfont.Dispose()
+
 
     End Sub
 
