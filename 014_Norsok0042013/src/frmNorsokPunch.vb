@@ -119,10 +119,11 @@ Partial Friend Class frmNorsokPunch
         AddCalcDetails("Total IR  = " & Format(mIR1 + mIR2 + mIR3, "0.000"))
 
         ' The caps keep the "#0.00" labels short. A division by zero gives Infinity, which is
-        ' capped. NaN fails every comparison and is left as it is.
-        If mIR1 > 99.99 Then mIR1 = 99.99
-        If mIR2 > 99.99 Then mIR2 = 99.99
-        If mIR3 > 99.99 Then mIR3 = 99.99
+        ' capped. A Qf of zero or less leaves the joint no resistance, so that ratio is capped too.
+        ' Otherwise NaN fails every comparison and is left as it is.
+        If mIR1 > 99.99 Or mQfax <= 0 Then mIR1 = 99.99
+        If mIR2 > 99.99 Or mQfip <= 0 Then mIR2 = 99.99
+        If mIR3 > 99.99 Or mQfop <= 0 Then mIR3 = 99.99
 
     End Sub
     ''' <summary>
@@ -219,7 +220,8 @@ Partial Friend Class frmNorsokPunch
         Lbl_q_7.Text = Format(mQfop, "##0.000")
         Lbl_q_8.Text = mQfaxt.ToString("##0.000")
 
-        ' A Qf of zero or less only raises a warning. All the values below are still shown.
+        ' A Qf of zero or less raises a warning, and CodeCheck has set its ratio to fail. All the
+        ' values below are still shown.
         If (mQfax <= 0 Or mQfip <= 0 Or mQfop <= 0) Then
             DisplayError("Chord stress parameter A is large. Qf -ve" & vbCrLf _
                 & "Results are invalid.")

@@ -70,6 +70,18 @@ Public Class TubularJointTests
     End Sub
 
     <Fact>
+    Public Sub ChordStressThatLeavesNoJointResistanceFails()
+        Using f As frmNorsokPunch = OpenJointForm()
+            EnterJoint(f, "90", {"24000", "0", "0"}, {"2000", "100", "50"})
+            Member(f, "optJoint_1").Checked = True
+            ' chord 24000 kN = 0.97 Ny: Qf,ax = 1 - 0.3 x 0.968 - 0.8 x 0.968^2 < 0, so N.Rd < 0 and
+            ' N.Sd/N.Rd < 0 would pull the sum below 1; the joint has no resistance left
+            Assert.True(Lbl(f, "Lbl_q_5") < 0)
+            Assert.Equal("X", Member(f, "lblPass_Fail_0").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BraceAngleAbove90IsCheckedAt90()
         Using f As frmNorsokPunch = OpenJointForm()
             EnterJoint(f, "100", {"0", "0", "0"}, {"2000", "100", "50"})
@@ -113,6 +125,12 @@ Public Class TubularJointTests
             Assert.Equal(40, Val(Member(g, "txtInput_3").Text))      'Tcan
             Assert.Equal(2500, Val(Member(g, "txtInput_15").Text))
             Assert.Equal(ir, Member(g, "lblIR4").Text)
+        End Using
+        ' a file cut short is reported, not thrown, and is closed again
+        File.WriteAllLines(fname, File.ReadAllLines(fname).Take(6))
+        Using k As frmNorsokPunch = OpenJointForm()
+            CallPrivate(k, "m_MruList_OpenFile", fname)
+            Assert.Equal("Data file could not be read", Member(k, "lblerror").Text)
         End Using
         File.Delete(fname)
     End Sub
