@@ -125,13 +125,19 @@ Public Class frm_plots
         lblHoop.Width = Pic_axial.Width
 
         'Redraw
-        Pic_load.Image = DrawCombinationBMP(Pic_load.Width, Pic_load.Height)
-        Pic_moment.Image = DrawBendingMomentBMP(Pic_moment.Width, Pic_moment.Height)
-        Pic_shear.Image = DrawShearForceBMP(Pic_shear.Width, Pic_shear.Height)
-        Pic_axial.Image = DrawAxialforceBMP(Pic_axial.Width, Pic_axial.Height)
+        ReplacePlotImage(Pic_load, DrawCombinationBMP(Pic_load.Width, Pic_load.Height))
+        ReplacePlotImage(Pic_moment, DrawBendingMomentBMP(Pic_moment.Width, Pic_moment.Height))
+        ReplacePlotImage(Pic_shear, DrawShearForceBMP(Pic_shear.Width, Pic_shear.Height))
+        ReplacePlotImage(Pic_axial, DrawAxialforceBMP(Pic_axial.Width, Pic_axial.Height))
         ' Runs after Pic_load gets its new image, so the deflected shape is not lost when that
         ' image is replaced.
         DrawDeflectedShape(Pic_load)
+    End Sub
+
+    Private Sub ReplacePlotImage(ByVal Pic As System.Windows.Forms.PictureBox, ByVal NewImage As System.Drawing.Image)
+        Dim OldImage As System.Drawing.Image = Pic.Image
+        Pic.Image = NewImage
+        If OldImage IsNot Nothing AndAlso OldImage IsNot NewImage Then OldImage.Dispose()
     End Sub
 
     Private Sub mnuResults_1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuResults_1.Click
