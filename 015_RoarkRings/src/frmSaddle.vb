@@ -173,6 +173,9 @@ Public Class frmSaddle
         p_top += l
         e.Graphics.DrawString(General1.Footer3, f, Brushes.Black, pleft, p_top)
 
+        f.Dispose()
+        fb.Dispose()
+
     End Sub
 
 #End Region
