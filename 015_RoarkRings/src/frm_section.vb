@@ -148,7 +148,12 @@ Public Class frm_section
         g.DrawRectangle(pen, x, y, dx, dy)
         g.FillRectangle(brush, x, y, dx, dy)
 
+        g.Dispose()
+        pen.Dispose()
+        brush.Dispose()
+        Dim oldImage As Drawing.Image = pic.Image
         pic.Image = bmp
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
@@ -227,8 +232,13 @@ Public Class frm_section
         Dim list() As Integer
         Dim F1 As Short
         F1 = FreeFile()
-        FileOpen(F1, fname, OpenMode.Input)
+        Try
+            FileOpen(F1, fname, OpenMode.Input)
+        Catch ex As Exception
+            Exit Sub
+        End Try
         If Err.Number > 0 Then Exit Sub
+        Try
         '
         gSectionShape = LineInput(F1)
         shape = gSectionShape
@@ -260,9 +270,11 @@ Public Class frm_section
         If r_out > 0# Then txt_sect6.Text = r_out
 
         '
-        ReDim list(0)
-        list(0) = F1
-        FileClose(list)
+        Finally
+            ReDim list(0)
+            list(0) = F1
+            FileClose(list)
+        End Try
     End Sub
 
 
@@ -360,9 +372,11 @@ Public Class frm_section
 
     Private Sub reset_screen()
 
-        ' While this flag is True, txt_Sect_Change ignores the cleared boxes. The m fields and the
-        ' ring object keep their old values until each box is edited again.
+        ' While this flag is True, txt_Sect_Change ignores the cleared boxes. The m fields for the
+        ' cleared boxes are zeroed here; the ring object keeps its old values until a box is edited.
         flag_txt_box = True
+        mW_out = 0.0# : mT_out = 0.0# : mH_web = 0.0#
+        mT_web = 0.0# : mT_in = 0.0# : mW_in = 0.0#
 
         ' txt_sect6 is not cleared, so the ring radius survives a change of shape.
         txt_sect0.Text = ""

@@ -83,4 +83,27 @@ Public Class TwoDTests
         End Using
         IO.File.Delete(file)
     End Sub
+
+    ' Shape 15 with an inner flange, then shape 13b (none): the cleared inner flange boxes leave
+    ' no inner flange in the ring, so the von Mises screen finds none.
+    <Fact>
+    Public Sub ShapeWithoutAnInnerFlangeDropsTheOneTypedBefore()
+        Using f As New frm_section
+            f.Show()
+            RoarkTests.TypeSection(f, "15", "200", "20", "180", "10", "15", "120", "1000")
+            RoarkTests.TypeSection(f, "13b", "200", "20", "180", "10", "", "", "")
+            Assert.Equal(0.0, gcRing.InnerFlangeWidth)
+            Assert.Equal(0.0, gcRing.InnerFlangeThickness)
+        End Using
+    End Sub
+
+    ' A recent-list entry whose file has gone: nothing is read and nothing is thrown.
+    <Fact>
+    Public Sub MissingSectionFileIsSkipped()
+        Using f As New frm_section
+            f.Show()
+            CallPrivate(f, "SectionRestore", IO.Path.Combine(IO.Path.GetTempPath(), "no such section file.txt"))
+            Assert.Equal("15", gSectionShape)
+        End Using
+    End Sub
 End Class
