@@ -131,16 +131,16 @@ Partial Public Class frm_vonmises
                 ' total axial stress in cross section,
                 ' axial load plus local ring moment plus global ring moment
                 ' tension +ve
-                Taxial = Fx_vm * mcvP / A_tube
+                Taxial = -Fx_vm * mcvP / A_tube
                 ' kNm to Nmm, times R over I, is the outer-fibre bending stress. Example: M_0 = 5,
                 ' R = 100, I = 2.70E+07 gives about 18.5 MPa where sin = 1, then scaled by -sin of
                 ' the point angle.
-                Tbend = -M_0 * mcvM * R_tube * System.Math.Sin(i * step_phase) / I_tube
-                Tshear = -M_90 * mcvM * R_tube * System.Math.Cos(i * step_phase) / I_tube
+                Tbend = -M_0 * mcvM * R_tube * System.Math.Sin((i - 1) * step_phase) / I_tube
+                Tshear = -M_90 * mcvM * R_tube * System.Math.Cos((i - 1) * step_phase) / I_tube
                 f2_vm(i) = Taxial + Tbend + Tshear
                 ' transverse shear stress
-                VV = V_0 * mcvP / A_tube * System.Math.Sin(i * step_phase)
-                MM = V_90 * mcvP / A_tube * System.Math.Cos(i * step_phase)
+                VV = V_0 * mcvP / A_tube * System.Math.Sin((i - 1) * step_phase)
+                MM = V_90 * mcvP / A_tube * System.Math.Cos((i - 1) * step_phase)
                 f3_vm(i) = Ttorsion + VV + MM
                 ' Plane-stress von Mises, with f1 and f2 as the two direct stresses and f3 as the
                 ' shear. f1^2 - f1*f2 + f2^2 is never negative, so Sqrt always gets a non-negative
@@ -162,7 +162,7 @@ Partial Public Class frm_vonmises
                 ' total axial stress in cross section,
                 ' axial load plus local ring moment plus global ring moment
                 ' tension +ve
-                Taxial = Fx_vm * mcvP / A_tube
+                Taxial = -Fx_vm * mcvP / A_tube
                 Tbend = -M_0 * mcvM * R_tube * System.Math.Sin(i * step_phase) / I_tube
                 Tshear = -M_90 * mcvM * R_tube * System.Math.Cos(i * step_phase) / I_tube
                 f2_vm(i) = Taxial + Tbend + Tshear
@@ -217,7 +217,7 @@ Partial Public Class frm_vonmises
                 ' Rows are inserted in order from index 0. Insert needs an index no greater than
                 ' the current row count. The five values must match the five columns set in
                 ' SetupgrdVonMises.
-                Me.grdVonMisesResults.Rows.Insert(i - 1, Format(i * step_phase * 180 / mPi, " 0"), Format(f1_vm(i), "0.00"), Format(f2_vm(i), "0.00"), Format(f3_vm(i), "0.00"), Format(f_vm(i), "0.00"))
+                Me.grdVonMisesResults.Rows.Insert(i - 1, Format((i - 1) * step_phase * 180 / mPi, " 0"), Format(f1_vm(i), "0.00"), Format(f2_vm(i), "0.00"), Format(f3_vm(i), "0.00"), Format(f_vm(i), "0.00"))
             Next i
         Else
             For i = 0 To no_points - 1
@@ -366,6 +366,7 @@ Partial Public Class frm_vonmises
         ' do not stack handlers. Preview ShowDialog blocks, so removal waits until the preview is
         ' closed.
         AddHandler mPrintDoc.PrintPage, AddressOf PrintOutput
+        AddHandler mPrintDoc.BeginPrint, AddressOf ResetPageCounters
 
         If IsPreview Then
             PrintPreviewDialog1.Document = mPrintDoc
@@ -377,6 +378,11 @@ Partial Public Class frm_vonmises
         End If
 
         RemoveHandler mPrintDoc.PrintPage, AddressOf PrintOutput
+        RemoveHandler mPrintDoc.BeginPrint, AddressOf ResetPageCounters
+    End Sub
+    Private Sub ResetPageCounters(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+        mPageNumber = 0
+        mPageCount = 0
     End Sub
     ''' <summary>
     ''' PrintPage handler. The first call draws the summary page. Every later call draws table rows,
@@ -434,6 +440,7 @@ Partial Public Class frm_vonmises
             If bPrintingStartedOnNewPage Then
                 yPosition = 180.0#
             Else
+                stPrintFont.Dispose() : stPrintBoldFont.Dispose()
                 Exit Sub
             End If
             e.Graphics.DrawString("Calculate von Mises stresses in tubular", stPrintBoldFont, System.Drawing.Brushes.Black, LeftMargin, yPosition)
@@ -550,11 +557,13 @@ Partial Public Class frm_vonmises
                     e.HasMorePages = True
                     lngPrintStartPosition = lngLoop + 1
                     mPageCount = mPageCount + 1
+                    stPrintFont.Dispose() : stPrintBoldFont.Dispose()
                     Exit Sub
                 End If
             Next lngLoop
             e.HasMorePages = False
         End If
+        stPrintFont.Dispose() : stPrintBoldFont.Dispose()
 
     End Sub
     ''' <summary>

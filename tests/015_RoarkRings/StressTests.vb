@@ -13,16 +13,16 @@ Public Class StressTests
         Dim v As frm_vonmises = App.frm_vonmises
         v.opt_Outer.Checked = True
         ' Tube R = 100, T = 10: A = pi (100^2 - 90^2) = 5969.03 mm2.
-        ' Fx = 298.4513 kN gives f2 = 298451.3/5969.03 = 50 MPa at every point;
+        ' Fx = 298.4513 kN (compression +ve) gives f2 = -298451.3/5969.03 = -50 MPa at every point;
         ' Mx = 11.34115 kNm gives f3 = 11.34115E6/(5969.03 x 95) = 20 MPa
         v.txt_input0.Text = "0"
         v.txt_input1.Text = "298.4513"
         v.txt_input4.Text = "11.34115"
         Click(v, "cmd_enter_Click")
-        ' von Mises = sqrt(f1^2 - f1 f2 + f2^2 + 3 f3^2): f1 = 100: sqrt(10000 - 5000 + 2500 + 1200) = 93.27;
-        ' f1 = -100: sqrt(10000 + 5000 + 2500 + 1200) = 136.75 (the largest)
-        Assert.Equal("93.27", v.grdVonMisesResults.Rows(0).Cells(4).Value)
-        Assert.Equal("50.00", v.grdVonMisesResults.Rows(0).Cells(2).Value)
+        ' von Mises = sqrt(f1^2 - f1 f2 + f2^2 + 3 f3^2): f1 = 100: sqrt(10000 + 5000 + 2500 + 1200) = 136.75
+        ' (the largest); f1 = -100: sqrt(10000 - 5000 + 2500 + 1200) = 93.27
+        Assert.Equal("136.75", v.grdVonMisesResults.Rows(0).Cells(4).Value)
+        Assert.Equal("-50.00", v.grdVonMisesResults.Rows(0).Cells(2).Value)
         Assert.Equal("20.00", v.grdVonMisesResults.Rows(0).Cells(3).Value)
         Assert.Equal("136.75", v.lbl_max_f_vm.Text)
 
@@ -42,6 +42,15 @@ Public Class StressTests
         Dim doc As String = IO.Directory.GetFiles(docs, "Document*.rtf").Where(Function(x) IO.File.GetLastWriteTime(x) >= before).OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last()
         Assert.Contains("Maximum stress  (MPa) = 136.75", IO.File.ReadAllText(doc))
         IO.File.Delete(doc)
+
+        ' 2-D ring: row i is node i, at (i-1) x 90 deg. My = 13.50492 kNm gives M R/I =
+        ' 13.50492E6 x 100 / 2.700984E7 = 50 MPa, compression (-50) at 90 deg (node 2, row 1)
+        A_2D = True
+        v.txt_input1.Text = "0" : v.txt_input4.Text = "0" : v.txt_input5.Text = "13.50492"
+        Click(v, "cmd_enter_Click")
+        Assert.Equal(" 90", v.grdVonMisesResults.Rows(1).Cells(0).Value)
+        Assert.Equal("-50.00", v.grdVonMisesResults.Rows(1).Cells(2).Value)
+        A_2D = False
         v.Close()
     End Sub
 
