@@ -77,6 +77,7 @@ Module modAngleStiffenerPropertiesData
         'get size
         FileOpen(iFile, fname, OpenMode.Input)
         Cursor.Current = Cursors.WaitCursor
+        Try
 
         i = 0
         Do
@@ -84,7 +85,8 @@ Module modAngleStiffenerPropertiesData
                 '--don't increment i, just get the next line for as log as 
                 'we see lines with * in the first column
                 sLine = LineInput(iFile)
-            Loop While Left(sLine, 1) = "*" Or Len(sLine) = 0
+            Loop While (Left(sLine, 1) = "*" Or Len(sLine) = 0) And Not EOF(iFile)
+            If Left(sLine, 1) = "*" Or Len(sLine) = 0 Then Exit Do
             i = i + 1
         Loop While Not EOF(iFile)
         ' The count of data lines minus one gives the upper bound of the zero-based arrays, e.g.
@@ -110,7 +112,8 @@ Module modAngleStiffenerPropertiesData
                 '--don't increment i, jus get the next line for as log as 
                 'we see lines with * in the first column
                 sLine = LineInput(iFile)
-            Loop While Left(sLine, 1) = "*" Or Len(sLine) = 0
+            Loop While (Left(sLine, 1) = "*" Or Len(sLine) = 0) And Not EOF(iFile)
+            If Left(sLine, 1) = "*" Or Len(sLine) = 0 Then Exit Do
             ' Fixed-width layout: the ID is in columns 1-16, then each field starts where the
             ' previous one ends. Val returns 0 for a blank or non-numeric field.
             mSectID(i) = Mid(sLine, 1, 16)
@@ -137,7 +140,10 @@ Module modAngleStiffenerPropertiesData
 
         GenerateCollection()
 
-        Cursor.Current = Cursors.Default
+        Finally
+            FileClose(iFile)
+            Cursor.Current = Cursors.Default
+        End Try
 
     End Sub
     Private Sub GenerateCollection()
@@ -211,8 +217,8 @@ Module modAngleStiffenerPropertiesData
         If (mProp(i, 10) > 0) Then s.Ivv = mProp(i, 10) * (10 ^ 6)
         If (mProp(i, 11) > 0) Then s.Bw = mProp(i, 11)
         If (mProp(i, 12) > 0) Then s.Area = mProp(i, 12)            'mm2
-        ' The angle in radians is the arctangent of field 13; 0.5 gives about 0.4636.
-        If (mProp(i, 13) > 0) Then s.theta = Math.Atan(mProp(i, 13))
+        ' The angle in radians is the arctangent of field 14; 0.5 gives about 0.4636.
+        If (mProp(i, 14) > 0) Then s.theta = Math.Atan(mProp(i, 14))
 
         s.Zxx1 = s.Ixx / (s.Depth - s.cx)
         s.Zxx2 = s.Ixx / s.cx
