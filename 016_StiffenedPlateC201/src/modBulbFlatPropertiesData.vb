@@ -110,7 +110,7 @@ Module modBulbFlatPropertiesData
                 mData(i, 2) = Val(Mid(sLine, 17, 6))    'depth
                 mData(i, 3) = Val(Mid(sLine, 23, 6))    'thickness
                 mData(i, 4) = Val(Mid(sLine, 29, 4))    'BulbHeight
-                mData(i, 5) = Val(Mid(sLine, 34, 6))    'BulbWidth
+                mData(i, 5) = Val(Mid(sLine, 34, 5))    'BulbWidth
                 mData(i, 6) = Val(Mid(sLine, 39, 6))    'BulbRadius
                 mData(i, 7) = Val(Mid(sLine, 45, 7))    'AreaStiffener
                 mData(i, 8) = Val(Mid(sLine, 52, 5))    'ordinate of combined stiffener
