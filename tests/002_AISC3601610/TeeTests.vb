@@ -24,4 +24,18 @@ Public Class TeeTests
             Assert.Equal("0.66", Member(t, "lblCodeCheck_8").Text)
         End Using
     End Sub
+
+    ' Loads cleared to zero: the last ratio and marker must not stay beside the new inputs.
+    <Fact>
+    Public Sub TeeResultsClearWhenAllLoadsAreZero()
+        Using t As New frmAISC360_16_Tee
+            t.Show()
+            Member(t, "optUnits_US").Checked = True
+            MemberCheckTests.Type(t, "txtIn_0", "50", "txtIn_5", "100", "txtTeeIn_0", "6", "txtTeeIn_1", "8", "txtTeeIn_2", "0.64", "txtTeeIn_3", "0.37")
+            Assert.NotEqual("", Member(t, "lblCodeCheck_8").Text)
+            MemberCheckTests.Type(t, "txtIn_5", "0")
+            Assert.Equal("", Member(t, "lblCodeCheck_8").Text)
+            Assert.False(Member(t, "lblPass_Fail_2").Visible)
+        End Using
+    End Sub
 End Class

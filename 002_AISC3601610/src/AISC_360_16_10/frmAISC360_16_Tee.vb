@@ -89,9 +89,9 @@ Public Class frmAISC360_16_Tee
 
     Private Sub frmAISC360_Tee_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 
-        ' Load runs when the form is first shown, so it replaces a title set earlier through
-        ' CodeToUse. The caption set there is kept, but printouts use this title.
-        mTitle = "AISC 360-16 Check Tee section"
+        ' Load runs when the form is first shown. A title set earlier through CodeToUse is kept;
+        ' this one is used only when none was set.
+        If String.IsNullOrEmpty(mTitle) Then mTitle = "AISC 360-16 Check Tee section"
 
         '---Get last settings of unit system
         mUnits = GetSetting("Toolkit", "AISC_Tee", "mUnits", "UK")
@@ -182,7 +182,9 @@ Public Class frmAISC360_16_Tee
         ' before DisplayResults, which reads mCC.
         GenerateSection()
 
+        Dim OldImage As System.Drawing.Image = picPlot.Image
         picPlot.Image = DrawSectionBMP(True, picPlot.Width, picPlot.Height)
+        If OldImage IsNot Nothing Then OldImage.Dispose()
 
         'Do design
         RunCodeCheck()
@@ -382,8 +384,8 @@ Public Class frmAISC360_16_Tee
         Me.lblSect_9.Text = Format(mS.Depth - mS.xbar, "0.0")
         Me.lblSect_10.Text = Format(mS.xbar, "0.0")
 
-        ' Stresses and ratios are only written when some load is non-zero. Otherwise the labels
-        ' keep what they last showed.
+        ' Stresses and ratios are only written when some load is non-zero. Otherwise the earlier
+        ' results are cleared.
         If mPu <> 0.0# Or mMux <> 0.0# Or mVuy <> 0.0# Then
 
             lblStress_0.Text = "Section elastic stresses"
@@ -427,6 +429,8 @@ Public Class frmAISC360_16_Tee
             lblCodeCheck_8.Text = Format(tot_combined, "#0.00")
             DisplayPassFail(lblPass_Fail_2, tot_combined)
 
+        Else
+            ClearCodeResults()
         End If
     End Sub
     '-----------------------------------------------------------------------------------------
@@ -774,6 +778,8 @@ Public Class frmAISC360_16_Tee
                     grfx.DrawString("x", myFont, System.Drawing.Brushes.Black, col10 + 5, row9 - textH / 2)
             End Select
         End If
+        grfx.Dispose() : myPENParcel.Dispose() : myPENParcel0.Dispose() : myFont.Dispose() : myBrushAxes.Dispose()
+        myBrushSect.Dispose() : myBrushYield.Dispose() : myBrushElastic.Dispose() : myBrushKey.Dispose()
 
         Return bmp
 
@@ -834,6 +840,7 @@ Public Class frmAISC360_16_Tee
 
         'tidy up
         RemoveHandler fd_print.PrintPage, AddressOf Print_Output
+        fd_print.Dispose()
 
     End Sub
 
@@ -908,6 +915,7 @@ Public Class frmAISC360_16_Tee
         e.Graphics.DrawString(General1.Footer2, myFont, System.Drawing.Brushes.Black, col1, y)
         y = y + lineheight
         e.Graphics.DrawString(General1.Footer3, myFont, System.Drawing.Brushes.Black, col1, y)
+        myFont.Dispose() : printFontCode.Dispose()
 
     End Sub
 
@@ -972,6 +980,7 @@ Public Class frmAISC360_16_Tee
         e.Graphics.DrawString("Mr(x) = " & Format(mCC.B1_Mux, "##,##0.00"), myFont, System.Drawing.Brushes.Black, col1, y)
         e.Graphics.DrawString("Mr(y) = " & Format(mCC.B1_Muy, "##,##0.00"), myFont, System.Drawing.Brushes.Black, col5, y)
         e.Graphics.DrawString(large, myFont, System.Drawing.Brushes.Black, col7, y)
+        myFont.Dispose() : FntB.Dispose()
 
     End Sub
 
@@ -1071,6 +1080,7 @@ Public Class frmAISC360_16_Tee
         e.Graphics.DrawString(Format(mS.xbar, "###0.0 "), myFont, System.Drawing.Brushes.Black, col4, y)
 
         y = y + 2 * lineheight
+        myFont.Dispose() : FntB.Dispose()
     End Sub
 
     Private Sub PrintAISCCodeCheckResults(ByVal e As Printing.PrintPageEventArgs, ByRef y As Single)
@@ -1163,6 +1173,7 @@ Public Class frmAISC360_16_Tee
             End If
 
         End With
+        myFont.Dispose() : FntB.Dispose() : FntBU.Dispose()
 
     End Sub
 
