@@ -248,10 +248,15 @@ Partial Friend Class frmMain
 		If IsInitialising = True Then Exit Sub
 
 		Dim newdatafile As String = ""
+		Dim bError As Boolean
 
         newdatafile = SectionsListBoxSelected(Combo_sect.Text, dlgOpen)
 
-        Read_Input_File(newdatafile, dlgOpen, False)
+        Read_Input_File(newdatafile, dlgOpen, bError)
+        If bError Then
+            MessageBox.Show("The section data file could not be read.", mTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         ' Each new data file resets the list to all shapes in normal order.
         mSelectedShape = "ALL"

@@ -189,11 +189,16 @@ Partial Friend Class frmMain
 
     Private Sub Combo_sect_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo_sect.SelectedIndexChanged
         Dim fnam As String = ""
+        Dim bError As Boolean
         ' Setting the combo text during start-up would otherwise load a section file before the
         ' form is ready.
         If IsInitialising Then Exit Sub
         fnam = SectionsListBoxSelected(Combo_sect.Text, dlgOpen)
-        Read_Input_File(fnam, dlgOpen, False)
+        Read_Input_File(fnam, dlgOpen, bError)
+        If bError Then
+            MessageBox.Show("The section data file could not be read.", mTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         ' After a new file is read, the shape filter goes back to ALL and the list to normal order
         ' before the list box is refilled.
         mSelectedShape = "ALL"

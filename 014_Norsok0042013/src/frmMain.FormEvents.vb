@@ -295,10 +295,15 @@ Partial Friend Class frmMain
 
         Dim datafilenm As String = ""
         Dim nrow As Integer
+        Dim bError As Boolean
 
         datafilenm = SectionsListBoxSelected(Combo_sect.Text, dlgOpen)
 
-        Call Read_Input_File(datafilenm, dlgOpen, False)
+        Call Read_Input_File(datafilenm, dlgOpen, bError)
+        If bError Then
+            MessageBox.Show("The section data file could not be read.", mTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         ' Changing the section file resets the shape filter to all shapes in normal order.
         mSelectedShape = "ALL"

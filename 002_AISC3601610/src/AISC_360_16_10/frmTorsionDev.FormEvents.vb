@@ -514,7 +514,12 @@ Partial Public Class frmTorsionDev
 
         mSectionDataFile = mSectPropsData.SectionsListBoxSelected(cboSectionFile.Text, dlgOpen)
 
-        mSectPropsData.Read_Input_File(mSectionDataFile, dlgOpen, False)
+        Dim bError As Boolean
+        mSectPropsData.Read_Input_File(mSectionDataFile, dlgOpen, bError)
+        If bError Then
+            MessageBox.Show("The section data file could not be read.", mTitle, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         'reset shape save seed
         mSelectedShape = "ALL"
