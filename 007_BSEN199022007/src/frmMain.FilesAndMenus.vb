@@ -369,6 +369,7 @@ Partial Friend Class frmMain
 
         sFile = FreeFile()
         FileOpen(sFile, fname, OpenMode.Input)
+        Try
 
         sLine = LineInput(sFile)
 
@@ -435,6 +436,10 @@ Partial Friend Class frmMain
         ' Mt comes last; older files end before it.
         If Not EOF(sFile) Then mMvtsd = LineInput(sFile).Trim
 
+        Catch
+            FileClose(sFile)
+            Throw
+        End Try
         FileClose(sFile)
 
         m_MruList.Add(fname)

@@ -86,6 +86,7 @@ Partial Friend Class frmMain
         '--- Check to see if this is BS_EN_1993_6 file:
         hFile = FreeFile()
         FileOpen(hFile, fname, OpenMode.Input)
+        Try
         st1 = LineInput(hFile)
         ' The marker may appear anywhere in the first line, not only at its start.
         If InStr(st1, "BSEN_1993_6") <= 0 Then
@@ -147,6 +148,10 @@ Partial Friend Class frmMain
         mIsRolled = LineInput(hFile).Trim()
         If Not EOF(hFile) Then sec.radius = LineInput(hFile).Trim()
 
+        Catch
+            FileClose(hFile)
+            Throw
+        End Try
         FileClose(hFile)
 
         ' Only files that passed the format check and were read to the end reach the recent-files

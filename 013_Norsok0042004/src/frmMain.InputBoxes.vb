@@ -287,6 +287,7 @@ Partial Friend Class frmMain
         Dim tmpSection As New cSectionProperties
 
         FileOpen(hFile, fname, OpenMode.Input)
+        Try
 
         'check if correct material file
         If InStr(LineInput(hFile), "NorsokN004") <= 0 Then
@@ -341,6 +342,10 @@ Partial Friend Class frmMain
         mCmz_N = LineInput(hFile).Trim
         ' Mt comes last; older files end before it.
         If Not EOF(hFile) Then mMtsd = LineInput(hFile).Trim
+        Catch
+            FileClose(hFile)
+            Throw
+        End Try
         FileClose(hFile)
         m_MruList.Add(fname)
         Me.Text = mTitle & "   File: " & Path.GetFileName(fname)

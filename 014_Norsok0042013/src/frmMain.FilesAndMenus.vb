@@ -162,6 +162,7 @@ Partial Friend Class frmMain
         Dim Test As String
 
         FileOpen(hFile, fname, OpenMode.Input)
+        Try
 
         'check if correct material file
         Test = LineInput(hFile)
@@ -230,6 +231,10 @@ Partial Friend Class frmMain
             mVyEd = LineInput(hFile).Trim
             mLcolTorFlex = LineInput(hFile).Trim
         End If
+        Catch
+            FileClose(hFile)
+            Throw
+        End Try
         FileClose(hFile)
         m_MruList.Add(fname)
         Me.Text = mTitle & "   File: " & Path.GetFileName(fname)
