@@ -753,16 +753,16 @@ Friend Class cBSEN19902run
         '--------------------
         ' user defined Fy
         i = 0
-        ' Lines starting with "*" are skipped and not counted. The first eleven other lines are
-        ' skipped too. From the twelfth on, every such line sets mFy, so the last one wins; with
-        ' eleven or fewer such lines mFy keeps its earlier value.
+        ' Lines starting with "*" are skipped and not counted. The first eight other lines are
+        ' skipped too. From the ninth on, every such line sets mFy, so the last one wins; with
+        ' eight or fewer such lines mFy keeps its earlier value.
         Do
             buf = LineInput(IFile)
             If Left(LTrim(buf), 1) = "*" Then
             Else
-                If i <= 10 Then
-                    i = i + 1                          'ignore up to line 11
-                ElseIf i = 11 Then
+                If i <= 7 Then
+                    i = i + 1                          'ignore up to line 8
+                ElseIf i = 8 Then
 
                     ' The value starts at character 10, just after a nine-character label such as
                     ' "Fy     = ". Val stops at the first character it cannot read and gives 0 for
