@@ -137,7 +137,8 @@ Partial Friend Class frmNorsokPunch
                     DisplayError("Chord can data incomplete")
                     HaveError = True
                 End If
-            Else
+            End If
+            If Not HaveError Then
                 If mBraceD = 0 Or mBraceT = 0 Then
                     DisplayError("Brace data incomplete")
                     HaveError = True
@@ -509,6 +510,7 @@ Partial Friend Class frmNorsokPunch
 
         inhand = FreeFile()
         FileOpen(inhand, fname, OpenMode.Input)
+        Try
         ' The first two lines are skipped. The saved file name and heading are not used on reopen.
         myline = LineInput(inhand) 'File name FN is first record
         myline = LineInput(inhand) 'This is a free text heading
@@ -560,10 +562,14 @@ Partial Friend Class frmNorsokPunch
         myline = LineInput(inhand)
         Me.txtInput_15.Text = myline
 
-        FileClose(inhand)
         Me.Text = mTitle & "  :: " & fname
 
         m_MruList.Add(fname)
+        Catch ex As Exception
+            DisplayError("Data file could not be read")
+        Finally
+            FileClose(inhand)
+        End Try
 
     End Sub
 

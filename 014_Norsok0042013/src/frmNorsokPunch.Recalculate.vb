@@ -228,9 +228,18 @@ Partial Friend Class frmNorsokPunch
             myPoints(3).Y = chord.Y
 
             GR.FillPolygon(WhiteBrush, myPoints)
+            Dim oldImage As Image = pic.Image
             pic.Image = surface
+            If oldImage IsNot Nothing AndAlso oldImage IsNot surface Then oldImage.Dispose()
         Catch ex
-
+            If pic.Image IsNot surface Then surface.Dispose()
+        Finally
+            GR.Dispose()
+            Gridpen.Dispose()
+            bracepen.Dispose()
+            textFont.Dispose()
+            chordBrush.Dispose()
+            WhiteBrush.Dispose()
         End Try
 
     End Sub
