@@ -220,6 +220,8 @@ Partial Friend Class frmApiPunchWSD_2014
         Dim Pa As Double = If(P >= 0, Pa_t, Pa_c)
         Dim r0 As Double = Math.Abs(P / Pa), r1 As Double = (Mi / Ma_ip) ^ 2, r2 As Double = Math.Abs(Mo / Ma_op)
         IR = r0 + r1 + r2
+        ' a Qf of zero or less leaves the joint no strength, so it fails at 99.99
+        If Qf_ax <= 0 Or Qf_m <= 0 Then IR = 99.99
 
         Dim fu As String = If(si, " kN", " kip"), mu As String = If(si, " kN-m", " kip-in"), su As String = If(si, " N/mm2", " ksi")
         Lbl_q_0.Text = "tension = " & Format(Qu_t, "0.00") : Lbl_q_1.Text = "compr. = " & Format(Qu_c, "0.00")

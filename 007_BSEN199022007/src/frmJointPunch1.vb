@@ -84,9 +84,10 @@ Partial Public Class frmJointPunch1
         Call AddCalcDetails("Uj <= Ub/" & mchrGamma & "Zj = " & mUbrace & "/" & mchrGamma & "Zj = " & Format(mIR14_3_13, "0.000"))
         ' The caps apply only after the total Uj has been logged, so the log keeps the uncapped
         ' sum while the labels sum the capped values. For example, a ratio of 150 shows as 99.99.
-        If mIR1 > 99.99 Then mIR1 = 99.99
-        If mIR2 > 99.99 Then mIR2 = 99.99
-        If mIR3 > 99.99 Then mIR3 = 99.99
+        ' A Qf of zero or less leaves the joint no strength, so that ratio shows as 99.99 too.
+        If mIR1 > 99.99 Or mQfax <= 0 Then mIR1 = 99.99
+        If mIR2 > 99.99 Or mQfip <= 0 Then mIR2 = 99.99
+        If mIR3 > 99.99 Or mQfop <= 0 Then mIR3 = 99.99
     End Sub
     Private Sub c14_3_2_Basic_strength()
         'calc representative joint strengths
@@ -202,8 +203,8 @@ Partial Public Class frmJointPunch1
         Lbl_q_6.Text = Format(mQfip, "##0.000")
         Lbl_q_7.Text = Format(mQfop, "##0.000")
 
-        ' A non-positive Qf only raises a warning. The capacities and ratios below are still
-        ' displayed.
+        ' A non-positive Qf raises a warning, and its ratio has been set to fail. The capacities
+        ' and ratios below are still displayed.
         If mQfax <= 0 Or mQfip <= 0 Or mQfop <= 0 Then
             Call DisplayError("Chord parameter qA is large. Qf -ve" & vbCrLf & "Results are invalid.")
         End If

@@ -87,6 +87,17 @@ Public Class AngleAndJointTests
     End Sub
 
     <Fact>
+    Public Sub ChordStressThatLeavesNoJointStrengthFails()
+        ' chord -21000 kN: FS Pc/Py = -1.395 = -A, Qf = 1 + 0.3 (-1.395) - 0.8 A^2 = -0.98 < 0, so Pa < 0;
+        ' |P/Pa| = 0.70 would pass, but the joint has no strength left
+        Using f As frmApiPunchWSD_2014 = OpenJoint("90", {"-21000", "0", "0"}, {"-1500", "0", "0"})
+            f.optJoint_1.Checked = True
+            Assert.True(Num(f.Lbl_q_5) < 0)
+            Assert.Equal("FAIL", f.lblPass_Fail_0.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub XJointCanAboveBeta09TakesTheReducedLengthRatio()
         ' Chord 610 x 20 with a can Tc 30, Lc 600; brace 579.5: beta = 0.95, gamma = 610/60 = 10.17.
         ' Qb = 0.3/(beta (1 - 0.833 beta)) = 1.5135, Qu = (2.8 + (12 + 0.1 gamma) beta) Qb = 22.953;

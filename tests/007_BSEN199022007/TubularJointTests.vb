@@ -82,6 +82,19 @@ Public Class TubularJointTests
     End Sub
 
     <Fact>
+    Public Sub ChordStressThatLeavesNoJointStrengthFails()
+        Using f As New frmJointPunch1
+            f.Show()
+            EnterJoint(f, "90", {"24000", "0", "0"}, {"500", "50", "0"})
+            f.optJoint_1.Checked = True
+            ' chord 24000 kN = 0.97 Py: qA = 5.08, Qf,ipb = 1 - 0.045 qA^2 < 0, so Md,ipb < 0;
+            ' the sum 500/592 + (50/-187)^2 = 0.92 would pass, but no in-plane strength is left
+            Assert.True(Lbl(f, "Lbl_q_6") < 0)
+            Assert.Equal("X", f.lblPass_Fail_0.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SavedJointReopensIncludingAnXWithJoint()
         Dim fname As String = Path.Combine(Path.GetTempPath(), "joint007_test.txt")
         Using f As New frmJointPunch1
@@ -106,6 +119,13 @@ Public Class TubularJointTests
             h.Show()
             CallPrivate(h, "m_MruList_OpenFile", fname)
             Assert.Equal(0.56, Lbl(h, "lbl_IRout_3"), 2)
+        End Using
+        ' a file cut short is reported, not thrown, and is closed again
+        File.WriteAllLines(fname, lines.Take(6))
+        Using k As New frmJointPunch1
+            k.Show()
+            CallPrivate(k, "m_MruList_OpenFile", fname)
+            Assert.Equal("Data file could not be read", k.lblerror.Text)
         End Using
         File.Delete(fname)
     End Sub
