@@ -237,7 +237,7 @@ Class cEurocode3_2005_Run
         Call DisplayWarnings()
 
         ' Page 2
-        If (Math.Abs(mNed) > 0# Or (mMyed > 0 Or mMzed > 0 Or mVed > 0 Or mVyEd > 0)) Then
+        If (Math.Abs(mNed) > 0# Or (Math.Abs(mMyed) > 0 Or Math.Abs(mMzed) > 0 Or Math.Abs(mVed) > 0 Or Math.Abs(mVyEd) > 0)) Then
             Call DisplayCodeCheckResults()
         End If
         With frmMain
@@ -992,6 +992,7 @@ Class cEurocode3_2005_Run
                 DisplayListError(frmMain.lstErrors, "Fy is < 100  or > 800")
                 Exit Sub
             End If
+            If mS.Units = "inch" Then mS.ConvertUnits(NADerror)
         Else ' Lookup the yield based on the material grade and the min thickness
 
             Yield = New cSteelYield
@@ -1104,9 +1105,10 @@ Class cEurocode3_2005_Run
             ' displayed and saved stay in the input units.
             .Pdaxial = mNed * 1000
             ' Moments need 1,000,000 because two scalings apply: kilonewtons to newtons and metres
-            ' to millimetres. 1 kNm = 1000 N × 1000 mm.
-            .MdMajor = mMyed * 1000000.0#
-            .MdMinor = mMzed * 1000000.0#
+            ' to millimetres. 1 kNm = 1000 N × 1000 mm. The check's ratios are written for positive
+            ' moments, so a moment of either sign goes in as its magnitude.
+            .MdMajor = Math.Abs(mMyed) * 1000000.0#
+            .MdMinor = Math.Abs(mMzed) * 1000000.0#
             .VSd = mVed * 1000.0#
             .VyEd = mVyEd * 1000
 
@@ -1301,6 +1303,8 @@ Class cEurocode3_2005_Run
         Y = Y + footerlineheight
         e.Graphics.DrawString(General1.Footer3, printFont, Brushes.Black, e.MarginBounds.Left, Y)
 
+        printFont.Dispose()
+        printFontB.Dispose()
     End Sub
     Private Sub PrintDesignResistances(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
         ' Cols
@@ -1351,6 +1355,8 @@ Class cEurocode3_2005_Run
         e.Graphics.DrawString("Vz.Rd   = " & Format(mCC.VczRd, "0.00"), printFont, Brushes.Black, col1, y)
         e.Graphics.DrawString("Vy.Rd   = " & Format(mCC.VcyRd, "0.00"), printFont, Brushes.Black, col4, y)
         y = y + 2 * lineheight
+        printFont.Dispose()
+        printFontB.Dispose()
     End Sub
     Private Sub PrintcodeCheckResults(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
 
@@ -1477,6 +1483,10 @@ Class cEurocode3_2005_Run
             e.Graphics.DrawString("Section fails", printFontBU, Brushes.Black, col5, y)
         End If
 
+        printFont.Dispose()
+        printFontB.Dispose()
+        printFontI.Dispose()
+        printFontBU.Dispose()
     End Sub
     Private Sub PrintIRs(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
 
@@ -1689,6 +1699,10 @@ Class cEurocode3_2005_Run
 
         End Select
 
+        printFont.Dispose()
+        printFontB.Dispose()
+        printFontI.Dispose()
+        printFontBU.Dispose()
     End Sub
 
     Private Sub PrintSectionData(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -1830,6 +1844,8 @@ Class cEurocode3_2005_Run
             End If
         End With
         y = y + 2 * lineheight
+        printFont.Dispose()
+        printFontB.Dispose()
     End Sub
 
     Private Sub PrintLoadData(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByRef y As Single)
@@ -1884,6 +1900,8 @@ Class cEurocode3_2005_Run
         e.Graphics.DrawString("Moment z-z (Mz.Ed) = " & Format(mMzed, "##,##0.00"), printFont, Brushes.Black, col5, y)
         y = y + 2 * lineheight
 
+        printFont.Dispose()
+        printFontB.Dispose()
     End Sub
 
     Public Sub PrintOutputWord()

@@ -208,6 +208,9 @@ Public Class EC3Tests
         Dim f As frmMain = MainForm(s, 1000, 0, 80, 10, 0)
         Assert.Equal(3, CInt(Member(Member(f, "mCrun"), "mCC").SectionClassUsed))
         Assert.Equal(0.48, Val(f.lbl_res_9.Text), 2)
+        ' moments of either sign are checked by their size
+        f = MainForm(s, 1000, 0, -80, -10, 0)
+        Assert.Equal(0.48, Val(f.lbl_res_9.Text), 2)
     End Sub
     <Fact>
     Public Sub Class3InteractionTakesTheLargerKzy()
