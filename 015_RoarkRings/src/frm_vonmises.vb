@@ -345,9 +345,6 @@ Partial Public Class frm_vonmises
     Private Sub PrintOutputReport(ByVal IsPreview As Boolean)
         ' From http://www.codeproject.com/KB/vb/VBNetPrintingTutorial.aspx
         Dim mPrintDoc As Printing.PrintDocument
-        ' The counters are reset so PrintOutput begins with the summary page every time.
-        mPageNumber = 0
-        mPageCount = 0
         mPrintDoc = New Printing.PrintDocument
         ' StandardPrintController prints without the status dialog that shows page progress.
         mPrintDoc.PrintController = New Printing.StandardPrintController
@@ -380,6 +377,10 @@ Partial Public Class frm_vonmises
         RemoveHandler mPrintDoc.PrintPage, AddressOf PrintOutput
         RemoveHandler mPrintDoc.BeginPrint, AddressOf ResetPageCounters
     End Sub
+    ''' <summary>
+    ''' The counters are reset at the start of every print run, also when the preview's own Print
+    ''' button runs it again, so PrintOutput begins with the summary page every time.
+    ''' </summary>
     Private Sub ResetPageCounters(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
         mPageNumber = 0
         mPageCount = 0
