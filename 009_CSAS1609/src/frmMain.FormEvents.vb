@@ -539,7 +539,6 @@ Partial Friend Class frmMain
         'Now read section properties
         i = 0
         Do While Not EOF(fnum)
-L12:
             fr = LineInput(fnum)
             If Microsoft.VisualBasic.Left(LTrim(fr), 1) = "*" Then GoTo L13
             ' The first eleven non-comment lines after Iwarping are skipped. Every later

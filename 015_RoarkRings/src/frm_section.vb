@@ -237,7 +237,6 @@ Public Class frm_section
         Catch ex As Exception
             Exit Sub
         End Try
-        If Err.Number > 0 Then Exit Sub
         Try
         '
         gSectionShape = LineInput(F1)
