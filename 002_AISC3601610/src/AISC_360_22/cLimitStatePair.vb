@@ -15,14 +15,14 @@ Public Class cLimitStatePair
     Private mDescription As String
 
     ''' <summary>
-    ''' Kept as text; CStr and CDbl both use the current culture when converting.
+    ''' Kept as text.
     ''' </summary>
-    Public Property Description() As Double
+    Public Property Description() As String
         Get
-            Return CDbl(mDescription)
+            Return mDescription
         End Get
-        Set(ByVal value As Double)
-            mDescription = CStr(value)
+        Set(ByVal value As String)
+            mDescription = value
         End Set
     End Property
 End Class
