@@ -39,8 +39,8 @@ Partial Friend Class frm_struct
         ' Runs after numb_waves holds the final count.
         Redim_sec_arrays()
 
-        ' Waves 2 onward take the depth in w_d(1), but only when there are more than two waves.
-        If numb_waves > 2 Then
+        ' Waves 2 onward take the depth in w_d(1).
+        If numb_waves > 1 Then
             For n = 2 To numb_waves
                 w_d(n) = w_d(1)
             Next n
