@@ -56,7 +56,7 @@ Partial Friend Class frmMain
 			yTotal = mFzTotal - ybeam1
 
 			'Trolley and tip loads in span1 and 2
-			y1 = mFzTotal * (mSpan2 - (mWheelCentres / 2)) / mSpan1
+			y1 = -mFzTotal * (mSpan2 - (mWheelCentres / 2)) / mSpan1
 			' Bearing 2 reaction for the same tip load, lever arm (span1 + span2 - Xw/2) about
 			' bearing 1.
 			R1 = mFzTotal * (mSpan1 + mSpan2 - (mWheelCentres / 2)) / mSpan1

@@ -58,6 +58,8 @@ Public Class RunwayBeamTests
             ' Lc = max(5000 x 1, 1000 x 2) = 5000, so chi_LT as above. My = 85.52 kNm, Mz = 4.05 kNm
             Assert.Equal(0.3882, CDbl(Member(f, "mIR_LTB_Myy2")) + CDbl(Member(f, "mIR_LTB_Mzz2")), 3)
             Assert.Equal(42761.25, CDbl(Member(f, "mFzWheel")), 2)
+            ' trolley at the tip lifts bearing 1: -85.52 x 1000 / 5000 = -17.10 kN
+            Assert.Contains("Load = -17.10", CStr(Member(f, "mCalcDetails")))
         End Using
     End Sub
 
