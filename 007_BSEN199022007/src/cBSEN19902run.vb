@@ -285,8 +285,8 @@ Friend Class cBSEN19902run
         DisplayWarnings()
         'is there something to code check?
 
-        If Math.Abs(mPd) > 0.0 Or mMdy > 0.0 Or mMdz > 0.0 Or mVd > 0.0 _
-                Or mMdtor > 0.0 Or (mApplyHydrostaticLoad And mHaveHydroData) Then
+        If Math.Abs(mPd) > 0.0 Or Math.Abs(mMdy) > 0.0 Or Math.Abs(mMdz) > 0.0 Or Math.Abs(mVd) > 0.0 _
+                Or Math.Abs(mMdtor) > 0.0 Or (mApplyHydrostaticLoad And mHaveHydroData) Then
             DisplayCodeCheckResultsCHS()
         End If
         With frmMain
@@ -578,8 +578,8 @@ Friend Class cBSEN19902run
 
         Dim st As New cSteelYield
 
-        ' On an input error the method returns before mCalcDetails is cleared and before the
-        ' display is redrawn, so the previous results stay on screen.
+        ' On an input error the method returns before mCalcDetails is cleared (a user Fy error:
+        ' just after) and before the display is redrawn, so the previous results stay on screen.
         CheckInputData(DataError)
         If DataError Then Exit Sub
         mCalcDetails = ""
@@ -623,6 +623,7 @@ Friend Class cBSEN19902run
                     MsgBox("Steel Fy by thickness not set.", MsgBoxStyle.Critical)
             End Select
         End If
+        If DataError Then Exit Sub
 
         CreateCodeCheckObject()
 

@@ -77,6 +77,9 @@ Public Class MemberCheckTests
         Assert.Equal(0.34, Num(f.lbl_res_13), 2)
         Assert.Equal(0.2, Num(f.lbl_res_14), 2)
         Assert.Equal(0.54, Num(f.lbl_res_15), 2)
+        ' a hogging moment alone: (13.3-8) 0 + 1.05 x 85.01/441.32 = 0.20
+        Loads(f, "10000", "", "-200", "0")
+        Assert.Equal(0.2, Num(f.lbl_res_15), 2)
     End Sub
 
     <Fact>
@@ -157,6 +160,11 @@ Public Class MemberCheckTests
     Public Sub WallTooThinGivesTheCodesError()
         Dim f As frmMain = MainWithCHS(508, 12.5)
         Loads(f, "10000", "2000", "200", "0")
+        ' a user Fy below 100
+        f.txt_Fy.Text = "50"
+        Assert.Contains("Fy is < 100   or > 800", f.lstErrors.Items.Cast(Of Object).Select(Function(x) x.ToString()))
+        Assert.Equal("", f.lbl_res_9.Text)
+        f.lstSteelGrade.SelectedIndex = f.lstSteelGrade.Items.IndexOf("S275")
         ' a user CHS 1300 x 10, as frmUserSection hands it on: D/t = 130 > 120
         Dim s As New cSectionProperties
         s.ID = "CHS 1300x10"
@@ -267,6 +275,9 @@ Public Class MemberCheckTests
         ' Um,t = 1.05 (Mvt D/2Ip)/fv = 1.05 x 50E6 x 508/(2 x 1.1951E9)/204.96 = 0.05
         Assert.Equal("0.16", f.lbl_res_2.Text)
         Assert.Equal("0.05", f.lblVy_IR.Text)
+        ' a negative shear alone is checked by its size
+        Loads(f, "10000", "", "", "") : f.txtInput_6.Text = "" : f.txtInput_10.Text = "-300"
+        Assert.Equal("0.16", f.lbl_res_2.Text)
         f.txtInput_10.Text = "" : f.txtInput_6.Text = ""
     End Sub
 
