@@ -199,10 +199,10 @@ Public Class frmBulbFlat
 
         ' The shear depth is the depth less the bulb width and the rat hole loss. mRatHole is used
         ' nowhere else, so the section properties ignore it. If the depth falls to zero or below,
-        ' the shear stress and shear ratio become infinite or negative.
+        ' the shear stress becomes infinite or negative, and the shear ratio infinite or meaningless.
         webArea = mS.Thickness * (mS.Depth - mS.BulbWidth - mRatHole)
         ' The smallest modulus gives the largest bending stress magnitude. mIRmax is therefore the
-        ' governing bending ratio.
+        ' governing bending ratio with no plate; with a plate it is set again below, at each Fy.
         mWel_MIN = Math.Min(Math.Min(mS.ElasticModulus_Bottom, mS.ElasticModulus_usPlate), mS.ElasticModulus_Top)
         ' kNm times 1e6 gives Nmm, and divided by a modulus in mm^3 gives MPa. For example, 50 kNm
         ' over 250000 mm^3 is 200 MPa. The stresses keep the sign of the moment.
@@ -226,9 +226,10 @@ Public Class frmBulbFlat
         mIR22 = Math.Abs(mMomentX * 1000000.0# / (mFy_plate * mS.ElasticModulus_usPlate / mGammaM0))
         mIR2 = Math.Max(mIR21, mIR22)
         mIR3 = Math.Abs(mMomentX * 1000000.0# / (mFy_plate * mS.ElasticModulus_Top / mGammaM0))
+        If mPlateT > 0.0# Then mIRmax = Math.Max(mIR1, Math.Max(mIR2, mIR3))
 
         'shear ratios
-        mIRv = mVshear * 1000.0# / (webArea * mFy_BF / (Math.Sqrt(3.0#) * mGammaM0))
+        mIRv = Math.Abs(mVshear * 1000.0# / (webArea * mFy_BF / (Math.Sqrt(3.0#) * mGammaM0)))
         ' A zero or positive moment puts the bulb in tension, and mIR_LTB is set to 0.
         If mMomentX < 0.0# Then  'ie -ve bending - bulb is in compression
             fy_eff = DNV_7_5_LTB()

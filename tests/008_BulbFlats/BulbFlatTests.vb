@@ -58,6 +58,17 @@ Public Class BulbFlatTests
     End Sub
 
     <Fact>
+    Public Sub PlateFyBelowTheBulbsAndANegativeShearCountInTheRatios()
+        Using f As frmBulbFlat = NewForm()
+            Check(f, "HP 200x10", "6", "300", "235", "460", "", "70", "-500", "")
+            Assert.Equal(1.0109, Member(f, "mIRmax"), 4)             ' top of plate 70e6/(235*294662); bulb 0.928
+            Assert.Equal("X", f.lblPassFail1.Text)
+            Assert.Equal(1.1307, Member(f, "mIRv"), 4)               ' 500e3/(10*(200-33.5)*460/sqrt 3)
+            Assert.Equal("X", f.lblPassFail2.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PlateWithoutCentresGivesTheErrorAndNoCheck()
         Using f As frmBulbFlat = NewForm()
             Check(f, "HP 200x10", "12", "", "355", "355", "", "50", "100", "")
