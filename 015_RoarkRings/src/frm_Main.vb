@@ -1095,8 +1095,7 @@ cancel_line:
         If IsInitializing Then Exit Sub
         'Test for suitable data
         If Val(txt_W.Text) = 0 Then ' modified so that load need not equal 1
-            lbl_warn.BackColor = ColorTranslator.FromOle(RGB(255, 0, 0))
-            lbl_warn.Text = "Load = 0"
+            DisplayError(lbl_warn, "Load = 0")
         Else
             lbl_warn.BackColor = SystemColors.Control
             lbl_warn.Text = ""
@@ -1126,8 +1125,7 @@ cancel_line:
         If flag_txt_box Then Exit Sub
         theta = Val(txt_theta.Text) * mPi / 180
         If theta < 0 Or theta > 2 * mPi Then
-            lbl_warn.BackColor = ColorTranslator.FromOle(RGB(255, 0, 0))
-            lbl_warn.Text = "0 <= Theta <= 360"
+            DisplayError(lbl_warn, "0 <= Theta <= 360")
         Else
             lbl_warn.BackColor = SystemColors.Control
             lbl_warn.Text = ""
@@ -1140,28 +1138,24 @@ cancel_line:
         Select Case mCaseID
             Case 2, 5, 12, 420, 1220
                 If theta <= 0 Or theta > mPi Then
-                    lbl_warn.BackColor = ColorTranslator.FromOle(RGB(255, 0, 0))
-                    lbl_warn.Text = "0 <= Theta <= 180"
+                    DisplayError(lbl_warn, "0 <= Theta <= 180")
                     Exit Sub
                 End If
             Case 8, 9, 820, 920
                 If theta < 90 * mPi / 180 Or theta > mPi Then
-                    lbl_warn.BackColor = ColorTranslator.FromOle(RGB(255, 0, 0))
-                    lbl_warn.Text = "90 <= Theta <= 180"
+                    DisplayError(lbl_warn, "90 <= Theta <= 180")
                     Exit Sub
                 End If
             Case 18, 19, 20, 1820
             Case 90, 91, 92
             Case 93
                 If theta <= 0 Or theta >= mPi Then
-                    lbl_warn.BackColor = ColorTranslator.FromOle(RGB(255, 0, 0))
-                    lbl_warn.Text = "0 < Theta < 180"
+                    DisplayError(lbl_warn, "0 < Theta < 180")
                     Exit Sub
                 End If
             Case 94
                 If theta < 90 * mPi / 180 Or theta > mPi Then
-                    lbl_warn.BackColor = ColorTranslator.FromOle(RGB(255, 0, 0))
-                    lbl_warn.Text = "90 <= Theta <= 180"
+                    DisplayError(lbl_warn, "90 <= Theta <= 180")
                     Exit Sub
                 End If
             Case 95
@@ -1190,8 +1184,7 @@ cancel_line:
         If flag_txt_box Then Exit Sub
         phi = Val(txt_Phi.Text) * mPi / 180
         If phi < 0 Or phi > 2 * mPi Then
-            lbl_warn.BackColor = Color.Red
-            lbl_warn.Text = "0 =< Phi <= 360"
+            DisplayError(lbl_warn, "0 =< Phi <= 360")
         Else
             lbl_warn.BackColor = SystemColors.Control
             lbl_warn.Text = ""
@@ -1221,8 +1214,7 @@ cancel_line:
         If flag_txt_box Then Exit Sub
         phase = Val(txt_phase.Text) * mPi / 180
         If phase < 0 Or phase > 2 * mPi Then
-            lbl_warn.BackColor = Color.Red
-            lbl_warn.Text = "0 =< phase <= 360"
+            DisplayError(lbl_warn, "0 =< phase <= 360")
         Else
             lbl_warn.BackColor = SystemColors.Control
             lbl_warn.Text = ""
@@ -1476,8 +1468,8 @@ cancel_line:
     Private Sub grdloading_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdloading.CellEndEdit
 
         ' Rebuilds the whole collection from the grid text after any edit. Loads are renumbered 1
-        ' to n and the degree columns are converted back to radians. Every cell must hold text
-        ' that CDbl accepts.
+        ' to n and the degree columns are converted back to radians. Val reads an empty or
+        ' non-numeric cell as 0.
         Dim objLoad As cRoarkLoad
         Dim Loadindex As Short
 
@@ -1487,11 +1479,11 @@ cancel_line:
         For Loadindex = 0 To grdloading.RowCount - 1
             objLoad = New cRoarkLoad
             objLoad.LoadNumber = Loadindex + 1
-            objLoad.LoadCase = CDbl(grdloading.Rows(Loadindex).Cells(0).Value.ToString)
-            objLoad.LoadValue = CDbl(grdloading.Rows(Loadindex).Cells(1).Value.ToString)
-            objLoad.Theta = CDbl(grdloading.Rows(Loadindex).Cells(2).Value.ToString) * mPi / 180
-            objLoad.Phi = CDbl(grdloading.Rows(Loadindex).Cells(3).Value.ToString) * mPi / 180
-            objLoad.Phase = CDbl(grdloading.Rows(Loadindex).Cells(4).Value.ToString) * mPi / 180
+            objLoad.LoadCase = Val(grdloading.Rows(Loadindex).Cells(0).Value & "")
+            objLoad.LoadValue = Val(grdloading.Rows(Loadindex).Cells(1).Value & "")
+            objLoad.Theta = Val(grdloading.Rows(Loadindex).Cells(2).Value & "") * mPi / 180
+            objLoad.Phi = Val(grdloading.Rows(Loadindex).Cells(3).Value & "") * mPi / 180
+            objLoad.Phase = Val(grdloading.Rows(Loadindex).Cells(4).Value & "") * mPi / 180
             mcolRoarkLoads.Add(objLoad)
         Next
 

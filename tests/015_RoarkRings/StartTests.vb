@@ -43,15 +43,24 @@ Public Class StartTests
             Assert.Equal("20", f.grdloading.Rows(1).Cells(0).Value)
             Assert.NotNull(f.Pic_comb.Image)
             Assert.True(f.cmd_to_geometry.Enabled)
+            f.grdloading.Rows(0).Cells(1).Value = "ten"              ' edited to text, emptied, no value
+            f.grdloading.Rows(1).Cells(3).Value = DBNull.Value
+            f.grdloading.Rows(1).Cells(4).Value = Nothing
+            CallPrivate(f, "grdloading_CellEndEdit", f.grdloading, New DataGridViewCellEventArgs(1, 0))
+            Assert.Equal(0.0, comb_(1, 3))
+            Assert.Equal(5.0, comb_(2, 3))
+            Assert.Equal(0.0, comb_(2, 6))
         End Using
     End Sub
 
     <Fact>
     Public Sub ThetaOutsideTheCaseRangeIsRefusedWithTheFormsMessage()
         Using f = OpenMain()
-            Click(f, "img_roark2_Click")                  ' case 8: 90 <= theta <= 180
+            Click(f, "img_roark2_Click")                  ' case 8: 90 <= theta <= 180; hides the warning
+            f.Controls.Remove(f.lbl_warn)                 ' the form is not shown: the label alone says if it shows
             f.txt_theta.Text = "45"
             Assert.Equal("90 <= Theta <= 180", f.lbl_warn.Text)
+            Assert.True(f.lbl_warn.Visible)
             f.txt_theta.Text = "120"
             Assert.Equal("", f.lbl_warn.Text)
         End Using
