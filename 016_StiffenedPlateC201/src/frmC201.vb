@@ -185,7 +185,7 @@ Public Class frmC201
             mGoverns = "flange"
         End If
 
-        mIRv = mVshear / mVrd
+        mIRv = Math.Abs(mVshear) / mVrd
 
         mfT = DNV_7_5_TorsionalBuckling()
         ' Only a bulb in compression can trip: Ms1,Rd = Wes fT / gammaM.

@@ -298,9 +298,9 @@ Module modAngleStiffenerPropertiesData
         Dim fErr As Boolean = False
         Dim fname As String = ""
 
-        ' Text containing "Metric" or "American" selects a built-in file name, relative to the
+        ' Text containing "British" or "American" selects a built-in file name, relative to the
         ' current directory. Any other text opens the dialog, and "" is returned on cancel.
-        If InStr(cboText, "Metric") > 0 Then
+        If InStr(cboText, "British") > 0 Then
             s = "Sect_ANG.dat"
         ElseIf InStr(cboText, "American") > 0 Then
             s = "Sect_ANG_US.dat"

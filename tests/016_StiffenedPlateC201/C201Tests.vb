@@ -38,6 +38,8 @@ Public Class C201Tests
             Assert.Equal("0.38", Member(f, "lblCodeOut2").Text)
             Assert.Equal("0.80", Member(f, "lblCodeOut3").Text)
             Assert.Equal(Color.Lime, Member(f, "lblPassFail3").BackColor)
+            Member(f, "txtVshear").Text = "-100"                    ' a shear of either sign counts by its size
+            Assert.Equal("0.38", Member(f, "lblCodeOut2").Text)
         End Using
     End Sub
 
