@@ -239,7 +239,7 @@ Partial Friend Class frmNorsokPunch
                 a2 = 0.3 : a5 = 0.0 : a6 = 0.8
                 a8 = a2 : a9 = a5 : a10 = a6
 
-            Case "X"
+            Case "X", "X with"
 
                 If mBeta <= 0.9 Then
                     a2 = 0.2 : a5 = 0.0 : a6 = 0.5
@@ -353,13 +353,13 @@ Partial Friend Class frmNorsokPunch
                 mQuT = 30 * mBeta
                 mQuC = 2.8 + Math.Min(20 + 0.8 * mGamma, 36) * mBeta ^ 1.6
 
-            Case "X"
+            Case "X", "X with"
 
                 mQuT = 6.4 * mGamma ^ (0.6 * mBeta ^ 2)
                 mQuC = (2.8 + (12.0 + 0.1 * mGamma) * mBeta) * mQbeta
 
-            ' A joint type other than K, T/Y or X, such as "X with" read from a file, ends up
-            ' here, and End stops the whole program.
+            ' A joint type other than K, T/Y, X or "X with" read from a file ends up here, and
+            ' End stops the whole program.
             Case Else
                 MsgBox("Fall through in Qu, sub Calc_member_cap")
                 End

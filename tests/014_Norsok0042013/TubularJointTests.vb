@@ -108,7 +108,7 @@ Public Class TubularJointTests
     <Fact>
     Public Sub SavedJointReopensAsSaved()
         Dim fname As String = Path.Combine(Path.GetTempPath(), "joint014_test.txt")
-        Dim ir As String
+        Dim ir, qu, qf As String
         Using f As frmNorsokPunch = OpenJointForm()
             EnterJoint(f, "60", {"1000", "150", "20"}, {"1200", "60", "30"})
             Member(f, "chkchordCan").Checked = True
@@ -125,6 +125,17 @@ Public Class TubularJointTests
             Assert.Equal(40, Val(Member(g, "txtInput_3").Text))      'Tcan
             Assert.Equal(2500, Val(Member(g, "txtInput_15").Text))
             Assert.Equal(ir, Member(g, "lblIR4").Text)
+            qu = Member(g, "Lbl_q_1").Text : qf = Member(g, "Lbl_q_5").Text
+        End Using
+        ' a file of the fourth type, "X with", is checked with the X joint's Qu and Qf
+        Dim lines() As String = File.ReadAllLines(fname)
+        lines(2) = "X with"
+        File.WriteAllLines(fname, lines)
+        Using x As frmNorsokPunch = OpenJointForm()
+            Member(x, "chkchordCan").Checked = True
+            CallPrivate(x, "m_MruList_OpenFile", fname)
+            Assert.Equal(qu, Member(x, "Lbl_q_1").Text)
+            Assert.Equal(qf, Member(x, "Lbl_q_5").Text)
         End Using
         ' a file cut short is reported, not thrown, and is closed again
         File.WriteAllLines(fname, File.ReadAllLines(fname).Take(6))
