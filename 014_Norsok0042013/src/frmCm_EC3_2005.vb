@@ -372,14 +372,14 @@ Friend Class frmCm_EC3_2005
     End Sub
 
     Private Sub txtMoments_0_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMoments_0.TextChanged
-        ' Editing any moment allows a new calculation.
-        Me.cmdExit_1.Enabled = True
+        ' Editing any moment asks for a new calculation before Apply.
+        EnableCalculateButton()
     End Sub
     Private Sub txtMoments_1_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMoments_1.TextChanged
-        Me.cmdExit_1.Enabled = True
+        EnableCalculateButton()
     End Sub
     Private Sub txtMoments_2_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtMoments_2.TextChanged
-        Me.cmdExit_1.Enabled = True
+        EnableCalculateButton()
     End Sub
 
     Private Sub optLoadType_0_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optLoadType_0.CheckedChanged

@@ -1117,11 +1117,12 @@ Friend Class frmShear1993_1_5
             mNoStiffeners = False
 
             txtAspacing.Enabled = True
-            ' The spacing is re-read when the box is unchecked. Checking the box leaves mAspacing
-            ' at its last value.
+            ' The spacing is re-read when the box is unchecked. Checking the box sets mAspacing
+            ' to 0, so no check uses a spacing typed before.
             mAspacing = Val(txtAspacing.Text)
         Else
             mNoStiffeners = True
+            mAspacing = 0
             txtAspacing.Enabled = False
         End If
 

@@ -169,6 +169,15 @@ Public Class EC3Tests
         Click(w, "cmd_6c_Click")
         Assert.Equal("0.39", w.lblRes2.Text)
         Assert.Contains("ly (from 6.5) mm = 108.54", CStr(Member(w, "mCalcDetails")))
+        ' a spacing typed, then the no-stiffeners box ticked: ly = ss + 2 tf (1 + sqrt(m1)) (6.4) is not
+        ' capped by a, and 5.1 (2) takes the unstiffened limit 72 eps/eta = 48.82
+        w.chkNoStiffeners.CheckState = CheckState.Unchecked : w.txtAspacing.Text = "100"
+        w.chkNoStiffeners.CheckState = CheckState.Checked
+        Click(w, "cmd_6a_Click")
+        Assert.Contains("ly (from 6.5) mm = 192.49", CStr(Member(w, "mCalcDetails")))
+        w.SSTab1.SelectedIndex = 0
+        Click(w, "cmd_5a_Click")
+        Assert.Contains("< 48.82", w.lblSection5_1.Text)
         w.Close()
     End Sub
 
@@ -184,6 +193,9 @@ Public Class EC3Tests
             c.optLoadType_1.Checked = True : c.txtMoments_1.Text = "45"
             Click(c, "cmdExit_1_Click")
             Assert.Equal("Cm = 0.60", c.lblBeta.Text)
+            ' an edited moment needs a new calculation before Apply
+            c.txtMoments_1.Text = "50"
+            Assert.False(c.cmdExit_2.Enabled)
         End Using
     End Sub
     <Fact>
