@@ -32,7 +32,7 @@ Partial Friend Class frmMain
         istore = VB.Val(GetSetting("EC3_2005", "NAD", "GammaMj", ""))
         If istore = 0 Then
             mGammaM5 = 1
-            SaveSetting("EC3_2005", "NAD", "GammaM5", mGammaM5)
+            SaveSetting("EC3_2005", "NAD", "GammaMj", mGammaM5)
         Else
             mGammaM5 = istore
         End If

@@ -318,7 +318,7 @@ Partial Friend Class frmMain
         i = Val(GetSetting("EC3_2005", "NAD", "GammaMj", ""))
         If i = Nothing Then
             mGammaM5 = 1.0
-            SaveSetting("EC3_2005", "NAD", "GammaM5", CStr(mGammaM5))
+            SaveSetting("EC3_2005", "NAD", "GammaMj", CStr(mGammaM5))
         Else
             mGammaM5 = i
         End If

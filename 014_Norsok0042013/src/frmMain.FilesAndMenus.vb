@@ -48,7 +48,7 @@ Partial Friend Class frmMain
         Value = Val(GetSetting("EC3_2005", "NAD", "GammaMj", ""))
         If Value = 0 Then 'set/reset it to default value
             mGammaM5 = 1
-            SaveSetting("EC3_2005", "NAD", "GammaM5", CStr(mGammaM5))
+            SaveSetting("EC3_2005", "NAD", "GammaMj", CStr(mGammaM5))
         Else
             mGammaM5 = Value
         End If

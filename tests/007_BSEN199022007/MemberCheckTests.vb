@@ -254,6 +254,10 @@ Public Class MemberCheckTests
         nad.Show()
         nad.txtGammaM0.Text = "1" : nad.txtGammaM1.Text = "1"
         Click(nad, "cmdOK_Click")
+        ' the joint factor's default is written under GammaMj, the key it is read from
+        DeleteSetting("EC3_2005", "NAD", "GammaMj")
+        CallPrivate(f, "GetNADsettings")
+        Assert.Equal("1", GetSetting("EC3_2005", "NAD", "GammaMj", ""))
         f.txtInput_0.Text = "1.00" : f.txtInput_1.Text = "0.90" : f.txtInput_2.Text = "0.90"
         f.txtInput_11.Text = "1.13" : f.txtInput_12.Text = "0.45" : f.txtInput_13.Text = "1.00"
         Loads(f, "4000", "-500", "0", "0")

@@ -76,6 +76,7 @@ Public Class FileAndPrintTests
     Public Sub NadGammaM1ReachesTheNextCheck()
         Dim f As frmMain = UBCase()
         Dim stored As String = GetSetting("EC3_2005", "NAD", "GammaM1", "")
+        Dim storedMj As String = GetSetting("EC3_2005", "NAD", "GammaMj", "1")
         Try
             Using nad As New frmNADSettings
                 CallPrivate(nad, "frmNADSettings_Load", nad, EventArgs.Empty)
@@ -86,9 +87,13 @@ Public Class FileAndPrintTests
             ' Mb.Rd = χLT Wpl fy/γM1 = 221.73/1.1 = 201.57; Nb.y.Rd = 2068.92/1.1 = 1880.84
             Assert.Equal(201.57, Val(Mid(f.lblSecRd_6.Text, 9)), 2)
             Assert.Equal(1880.84, Val(Mid(f.lblSecRd_2.Text, 9)), 2)
+            ' the joint factor's default is written under GammaMj, the key it is read from
+            DeleteSetting("EC3_2005", "NAD", "GammaMj")
+            CallPrivate(f, "GetNADsettings")
+            Assert.Equal("1", GetSetting("EC3_2005", "NAD", "GammaMj", ""))
         Finally
             f.GammaM1 = 1.0
-            If stored = "" Then DeleteSetting("EC3_2005") Else SaveSetting("EC3_2005", "NAD", "GammaM1", stored)
+            If stored = "" Then DeleteSetting("EC3_2005") Else SaveSetting("EC3_2005", "NAD", "GammaM1", stored) : SaveSetting("EC3_2005", "NAD", "GammaMj", storedMj)
         End Try
     End Sub
     <Fact>
