@@ -670,13 +670,16 @@ Class cEurocode3_2005_Run
                     Exit Sub
 
                 End If
-                If mS.Units = "inch" Then mS.ConvertUnits(Message)
+                If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(Message)
 
             Else
 
                 mySteel = New cSteelYield
                 mySteel.OutputUnits = mUnits
                 mySteel.Grade = mGrade
+                ' A copy of the section is converted, so from here on mS holds metric values, as
+                ' the yield lookup by thickness needs, and the caller's section keeps its units.
+                If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(Message)
 
                 Select Case mS.Shape
                     Case "O"
@@ -686,10 +689,6 @@ Class cEurocode3_2005_Run
                         mySteel.thickness = mS.Tflange
                 End Select
 
-
-                ' The section is converted in place, so from here on mS and the caller's object
-                ' hold metric values.
-                If mS.Units = "inch" Then mS.ConvertUnits(Message)
 
                 ' An unrecognised code shows a message but does not stop the run. The check then
                 ' uses the Fy that was passed in to InputData.

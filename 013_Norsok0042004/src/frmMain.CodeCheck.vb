@@ -380,8 +380,9 @@ Partial Friend Class frmMain
 
             .ApplyHydrostaticLoad = mApplyHydro
             .HydrostaticPressure = mHydroPressure
-            ' End-cap force (kN) on the outer circle, which the run shows with the pressure.
-            .HydrostaticCapForce = mHydroPressure * Math.PI / 4 * (mS.Depth / 1000) ^ 2
+            ' End-cap force (kN) on the outer circle, which the run shows with the pressure. The
+            ' depth is taken in mm (inches times 25.4).
+            .HydrostaticCapForce = mHydroPressure * Math.PI / 4 * (mS.Depth * IIf(mS.Units = "inch", 25.4, 1) / 1000) ^ 2
             .HydrostaticCapForceInNsd = mHydroCapForceInNsd
 
             .RingSpacing = mRingSpacing

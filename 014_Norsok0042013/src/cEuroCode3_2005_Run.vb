@@ -992,12 +992,16 @@ Class cEurocode3_2005_Run
                 DisplayListError(frmMain.lstErrors, "Fy is < 100  or > 800")
                 Exit Sub
             End If
-            If mS.Units = "inch" Then mS.ConvertUnits(NADerror)
+            If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(NADerror)
         Else ' Lookup the yield based on the material grade and the min thickness
 
             Yield = New cSteelYield
             Yield.OutputUnits = mUnits
             Yield.Grade = mGrade
+            ' Sections held in inches are converted before the yield lookup, which takes mm, and
+            ' before the check object receives mS. A copy is converted, so the caller's section
+            ' keeps its units.
+            If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(NADerror)
             ' The yield lookup is made by thickness. Circular hollow sections (O) use the wall
             ' thickness, held in tweb; every other shape uses the flange thickness.
             Select Case mS.Shape
@@ -1008,9 +1012,6 @@ Class cEurocode3_2005_Run
 
             End Select
 
-            ' Sections held in inches are converted before the check object receives mS. The
-            ' conversion acts on mS itself.
-            If mS.Units = "inch" Then mS.ConvertUnits(NADerror)
             Select Case mSteelThicknesscode
 
                 Case "US"

@@ -571,6 +571,9 @@ Friend Class cNorsok2004run
 
         Dim DataError As Boolean
         Dim SteelYieldObj As New cSteelYield
+        ' The limits below and cNorsokCHS work in mm, so a section held in inches is checked as a
+        ' copy converted to mm; the caller's section keeps its units.
+        If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits("in_mm")
         ' CheckInputData clears the error list. The Fy and hydrostatic errors below are added to
         ' the same list rather than replacing it.
         CheckInputData(DataError)

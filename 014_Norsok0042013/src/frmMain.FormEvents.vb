@@ -17,9 +17,9 @@ Partial Friend Class frmMain
 
         mCrun.ApplyHydrostaticLoad = mApplyHydro
         mCrun.HydrostaticPressure = mHydroPressure
-        ' End-cap force is the circle area from Depth in mm converted to m, times the pressure.
-        ' Example: Depth 1000 gives PI * 1.0 ^ 2 / 4 = 0.785 m2 times mHydroPressure.
-        mCrun.HydrostaticCapForce = PI * (mS.Depth / 1000) ^ 2 / 4 * mHydroPressure
+        ' End-cap force is the circle area from Depth in mm (inches times 25.4) converted to m,
+        ' times the pressure. Example: Depth 1000 gives PI * 1.0 ^ 2 / 4 = 0.785 m2 times mHydroPressure.
+        mCrun.HydrostaticCapForce = PI * (mS.Depth * IIf(mS.Units = "inch", 25.4, 1) / 1000) ^ 2 / 4 * mHydroPressure
         mCrun.HydrostaticCapForceInNsd = mHydroCapForceInNsd
 
         mCrun.RingSpacing = mRingSpacing

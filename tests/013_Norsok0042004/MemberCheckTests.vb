@@ -87,6 +87,12 @@ Public Class MemberCheckTests
         Assert.Equal("0.85", f.lbl_res_25.Text)
         Loads(f, "4000", "0", "-150")
         Assert.Equal("0.68", f.lbl_res_15.Text)   ' (6.54) 150/221.73
+        ' Fy by grade for a section held in inches is looked up by its flange in mm: 20 mm, S275 = 265 (EN 10025-2)
+        Dim s As cSectionProperties = f.SectionObject.CopySection()
+        s.Tflange = 20
+        s.ConvertUnits("mm_in")
+        f.SectionObject = s
+        Assert.Equal(265.0, CDbl(Member(Member(f, "mCrun"), "mCC").Fy), 6)
     End Sub
 
     <Fact>

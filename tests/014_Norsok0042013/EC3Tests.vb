@@ -82,6 +82,14 @@ Public Class EC3Tests
         Assert.Equal(r661, Val(f.lbl_res_20.Text), 2)
         Assert.Equal(r662, Val(f.lbl_res_25.Text), 2)
         Assert.Equal(If(r662 <= 1, System.Drawing.Color.Lime, System.Drawing.Color.Red), f.lblPass_Fail_4.BackColor)
+        ' Fy by grade for a section held in inches is looked up by its flange in mm: 20 mm, S355 = 345 (EN 10025-2)
+        Dim s As cSectionProperties = IPE360()
+        s.Tflange = 20
+        s.ConvertUnits("mm_in")
+        SetField(f, "mIsUserFy", False)
+        f.SectionObject = s
+        Assert.Equal(345.0, CDbl(Member(Member(f, "mCrun"), "mCC").Fy), 6)
+        Assert.Equal("inch", f.SectionObject.Units)   ' the form's section keeps the units that a save writes
     End Sub
     <Fact>
     Public Sub TorsionalBucklingLengthGovernsCompression()
@@ -111,6 +119,7 @@ Public Class EC3Tests
         Dim f As frmMain = MainForm(IPE360(), 5000, 200, 80, 0, 0)
         Dim mb1 As Double = Num(f.lblSecRd_6)
         Dim stored As String = GetSetting("EC3_2005", "NAD", "GammaM1", "")
+        Dim storedMj As String = GetSetting("EC3_2005", "NAD", "GammaMj", "1")
         Try
             Using nad As New frmNADSettings
                 CallPrivate(nad, "frmNADSettings_Load", nad, EventArgs.Empty)
@@ -120,8 +129,12 @@ Public Class EC3Tests
             End Using
             Assert.Equal("1.1", GetSetting("EC3_2005", "NAD", "GammaM1", ""))
             Assert.Equal(mb1 / 1.1, Num(f.lblSecRd_6), 0.01)
+            ' the joint factor's default is written under GammaMj, the key it is read from
+            DeleteSetting("EC3_2005", "NAD", "GammaMj")
+            CallPrivate(f, "GetNADsettings_nu")
+            Assert.Equal("1", GetSetting("EC3_2005", "NAD", "GammaMj", ""))
         Finally
-            If stored = "" Then DeleteSetting("EC3_2005") Else SaveSetting("EC3_2005", "NAD", "GammaM1", stored)
+            If stored = "" Then DeleteSetting("EC3_2005") Else SaveSetting("EC3_2005", "NAD", "GammaM1", stored) : SaveSetting("EC3_2005", "NAD", "GammaMj", storedMj)
         End Try
     End Sub
 

@@ -69,6 +69,12 @@ Public Class MemberCheckTests
         Assert.Equal("0.39 + ", f.lbl_res_7.Text)
         Assert.Equal("0.22 = ", f.lbl_res_8.Text)
         Assert.Equal("0.62", f.lbl_res_9.Text)
+        ' the same tube held in inches (t = 0.49 in) is checked in mm, with the same result
+        Dim s As cSectionProperties = f.SectionObject.CopySection()
+        s.ConvertUnits("mm_in")
+        f.SectionObject = s
+        Assert.Equal(5068.62, Num(f.lblSecRd_2), 1)
+        Assert.Equal("0.62", f.lbl_res_9.Text)
     End Sub
 
     <Fact>
@@ -114,6 +120,10 @@ Public Class MemberCheckTests
         Assert.Equal(" Hydrostatic, method A", f.lbl_res_5.Text)
         Assert.Equal("0.13", f.lbl_res_20.Text)
         ' end cap force pi D^2 / 4 x p = 121.61 kN
+        Assert.Equal(121.61, Num(f.lbl_add_data_2), 2)
+        Dim s As cSectionProperties = f.SectionObject.CopySection()   ' the same tube held in inches
+        s.ConvertUnits("mm_in")
+        f.SectionObject = s
         Assert.Equal(121.61, Num(f.lbl_add_data_2), 2)
         f.optHydro_1.Checked = True
         Assert.Equal("0.62", f.lbl_res_9.Text)
