@@ -660,6 +660,9 @@ Class cEurocode3_2005_Run
 
             Dim Message As String
             Message = ""
+            ' A copy of the section is converted, so from here on mS holds metric values, as
+            ' the yield lookup by thickness needs, and the caller's section keeps its units.
+            If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(Message)
 
             If mIsUserFy Then
                 'get Fy <16mm from user
@@ -670,16 +673,12 @@ Class cEurocode3_2005_Run
                     Exit Sub
 
                 End If
-                If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(Message)
 
             Else
 
                 mySteel = New cSteelYield
                 mySteel.OutputUnits = mUnits
                 mySteel.Grade = mGrade
-                ' A copy of the section is converted, so from here on mS holds metric values, as
-                ' the yield lookup by thickness needs, and the caller's section keeps its units.
-                If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(Message)
 
                 Select Case mS.Shape
                     Case "O"

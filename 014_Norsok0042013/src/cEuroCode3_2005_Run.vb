@@ -984,6 +984,10 @@ Class cEurocode3_2005_Run
         mCalcDetails = ""
 
         Dim NADerror As String = ""
+        ' Sections held in inches are converted before the yield lookup, which takes mm, and
+        ' before the check object receives mS. A copy is converted, so the caller's section
+        ' keeps its units.
+        If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(NADerror)
 
         If mIsUserFy = True Then
             ' A user-supplied Fy is accepted only if it is above 100 and no more than 800. Any
@@ -992,16 +996,11 @@ Class cEurocode3_2005_Run
                 DisplayListError(frmMain.lstErrors, "Fy is < 100  or > 800")
                 Exit Sub
             End If
-            If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(NADerror)
         Else ' Lookup the yield based on the material grade and the min thickness
 
             Yield = New cSteelYield
             Yield.OutputUnits = mUnits
             Yield.Grade = mGrade
-            ' Sections held in inches are converted before the yield lookup, which takes mm, and
-            ' before the check object receives mS. A copy is converted, so the caller's section
-            ' keeps its units.
-            If mS.Units = "inch" Then mS = mS.CopySection() : mS.ConvertUnits(NADerror)
             ' The yield lookup is made by thickness. Circular hollow sections (O) use the wall
             ' thickness, held in tweb; every other shape uses the flange thickness.
             Select Case mS.Shape
