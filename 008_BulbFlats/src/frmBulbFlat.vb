@@ -802,7 +802,7 @@ L0:
         lblProp3.Text = mS.PlateThickness
         'Display checks
 
-        If mIRmax > 0.0# Then
+        If mIRmax > 0.0# Or mIRv > 0.0# Then
             lblCC1.Visible = True
             lblCC2.Visible = True
             lblCC3.Visible = True
@@ -825,6 +825,7 @@ L0:
             lblProp5.Text = " "
             lblProp6.Text = " "
             lblProp7.Text = " "
+            lblProp8.Text = " "
             DisplayPassFail(lblPassFail1, -99)
             DisplayPassFail(lblPassFail2, -99)
             DisplayPassFail(lblPassFail3, -99)

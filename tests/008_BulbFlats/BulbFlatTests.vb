@@ -54,6 +54,12 @@ Public Class BulbFlatTests
             Assert.Equal(1.908, Member(f, "mIR_LTB"), 3)
             Assert.Equal("X", f.lblPassFail1.Text)
             Assert.Equal(Color.Red, f.lblPassFail3.BackColor)
+            ' no load clears the LTB figure; a shear alone is still checked
+            f.txtVshear.Text = "0" : f.txtMxx.Text = "0"
+            Assert.Equal(" ", f.lblProp8.Text)
+            f.txtVshear.Text = "600"
+            Assert.Equal("1.12", f.lblProp7.Text)                   ' 600e3/(12*218.4*204.96)
+            Assert.Equal("X", f.lblPassFail2.Text)
         End Using
     End Sub
 
